@@ -1,0 +1,55 @@
+Partial Class Analyze
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tsmiChangeHeading As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiCloseForm As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiChannels As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiChannelColors As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiPolarity As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiPolarityAcoustic As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiPolarityRadial As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiPolarityVertical As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiPolarityTransverse As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiOffsetCorrect As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiAnalyses As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiStandard As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiFFT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiCurves As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiListCurves As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiFilter As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiApplyFilter As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiRemoveFilter As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiDisplacement As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiAcceleration As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiCompare As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiCompareFFT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiResponseSpectra As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiResponseWaveform As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiPonderation As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiRMS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiDistribution As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents pbAnalysis As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents tsmiChannelstoShow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsAnalyze As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmsiStandard As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsiFFT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsiCurves As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsiDisplacement As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsiAcceleration As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmsiPreview As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsiPrint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmsiRefresh As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsiReset As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiPreviewAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+    Friend WithEvents lblProgress As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,67 @@
+Partial Class Preferences
+    Inherits System.Windows.Forms.Form
+
+
+    Friend WithEvents tbHIColorVS As System.Windows.Forms.TextBox
+    Friend WithEvents tbHIColorTransverse As System.Windows.Forms.TextBox
+    Friend WithEvents tbHIColorVertical As System.Windows.Forms.TextBox
+    Friend WithEvents tbHIColorRadial As System.Windows.Forms.TextBox
+    Friend WithEvents tbHIColorAcoustic As System.Windows.Forms.TextBox
+    Friend WithEvents tbWFColorVS As System.Windows.Forms.TextBox
+    Friend WithEvents lbWFVS As System.Windows.Forms.Label
+    Friend WithEvents tbWFColorTransverse As System.Windows.Forms.TextBox
+    Friend WithEvents lbWFT As System.Windows.Forms.Label
+    Friend WithEvents tbWFColorVertical As System.Windows.Forms.TextBox
+    Friend WithEvents lbWFV As System.Windows.Forms.Label
+    Friend WithEvents tbWFColorRadial As System.Windows.Forms.TextBox
+    Friend WithEvents lblWFR As System.Windows.Forms.Label
+    Friend WithEvents tbWFColorAcoustic As System.Windows.Forms.TextBox
+    Friend WithEvents lblWFA As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents gbReview As System.Windows.Forms.GroupBox
+    Friend WithEvents tbRRColorBad As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents tbRRColorTests As System.Windows.Forms.TextBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents tbRRColorNormal As System.Windows.Forms.TextBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents gbBargraph As System.Windows.Forms.GroupBox
+    Friend WithEvents tbBGColorVS As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents tbBGColorPPV As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents tbBGColorAcoustic As System.Windows.Forms.TextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents ntbCurvesMinimum As Seismograph_Data_Analysis_V13.NumericTextBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents ntbSeismicFFTTo As Seismograph_Data_Analysis_V13.NumericTextBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents ntbSeismicFFTFrom As Seismograph_Data_Analysis_V13.NumericTextBox
+    Friend WithEvents cbCurvesOnOneChart As System.Windows.Forms.CheckBox
+    Friend WithEvents tlpHeadings As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents tbHeadingCode As System.Windows.Forms.TextBox
+    Friend WithEvents tbHeading As System.Windows.Forms.TextBox
+    Friend WithEvents btnModifyHeading As System.Windows.Forms.Button
+    Friend WithEvents btnAddHeading As System.Windows.Forms.Button
+    Friend WithEvents btnAddUpdateHeading As System.Windows.Forms.Button
+    Friend WithEvents btnLogoPreview As System.Windows.Forms.Button
+    Friend WithEvents btnAddUpdateRemote As System.Windows.Forms.Button
+    Friend WithEvents tlpRemote As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents tbRemoteCode As System.Windows.Forms.TextBox
+    Friend WithEvents btnModifyRemote As System.Windows.Forms.Button
+    Friend WithEvents btnAddRemote As System.Windows.Forms.Button
+    Friend WithEvents dgvRemote As System.Windows.Forms.DataGridView
+    Friend WithEvents tsRemote As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbImportRemote As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tslRemotePath As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents tstbRemotePath As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,56 @@
+Partial Class ReviewAnalyze
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip1 As MenuStrip
+    Friend WithEvents tsmiFile As ToolStripMenuItem
+    Friend WithEvents tsmiSelectAll As ToolStripMenuItem
+    Friend WithEvents tsmiSelectHighlighted As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents tsmiClearAll As ToolStripMenuItem
+    Friend WithEvents tsmiClearHighlighted As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents tsmiClose As ToolStripMenuItem
+    Friend WithEvents tsmiProcesses As ToolStripMenuItem
+    Friend WithEvents tsmiManage As ToolStripMenuItem
+    Friend WithEvents StatusStrip1 As StatusStrip
+    Friend WithEvents tsslRecordsInFolder As ToolStripStatusLabel
+    Friend WithEvents tsslRecordsSelected As ToolStripStatusLabel
+    Friend WithEvents tsmiView As ToolStripMenuItem
+    Friend WithEvents tsslFiltered As ToolStripStatusLabel
+    Friend WithEvents tsslRecordsDisplayed As ToolStripStatusLabel
+    Friend WithEvents tsmiPrintRecords As ToolStripMenuItem
+    Friend WithEvents tsmiAnalyzeRecords As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents tsmiGraphPeaks As ToolStripMenuItem
+    Friend WithEvents tsmiCombineCurves As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
+    Friend WithEvents tsmiSummaryReport As ToolStripMenuItem
+    Friend WithEvents tsmiStoreHeadings As ToolStripMenuItem
+    Friend WithEvents tsmiSaveAsText As ToolStripMenuItem
+    Friend WithEvents tsmiAddRegression As ToolStripMenuItem
+    Friend WithEvents tsmiRecordProperties As ToolStripMenuItem
+    Friend WithEvents tsmiCopyRecords As ToolStripMenuItem
+    Friend WithEvents tsmiMoveRecords As ToolStripMenuItem
+    Friend WithEvents tsmiDeleteRecords As ToolStripMenuItem
+    Friend WithEvents ToolStrip1 As ToolStrip
+    Friend WithEvents tsbSelectAll As ToolStripButton
+    Friend WithEvents tsbClearAll As ToolStripButton
+    Friend WithEvents ToolStripSeparator8 As ToolStripSeparator
+    Friend WithEvents tsbSelectHighlighted As ToolStripButton
+    Friend WithEvents tsbClearHighlighted As ToolStripButton
+    Friend WithEvents ToolStripSeparator9 As ToolStripSeparator
+    Friend WithEvents tsbPrintRecords As ToolStripButton
+    Friend WithEvents tsbAnalyzeRecords As ToolStripButton
+    Friend WithEvents tsbGraphPeaks As ToolStripButton
+    Friend WithEvents tsbCombineCurves As ToolStripButton
+    Friend WithEvents tsbSummaryReport As ToolStripButton
+    Friend WithEvents ToolStripSeparator10 As ToolStripSeparator
+    Friend WithEvents tsbAddHeadings As ToolStripButton
+    Friend WithEvents tsbSaveAsText As ToolStripButton
+    Friend WithEvents tsbAddRegression As ToolStripButton
+    Friend WithEvents ToolStripSeparator11 As ToolStripSeparator
+    Friend WithEvents tsbShowThumbnails As ToolStripButton
+    Friend WithEvents tsbRecordProperties As ToolStripButton
+    Friend WithEvents ToolStripButton1 As ToolStripSeparator
+    Friend WithEvents tsbCopyRecords As ToolStripButton
+End Class
