@@ -44,9 +44,9 @@ Partial Class Analyze
             End If
             ' A processType not listed here keeps the base count and leaves the label text
             ' unchanged.
-            If processType = ProcessType.Waveform Then
+            If processType = ProcessTypes.Standard Then
                 lblProgress.Text = "Drawing Waveform... Please Wait"
-            ElseIf processType = ProcessType.FFT Then
+            ElseIf processType = ProcessTypes.FFT Then
                 If My.Settings.WFShowAcoustic And Not Convert.ToBoolean(summary("AirOff")) Then plotnum += 1
                 If My.Settings.WFShowRadial Then plotnum += 1
                 If My.Settings.WFShowVertical Then plotnum += 1
@@ -60,7 +60,7 @@ Partial Class Analyze
                     If My.Settings.WFShowVS2 Then plotnum += 1
                 End If
                 lblProgress.Text = "Calculating and Drawing FFT... Please Wait"
-            ElseIf processType = ProcessType.Curves Then
+            ElseIf processType = ProcessTypes.Curve Then
                 If My.Settings.WFShowRadial Then plotnum += 1
                 If My.Settings.WFShowVertical Then plotnum += 1
                 If My.Settings.WFShowTransverse Then plotnum += 1
@@ -70,7 +70,7 @@ Partial Class Analyze
                     If My.Settings.WFShowTransverse2 Then plotnum += 1
                 End If
                 lblProgress.Text = "Calculating and Drawing Curves... Please Wait"
-            ElseIf processType = ProcessType.Integration Then
+            ElseIf processType = ProcessTypes.Displacement Then
                 If My.Settings.WFShowRadial Then plotnum += 1
                 If My.Settings.WFShowVertical Then plotnum += 1
                 If My.Settings.WFShowTransverse Then plotnum += 1
@@ -82,7 +82,7 @@ Partial Class Analyze
                     If My.Settings.WFShowVS2 Then plotnum += 1
                 End If
                 lblProgress.Text = "Calculating Integration... Please Wait"
-            ElseIf processType = ProcessType.Differentiation Then
+            ElseIf processType = ProcessTypes.Acceleration Then
                 If My.Settings.WFShowRadial Then plotnum += 1
                 If My.Settings.WFShowVertical Then plotnum += 1
                 If My.Settings.WFShowTransverse Then plotnum += 1
@@ -94,7 +94,7 @@ Partial Class Analyze
                     If My.Settings.WFShowVS2 Then plotnum += 1
                 End If
                 lblProgress.Text = "Calculating Differentiation... Please Wait"
-            ElseIf processType = ProcessType.Compare_Waveform Then
+            ElseIf processType = ProcessTypes.Compare Then
                 ' Each shown channel in the first set adds three plots, while each in the second
                 ' set adds one. For example, with radial and vertical shown on a 4-channel record,
                 ' the total is 2 + 6 = 8.
@@ -111,7 +111,7 @@ Partial Class Analyze
                     If My.Settings.WFShowVS2 Then plotnum += 1
                 End If
                 lblProgress.Text = "Drawing Waveforms to Compare... Please Wait"
-            ElseIf processType = ProcessType.Compare_FFT Then
+            ElseIf processType = ProcessTypes.CompareFFT Then
                 If My.Settings.WFShowAcoustic And Not Convert.ToBoolean(summary("AirOff")) Then plotnum += 3
                 If My.Settings.WFShowRadial Then plotnum += 3
                 If My.Settings.WFShowVertical Then plotnum += 3
@@ -123,7 +123,7 @@ Partial Class Analyze
                     If My.Settings.WFShowTransverse2 Then plotnum += 1
                 End If
                 lblProgress.Text = "Drawing Waveform FFTs to Compare... Please Wait"
-            ElseIf processType = ProcessType.PVRS Then
+            ElseIf processType = ProcessTypes.ResponseSpectra Then
                 ' The start and end values are both included in the range. For example, a start of
                 ' 1 and an end of 10 gives 10, so each shown channel adds 11 plots.
                 Dim total As Integer = My.Settings.AnalysisPVRSEnd - My.Settings.AnalysisPVRSStart + 1
@@ -136,7 +136,7 @@ Partial Class Analyze
                     If My.Settings.WFShowTransverse2 Then plotnum += (1 + total)
                 End If
                 lblProgress.Text = "Calculating and Drawing Response Spectra... Please Wait"
-            ElseIf processType = ProcessType.Response Then
+            ElseIf processType = ProcessTypes.ResponseWaveform Then
                 If My.Settings.WFShowRadial Then plotnum += 1
                 If My.Settings.WFShowVertical Then plotnum += 1
                 If My.Settings.WFShowTransverse Then plotnum += 1
@@ -148,7 +148,7 @@ Partial Class Analyze
                     If My.Settings.WFShowVS2 Then plotnum += 1
                 End If
                 lblProgress.Text = "Calculating and Drawing Response Waveform... Please Wait"
-            ElseIf processType = ProcessType.Ponderation Then
+            ElseIf processType = ProcessTypes.Ponderation Then
                 If My.Settings.WFShowRadial Then plotnum += 1
                 If My.Settings.WFShowVertical Then plotnum += 1
                 If My.Settings.WFShowTransverse Then plotnum += 1

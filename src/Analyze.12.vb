@@ -44,9 +44,9 @@ Partial Public Class Analyze
                 ' Type 6 draws only spectra, so no waveform is drawn and barTop stays 0.
                 If processType <> 6 Then
                     If ReviewAnalyze.useAdvanced = False Then
-                        barTop = CommonGraphics.drawWaveform(Nothing, g, locatorTop, linearAcousticScale, ntbSeismicScale.Text, pbAnalysis.Width, pbAnalysis.Height, 0, locatorTop, isABSF, bw, 0, 0, 1, isCorrected)
+                        barTop = CommonGraphics.drawWaveform(Nothing, g, locatorTop, linearAcousticScale, ntbSeismicScale.Text, pbAnalysis.Width, pbAnalysis.Height, 0, locatorTop, isABSF, bw, 0, 0, 1, isCorrected, 0)
                     Else
-                        barTop = CommonGraphics.drawWaveform(Nothing, g, locatorTop, 0, 0, pbAnalysis.Width, pbAnalysis.Height, 0, locatorTop, isABSF, bw, 0, 0, 1, isCorrected)
+                        barTop = CommonGraphics.drawWaveform(Nothing, g, locatorTop, 0, 0, pbAnalysis.Width, pbAnalysis.Height, 0, locatorTop, isABSF, bw, 0, 0, 1, isCorrected, 0)
                     End If
                 End If
                 If processType = 1 And Not wave Is Nothing Then
@@ -61,7 +61,7 @@ Partial Public Class Analyze
                     CommonAnalyses.doAcceleration(Nothing, g, barTop, pbAnalysis.Width, pbAnalysis.Height, 0, barTop, bw)
                 ElseIf processType = 5 Then
                     CommonAnalyses.getVS(analysis)
-                    barTop = CommonGraphics.drawSecondWaveform(Nothing, g, barTop, linearAcousticScale, CSng(ntbSeismicScale.Text), pbAnalysis.Width, pbAnalysis.Height, 0, 0, locatorTop, False, bw)
+                    barTop = CommonGraphics.drawSecondWaveform(Nothing, g, barTop, linearAcousticScale, CSng(ntbSeismicScale.Text), pbAnalysis.Width, pbAnalysis.Height, 0, 0, locatorTop, False, bw, 0, 0, 1)
                     Dim Acoustics As Single = 0
                     If My.Settings.AcousticUnits = "dB" Then
                         ' Converts the dB scale to a linear pressure. For example, 120 dB gives
@@ -70,7 +70,7 @@ Partial Public Class Analyze
                     Else
                         Acoustics = My.Settings.CompareAcousticScale
                     End If
-                    CommonGraphics.drawOverlay(Nothing, g, barTop, Acoustics, My.Settings.CompareSeismicScale, pbAnalysis.Width, pbAnalysis.Height, 0, locatorTop, False, bw)
+                    CommonGraphics.drawOverlay(Nothing, g, barTop, Acoustics, My.Settings.CompareSeismicScale, pbAnalysis.Width, pbAnalysis.Height, 0, locatorTop, False, bw, 0, 0, 1, 0)
                 ElseIf processType = 6 Then
                     initializeFFT()
                     CommonAnalyses.calcFFT(wave, My.Settings.AnalysisFFTPowerSpectrum, fftDT)
@@ -91,14 +91,14 @@ Partial Public Class Analyze
                 End If
                 If needRMs Then CommonAnalyses.RMS(g, pbAnalysis.Width, pbAnalysis.Height)
             ElseIf LCase(tstbRecord.Text).Contains(".procal") Or LCase(tstbRecord.Text).Contains(".cal") Then
-                barTop = CommonGraphics.drawWaveform(Nothing, g, locatorTop, linearAcousticScale, ntbSeismicScale.Text, pbAnalysis.Width, pbAnalysis.Height, 0, locatorTop, False, bw, 0, 0, 1, isCorrected)
+                barTop = CommonGraphics.drawWaveform(Nothing, g, locatorTop, linearAcousticScale, ntbSeismicScale.Text, pbAnalysis.Width, pbAnalysis.Height, 0, locatorTop, False, bw, 0, 0, 1, isCorrected, 0)
             ElseIf LCase(tstbRecord.Text).Contains(".hst") Or LCase(tstbRecord.Text).Contains(".prohst") Then
                 If ReviewAnalyze.useAdvanced = False Then
-                    barTop = CommonGraphics.drawHistogram(Nothing, g, locatorTop, linearAcousticScale, ntbSeismicScale.Text, pbAnalysis.Width, pbAnalysis.Height, 0, locatorTop)
+                    barTop = CommonGraphics.drawHistogram(Nothing, g, locatorTop, linearAcousticScale, ntbSeismicScale.Text, pbAnalysis.Width, pbAnalysis.Height, 0, locatorTop, 0, 0, 1)
                 Else
                     ' The advanced histogram uses unit scales and the form width rather than the
                     ' picture box width.
-                    barTop = CommonGraphics.drawHistogram(Nothing, g, locatorTop, 1, 1, Me.Width, pbAnalysis.Height, 0, locatorTop)
+                    barTop = CommonGraphics.drawHistogram(Nothing, g, locatorTop, 1, 1, Me.Width, pbAnalysis.Height, 0, locatorTop, 0, 0, 1)
                 End If
                 If hiProcessType = 2 And Not histogram Is Nothing Then
                     tsmiListCurves.Enabled = True
@@ -161,7 +161,7 @@ Partial Public Class Analyze
                 End If
                 If needRMs Then CommonAnalyses.RMS(g, pbAnalysis.Width, pbAnalysis.Height)
             ElseIf tstbRecord.Text.Contains(".bar") Then
-                CommonGraphics.drawBargraph(Nothing, g, locatorTop, linearAcousticScale, CSng(ntbSeismicScale.Text), pbAnalysis.Width, pbAnalysis.Height, 0, locatorTop)
+                CommonGraphics.drawBargraph(Nothing, g, locatorTop, linearAcousticScale, CSng(ntbSeismicScale.Text), pbAnalysis.Width, pbAnalysis.Height, 0, locatorTop, 0, 0, 1)
             End If
             ' The Using block disposes only the Graphics object. The bitmap stays alive as the
             ' picture box background.

@@ -14,14 +14,14 @@ Partial Public Class Analyze
             If My.Settings.SaveAsDelimiter = "Comma" And My.Settings.SaveAsType = "Text" Then
                 title = "Save analysis as comma delimited text file"
                 delimiter = ","
-                initialName = My.Computer.FileSystem.GetName(System.IO.Path.ChangeExtension(dgvRows(recordCounter).Cells("Path").Value, "txt"))
+                initialName = My.Computer.FileSystem.GetName(System.IO.Path.ChangeExtension(ReviewAnalyze.dgvRows(recordCounter).Cells("Path").Value, "txt"))
             ElseIf My.Settings.SaveAsDelimiter = "Tab" And My.Settings.SaveAsType = "Text" Then
                 title = "Save analysis as tab delimited text file"
                 delimiter = vbTab
-                initialName = My.Computer.FileSystem.GetName(System.IO.Path.ChangeExtension(dgvRows(recordCounter).Cells("Path").Value, "txt"))
+                initialName = My.Computer.FileSystem.GetName(System.IO.Path.ChangeExtension(ReviewAnalyze.dgvRows(recordCounter).Cells("Path").Value, "txt"))
             Else
                 title = "Save analysis as XML file"
-                initialName = My.Computer.FileSystem.GetName(System.IO.Path.ChangeExtension(dgvRows(recordCounter).Cells("Path").Value, "xml"))
+                initialName = My.Computer.FileSystem.GetName(System.IO.Path.ChangeExtension(ReviewAnalyze.dgvRows(recordCounter).Cells("Path").Value, "xml"))
             End If
 
             ' Only these process types get a file-name prefix. Types 5 and 6 keep the plain record
@@ -70,15 +70,15 @@ Partial Public Class Analyze
 
                 If summary("Type") = "Waveform" Then
                     If My.Settings.SaveAsType = "Text" Then
-                        writeCommonHeader(outFile, delimiter, dgvRows(recordCounter).Cells("Path").Value)
+                        writeCommonHeader(outFile, delimiter, ReviewAnalyze.dgvRows(recordCounter).Cells("Path").Value)
                     Else
-                        writeXMLHeader(writer, outFile, dgvRows(recordCounter).Cells("Path").Value)
+                        writeXMLHeader(writer, outFile, ReviewAnalyze.dgvRows(recordCounter).Cells("Path").Value)
                     End If
 
                     ' processType 0 writes the record data itself. The other branches write the
                     ' results of the current analysis.
                     If processType = 0 Then
-                        writeData(writer, dgvRows(recordCounter).Cells("Path").Value, outFile, delimiter, dgvRows(recordCounter).Cells("Status").Value, My.Settings.SaveAsType)
+                        writeData(writer, ReviewAnalyze.dgvRows(recordCounter).Cells("Path").Value, outFile, delimiter, ReviewAnalyze.dgvRows(recordCounter).Cells("Status").Value, My.Settings.SaveAsType)
                     ElseIf processType = 1 Or processType = 2 Or processType = 7 Then
                         If My.Settings.SaveAsType = "Text" Then
                             If processType = 1 Then
@@ -100,11 +100,11 @@ Partial Public Class Analyze
                     ' Histogram records always write the header and then the record data, whatever
                     ' hiProcessType is.
                     If My.Settings.SaveAsType = "Text" Then
-                        writeCommonHeader(outFile, delimiter, dgvRows(recordCounter).Cells("Path").Value)
-                        writeData(writer, dgvRows(recordCounter).Cells("Path").Value, outFile, delimiter, dgvRows(recordCounter).Cells("Status").Value, "Text")
+                        writeCommonHeader(outFile, delimiter, ReviewAnalyze.dgvRows(recordCounter).Cells("Path").Value)
+                        writeData(writer, ReviewAnalyze.dgvRows(recordCounter).Cells("Path").Value, outFile, delimiter, ReviewAnalyze.dgvRows(recordCounter).Cells("Status").Value, "Text")
                     Else
-                        writeXMLHeader(writer, outFile, dgvRows(recordCounter).Cells("Path").Value)
-                        writeData(writer, dgvRows(recordCounter).Cells("Path").Value, outFile, delimiter, dgvRows(recordCounter).Cells("Status").Value, "XML")
+                        writeXMLHeader(writer, outFile, ReviewAnalyze.dgvRows(recordCounter).Cells("Path").Value)
+                        writeData(writer, ReviewAnalyze.dgvRows(recordCounter).Cells("Path").Value, outFile, delimiter, ReviewAnalyze.dgvRows(recordCounter).Cells("Status").Value, "XML")
                     End If
                 End If
             End If
@@ -155,13 +155,13 @@ Partial Public Class Analyze
                             ' matches row i. The original index is restored and reloaded
                             ' afterwards, including when the batch stops early.
                             Dim temp As Integer = recordCounter
-                            For i As Integer = 0 To dgvRows.Count - 1
+                            For i As Integer = 0 To ReviewAnalyze.dgvRows.Count - 1
                                 recordCounter = i
                                 getRecord()
 
                                 ' "Cancel" ends the whole batch. "No" only skips this record's
                                 ' file and the loop goes on.
-                                If createImage(selectedType, .SelectedPath, sender.ToString, imageType, dgvRows(i)) = "Cancel" Then
+                                If createImage(selectedType, .SelectedPath, sender.ToString, imageType, ReviewAnalyze.dgvRows(i)) = "Cancel" Then
                                     Exit For
                                 End If
                             Next
@@ -171,7 +171,7 @@ Partial Public Class Analyze
                             lblProgress.Text = "Progress"
                             ProgressBar1.Value = 0
                         Else
-                            createImage(selectedType, .SelectedPath, sender.ToString, imageType, dgvRows(recordCounter))
+                            createImage(selectedType, .SelectedPath, sender.ToString, imageType, ReviewAnalyze.dgvRows(recordCounter))
                         End If
                     End If
                 End With

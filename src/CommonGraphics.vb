@@ -27,13 +27,13 @@ Partial Public Class CommonGraphics
                 Case "Top Left"
                     g.DrawImage(logo, 0, 0, logoWidth, logoHeight)
                 Case "Top Center"
-                    g.DrawImage(logo, (width - logo.Width) / 2, 0, logoWidth, logoHeight)
+                    g.DrawImage(logo, (width - logo.Width) \ 2, 0, logoWidth, logoHeight)
                 Case "Top Right"
                     g.DrawImage(logo, width - logo.Width, 0, logoWidth, logoHeight)
                 Case "Bottom Left"
                     g.DrawImage(logo, 0, height - logo.Height, logoWidth, logoHeight)
                 Case "Bottom Center"
-                    g.DrawImage(logo, (width - logo.Width) / 2, height - logo.Height, logoWidth, logoHeight)
+                    g.DrawImage(logo, (width - logo.Width) \ 2, height - logo.Height, logoWidth, logoHeight)
                 Case "Bottom Right"
                     g.DrawImage(logo, width - logo.Width, height - logo.Height, logoWidth, logoHeight)
                 Case "Custom"

@@ -262,10 +262,10 @@ Public Class ListCurvesData
             For i As Integer = 0 To analysisDT(channel).Rows.Count - 1
                 'Add common data
                 Dim row As DataRow = .NewRow
-                row("Time") = analysisDT(channel)(i)("Time")
+                row("Time") = analysisDT(channel).Rows(i)("Time")
                 'Add specific data
-                row("Value") = analysisDT(channel)(i)("Amp")
-                row("Frequency") = analysisDT(channel)(i)("Hz")
+                row("Value") = analysisDT(channel).Rows(i)("Amp")
+                row("Frequency") = analysisDT(channel).Rows(i)("Hz")
                 'Add criteria
                 doCriteria(dsCurves, criteriaRow, row)
                 .Rows.Add(row)

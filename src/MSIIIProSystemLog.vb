@@ -270,7 +270,7 @@ Public Class MSIIIProSystemLog
                     document.Pages.Add(page)
                     docToPrint.Print()
                     Dim xgr As XGraphics = XGraphics.FromPdfPage(page)
-                    Dim stream As New IO.MemoryStream()
+                    Dim stream As New System.IO.MemoryStream()
                     scaledImage.Save(stream, Imaging.ImageFormat.Bmp)
                     Dim img As XImage = XImage.FromStream(stream)
                     xgr.DrawImage(img, 0, 0, page.Width, page.Height)

@@ -910,7 +910,7 @@ Public Class Mini_Seis
             summary.Add("RecordDate", CDate(DateSerial(intYear, Bar_Dump(x + 4), Bar_Dump(x + 5)).ToString("d") & " " & TimeSerial(Bar_Dump(x + 7), Bar_Dump(x + 8), 0).ToString("HH: mm")))
             CommonFunctions.setTimeFormat(summary)
             ' Adds Interval * 6 * Samples seconds, e.g. Interval 60 and 100 samples add 36000.
-            summary.Add("JobEndDateTime", DateAdd(DateInterval.Second, CInt(summary("Interval")) * 6 * CInt(summary("Samples")), summary("RecordDate")))
+            summary.Add("JobEndDateTime", DateAdd("s", CInt(summary("Interval")) * 6 * CInt(summary("Samples")), summary("RecordDate")))
 
             Dim recordText As String = System.Text.Encoding.GetEncoding(28591).GetString(Bar_Dump)
             summary.Add("CalibrationDateSeis", getCalibrationDate(recordText))

@@ -897,19 +897,19 @@ Public Class PrintRecords
     ''' </summary>
     Private Function testImageExists(ByVal selectedPath As String, ByVal row As DataGridViewRow, ByVal process As String, ByVal selectedType As String, ByRef imageName As String) As String
         'test if filename already exists in the output folder, ask the user if file should be replaced if it exists
-        imageName = selectedPath & "\" & IO.Path.ChangeExtension(My.Computer.FileSystem.GetName(CStr(row.Cells("Record").Value)), selectedType)
+        imageName = selectedPath & "\" & System.IO.Path.ChangeExtension(My.Computer.FileSystem.GetName(CStr(row.Cells("Record").Value)), selectedType)
         If process = "Standard" Then
-            imageName = selectedPath & "\" & IO.Path.ChangeExtension(My.Computer.FileSystem.GetName(CStr(row.Cells("Record").Value)), selectedType)
+            imageName = selectedPath & "\" & System.IO.Path.ChangeExtension(My.Computer.FileSystem.GetName(CStr(row.Cells("Record").Value)), selectedType)
         ElseIf process = "FFT" Then
             ' The other page types add a suffix before the extension, so "A1.evt" gives
             ' "A1FFT.png" and no page overwrites another.
-            imageName = selectedPath & "\" & IO.Path.GetFileNameWithoutExtension(CStr(row.Cells("Record").Value)) & "FFT." & selectedType
+            imageName = selectedPath & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(row.Cells("Record").Value)) & "FFT." & selectedType
         ElseIf process = "Curves" Then
-            imageName = selectedPath & "\" & IO.Path.GetFileNameWithoutExtension(CStr(row.Cells("Record").Value)) & "Curves." & selectedType
+            imageName = selectedPath & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(row.Cells("Record").Value)) & "Curves." & selectedType
         ElseIf process = "Acceleration" Then
-            imageName = selectedPath & "\" & IO.Path.GetFileNameWithoutExtension(CStr(row.Cells("Record").Value)) & "Acceleration." & selectedType
+            imageName = selectedPath & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(row.Cells("Record").Value)) & "Acceleration." & selectedType
         ElseIf process = "Displacement" Then
-            imageName = selectedPath & "\" & IO.Path.GetFileNameWithoutExtension(CStr(row.Cells("Record").Value)) & "Displacement." & selectedType
+            imageName = selectedPath & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(row.Cells("Record").Value)) & "Displacement." & selectedType
         End If
 
         If My.Computer.FileSystem.FileExists(imageName) Then   'test if file exists

@@ -68,7 +68,7 @@ Public Class RenameFiles
                 ' extension.
                 NewFileName &= Year(CDate(sharedVariables.summary("RecordDate"))).ToString("D4")
                 NewFileName &= Month(CDate(sharedVariables.summary("RecordDate"))).ToString("D2")
-                NewFileName &= Day(CDate(sharedVariables.summary("RecordDate"))).ToString("D2")
+                NewFileName &= CDate(sharedVariables.summary("RecordDate")).Day.ToString("D2")
                 NewFileName &= Hour(CDate(sharedVariables.summary("RecordDate"))).ToString("D2")
                 NewFileName &= Minute(CDate(sharedVariables.summary("RecordDate"))).ToString("D2")
                 NewFileName &= Second(CDate(sharedVariables.summary("RecordDate"))).ToString("D2")
