@@ -455,6 +455,13 @@ Public Class MainForm
             MessageBox.Show("Error: " & ex.Message, "Documentation", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
+    Private Sub tsmiIPDNSPreferencesDoc_Click(sender As System.Object, e As System.EventArgs) Handles tsmiIPDNSPreferencesDoc.Click
+        Try
+            System.Diagnostics.Process.Start("Documentation\IPDNSPreferencesDoc.pdf")
+        Catch ex As Exception
+            MessageBox.Show("Error: " & ex.Message, "Documentation", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
     Private Sub tsmiColorsPreferencesDoc_Click(sender As System.Object, e As System.EventArgs) Handles tsmiColorsPreferencesDoc.Click
         Try
             System.Diagnostics.Process.Start("Documentation\ColorsPreferencesDoc.pdf")
