@@ -211,6 +211,8 @@ Partial Public Class Preferences
                 ' repeats in the file is added once.
                 If bsHeadings.Find("Code", sqliteImportRdr.Item("Code")) < 0 Then
                     bsHeadings.AddNew()
+                    ' Mono's BindingSource leaves the position on the old row after AddNew
+                    bsHeadings.Position = bsHeadings.Count - 1
                     bsHeadings.Current("Code") = sqliteImportRdr.Item("Code")
                     bsHeadings.Current("Heading") = sqliteImportRdr.Item("Heading")
                     bsHeadings.EndEdit()
@@ -241,6 +243,8 @@ Partial Public Class Preferences
     Private Sub btnAddUpdateHeading_Click(sender As Object, e As EventArgs) Handles btnAddUpdateHeading.Click
         If btnAddUpdateHeading.Text = "Add" And tbHeadingCode.TextLength > 0 And tbHeading.TextLength > 0 Then
             bsHeadings.AddNew()
+            ' Mono's BindingSource leaves the position on the old row after AddNew
+            bsHeadings.Position = bsHeadings.Count - 1
             bsHeadings.Current("Code") = tbHeadingCode.Text
             bsHeadings.Current("Heading") = tbHeading.Text
             bsHeadings.EndEdit()

@@ -45,6 +45,8 @@ Partial Public Class Preferences
         If btnAddUpdateRemote.Text = "Add" Then
 
             bsRemote.AddNew()
+            ' Mono's BindingSource leaves the position on the old row after AddNew
+            bsRemote.Position = bsRemote.Count - 1
             bsRemote.Current("Code") = tbRemoteCode.Text
             bsRemote.Current("TCP") = tbIP_DNS.Text
             bsRemote.Current("Port") = ntbPort.Text
@@ -125,6 +127,8 @@ Partial Public Class Preferences
                 'make sure the record isn't already in the preferences table
                 If bsRemote.Find("Code", readV10Remote("Code")) < 0 Then
                     bsRemote.AddNew()
+                    ' Mono's BindingSource leaves the position on the old row after AddNew
+                    bsRemote.Position = bsRemote.Count - 1
                     bsRemote.Current("Code") = readV10Remote("Code")
                     bsRemote.Current("TCP") = readV10Remote("TCP")
                     bsRemote.Current("Port") = readV10Remote("Port")

@@ -107,7 +107,9 @@ Partial Public Class Preferences
                     fd(i).Delete()
                 Next
             End If
-            dgvCurves.Rows.Remove(dgvCurves.CurrentRow)
+            ' The title is deleted from the table itself: Mono's grid does not pass a row removal on
+            ' to its data source.
+            CType(dgvCurves.CurrentRow.DataBoundItem, DataRowView).Delete()
             ' Saved at once with the schema so column types survive the reload; the file sits in
             ' the same folder as the preferences database.
             sharedVariables.dsCurves.WriteXml(Path.GetDirectoryName(My.Settings.PreferencesDatabase) & "\Curves.xml", XmlWriteMode.WriteSchema)
@@ -160,6 +162,7 @@ Partial Public Class Preferences
 
     Private Sub btnCopy_Click(sender As System.Object, e As System.EventArgs) Handles btnCopy.Click
         'copy the current curve
+        My.Settings.WFCurvesSelectedItem = dgvCurves.CurrentRow.Cells("Criteria").Value
         AddNewCurve.action = "Copy"
         newCurve()
     End Sub

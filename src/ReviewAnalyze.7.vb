@@ -168,8 +168,10 @@ Partial Public Class ReviewAnalyze
                 End If
                 changedRow("calibrationdate") = summary("CalibrationDateSeis")
             Else
-                changedRow("sn") = myRow.Cells("SN").Value
-                changedRow("eventdatetime") = myRow.Cells("EventDate").Value
+                ' A heartbeat file holds only its date, so its row has no serial number; the
+                ' station tells whose it is.
+                changedRow("sn") = DBNull.Value
+                changedRow("eventdatetime") = myRow.Cells("Date").Value
                 changedRow("status") = "Heartbeat"
             End If
 

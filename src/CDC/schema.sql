@@ -2,6 +2,9 @@
 -- SelectCDCStation (the stations list) and ReviewAnalyze (Add to CDC, doCDCUpload) use.
 -- Load it as the server's root user: mariadb < src/CDC/schema.sql (it can be loaded again).
 -- The settings that reach it: Server 127.0.0.1, Database cdc, User Name cdcuser, Password cdcpassword.
+-- MySql.Data 6.9 cannot read the NULL collation ids that MariaDB 10.10+ lists; this mode hides them
+-- (until the server restarts: start it with --old-mode=NO_NULL_COLLATION_IDS, or load this file again).
+SET GLOBAL old_mode = 'NO_NULL_COLLATION_IDS';
 CREATE DATABASE IF NOT EXISTS cdc;
 CREATE USER IF NOT EXISTS 'cdcuser'@'localhost' IDENTIFIED BY 'cdcpassword';
 CREATE USER IF NOT EXISTS 'cdcuser'@'127.0.0.1' IDENTIFIED BY 'cdcpassword';
