@@ -12,7 +12,8 @@ Public Class SimpleCommunication
     Private Sub SimpleCommunication_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         cancel = False
         heading = ""
-        tbFolder.Text = My.Settings.DownloadFolder
+        ' CommunicationSuccessful may already have put its download folder here.
+        If tbFolder.TextLength = 0 Then tbFolder.Text = My.Settings.DownloadFolder
         tsslInstrumentType.Text = instrumentType
         tsslSN.Text = instrumentSN
         tsslMode.Text = operatingMode
