@@ -374,13 +374,17 @@ Public Module Communication
 
     ''' <summary>
     ''' Downloads one Mini-Seis record (in programming mode) and keeps the calibration date with it
-    ''' as "&lt;CD date CD&gt;". Nothing when nothing came.
+    ''' as "&lt;CD date CD&gt;" CR LF before the six 40-character comment lines that end the record
+    ''' with "OK" CR (Mini_Seis.getCalibrationDate, getComments). Nothing when nothing came.
     ''' </summary>
     Public Function downloadMSEvent(eventNumber As Integer, calDate As String) As Byte()
         Dim data() As Byte = readRecord(Nothing, eventNumber)
         If data Is Nothing OrElse data.Length = 0 Then Return Nothing
         If calDate IsNot Nothing AndAlso calDate.Length > 0 Then
-            data = data.Concat(latin.GetBytes("<CD" & calDate & "CD>")).ToArray
+            Dim record As String = latin.GetString(data)
+            Dim at As Integer = record.LastIndexOf("OK" & vbCr) - 240
+            If at < 0 Then at = record.Length
+            data = latin.GetBytes(record.Insert(at, "<CD" & calDate & "CD>" & vbCrLf))
         End If
         Return data
     End Function

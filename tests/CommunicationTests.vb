@@ -184,12 +184,7 @@ Public Class CommunicationTests
             For Each r As RecordSpec In expected.Skip(1)
                 Dim ext As String = RecordMaker.Extension(r.Kind)
                 Dim written As String = Path.Combine(folder, "Site" & r.EventNumber & ext)
-                If model = "Mini-Seis" Then
-                    ' The Mini-Seis review names its files itself (folder, custom name, event).
-                    Assert.Equal(Latin(r, model) & "<CD" & unit.Unit.CalDate & "CD>" & "<UH" & vbCr & "North wall" & "UH>" & vbCr, File.ReadAllText(written, Text.Encoding.GetEncoding(28591)))
-                Else
-                    Assert.Equal("<UH" & vbCr & "North wall" & "UH>" & vbCr & Latin(r, model), File.ReadAllText(written, Text.Encoding.GetEncoding(28591)))
-                End If
+                Assert.Equal(FileText(r, "North wall"), ReadLatin(written))
             Next
             Assert.Equal(expected.Count, Directory.GetFiles(folder).Length)
         End Using
@@ -234,10 +229,10 @@ Public Class CommunicationTests
                 Assert.Equal("Selected,Event,Date,Type,PPV,VS,Acoustic", columns)
                 ' The Mini-Seis review names the file SN, yyyyMMdd, HHmm, event.
                 Dim r As RecordSpec = expected(0)
-                Assert.Equal(Latin(r, model) & "<CD" & unit.Unit.CalDate & "CD>", ReadLatin(folder & "1234" & r.RecordDate.ToString("yyyyMMddHHmm") & r.EventNumber & ".bar"))
+                Assert.Equal(FileText(r), ReadLatin(folder & "1234" & r.RecordDate.ToString("yyyyMMddHHmm") & r.EventNumber & ".bar"))
             Else
                 Assert.Equal("Selected,Event,Date,Type,Radial,Vertical,Transverse,Acoustic", columns)
-                Assert.Equal(Latin(expected(0), model), ReadLatin(folder & RecordMaker.FileName(expected(0))))
+                Assert.Equal(FileText(expected(0)), ReadLatin(folder & RecordMaker.FileName(expected(0))))
             End If
             Assert.Single(Directory.GetFiles(folder))
             Assert.Equal("", closer.AllText)
@@ -265,14 +260,8 @@ Public Class CommunicationTests
                 PumpUntil(Function() success.lblStatus.Text = "Download Completed")
             End Using
             Dim expected As List(Of RecordSpec) = Records(model).Where(Function(r) r.RecordDate >= Today.AddDays(-15)).ToList
-            Dim block As String = "<UH" & vbCr & "Quarry" & "UH>" & vbCr
             For Each r As RecordSpec In expected
-                Dim written As String = ReadLatin(folder & RecordMaker.FileName(r))
-                If model = "Mini-Seis" Then
-                    Assert.Equal(Latin(r, model) & "<CD" & unit.Unit.CalDate & "CD>" & block, written)
-                Else
-                    Assert.Equal(block & Latin(r, model), written)
-                End If
+                Assert.Equal(FileText(r, "Quarry"), ReadLatin(folder & RecordMaker.FileName(r)))
             Next
             Assert.Equal(expected.Count, Directory.GetFiles(folder).Length)
             Assert.Equal("", closer.AllText)
@@ -303,8 +292,7 @@ Public Class CommunicationTests
             End Using
             Dim expected As List(Of RecordSpec) = Records(model).Where(Function(r) r.EventNumber >= 2).ToList
             For Each r As RecordSpec In expected
-                Dim written As String = ReadLatin(folder & "Blast" & r.EventNumber & RecordMaker.Extension(r.Kind))
-                Assert.StartsWith(Latin(r, model), written)
+                Assert.Equal(FileText(r), ReadLatin(folder & "Blast" & r.EventNumber & RecordMaker.Extension(r.Kind)))
             Next
             Assert.Equal(expected.Count, Directory.GetFiles(folder).Length)
             Assert.Contains("event " & (expected.Count + 2), closer.AllText.ToLower)
@@ -423,8 +411,13 @@ Public Class CommunicationTests
         Return New Seismograph.Unit(model, 1234, "1.0.0").Records
     End Function
 
-    Private Shared Function Latin(r As RecordSpec, model As String) As String
-        Return Text.Encoding.GetEncoding(28591).GetString(New Seismograph.Unit(model, 1234, "1.0.0").RecordBytes(r))
+    ''' <summary>
+    ''' A record file as the program must write it: the record maker's file for the stand-in's record,
+    ''' with the heading where the program puts it (and the Mini-Seis calibration date).
+    ''' </summary>
+    Private Shared Function FileText(r As RecordSpec, Optional heading As String = "") As String
+        r.Heading = heading
+        Return Text.Encoding.GetEncoding(28591).GetString(RecordMaker.Make(r))
     End Function
 
     Private Shared Function ReadLatin(path As String) As String

@@ -76,7 +76,8 @@ Public Class Unit
                 .Kind = kinds(n), .SerialNumber = sn, .EventNumber = n + 1,
                 .RecordDate = Today.AddDays(days(n)).AddHours(9 + n).AddMinutes(15 * n),
                 .RadialPeak = 0.2 * (n + 1), .VerticalPeak = 0.1 * (n + 1), .TransversePeak = 0.05 * (n + 1),
-                .AirPeak = 0.25 * (n + 1), .Battery = battery, .CalibrationDate = seisCal(1)}
+                .AirPeak = 0.25 * (n + 1), .Battery = battery, .CalibrationDate = seisCal(1),
+                .Compressed = compression And (kinds(n) = RecordKind.Evt Or kinds(n) = RecordKind.ProEvt)}
             Records.Add(r)
             addLog(r.RecordDate, "Event " & r.EventNumber & " recorded")
             timeLog.Add(r.RecordDate.ToString("MM/dd/yy HH:mm", inv) & " EVENT " & r.EventNumber)
@@ -122,11 +123,13 @@ Public Class Unit
     End Function
 
     ''' <summary>
-    ''' A record's bytes as the unit sends them: waveforms follow the compression setting.
+    ''' A record's bytes as the unit sends them: the record file less the calibration date that the
+    ''' program itself puts into a Mini-Seis record ("<CD date CD>" CR LF, before the comments).
     ''' </summary>
     Public Function RecordBytes(r As RecordSpec) As Byte()
-        If r.Kind = RecordKind.Evt Or r.Kind = RecordKind.ProEvt Then r.Compressed = compression
-        Return RecordMaker.Make(r)
+        Dim file As String = latin.GetString(RecordMaker.Make(r))
+        If IsMiniSeis Then file = file.Replace("<CD" & r.CalibrationDate.ToString("MM/dd/yyyy", inv) & "CD>" & vbCrLf, "")
+        Return latin.GetBytes(file)
     End Function
 
 #Region "Lists and downloads (all models)"
@@ -303,7 +306,11 @@ Public Class Unit
             Case "FN"
                 Return text("#" & Records.Count)
             Case "COMP"
+                ' Waveforms are sent compressed or not from now on.
                 If a.Length > 0 Then compression = a(0) = "1"
+                For Each r As RecordSpec In Records
+                    r.Compressed = compression And (r.Kind = RecordKind.Evt Or r.Kind = RecordKind.ProEvt)
+                Next
                 Return text("Compression " & If(compression, "Enabled", "Disabled"))
             Case "RM"
                 busy = False
@@ -415,6 +422,9 @@ Public Class Unit
                 Return text("MEMORY CLEARED")
             Case "XV"
                 seisCal(1) = Clock.Date
+                For Each r As RecordSpec In Records
+                    r.CalibrationDate = seisCal(1)
+                Next
                 Return text("CAL DATE " & seisCal(1).ToString("MM/dd/yyyy", inv))
             Case "E1"
                 Return text("OK")
