@@ -1495,7 +1495,7 @@ Public Class MSIIIFunctions
             ' block's absolute sample.
             waveIndex(Channel) += 1
 
-            ' In the plain path, deltas past Samples are not stored, but their bits are still
+            ' Deltas past Samples are not stored in either path, but their bits are still
             ' consumed so later rows stay aligned.
             If Not ReviewAnalyze.useAdvanced And waveIndex(Channel) <= summary.Item("Samples") Then
                 If Channel > 0 Then
@@ -1511,7 +1511,7 @@ Public Class MSIIIFunctions
                         End If
                     End If
                 End If
-            Else
+            ElseIf waveIndex(Channel) <= summary.Item("Samples") Then
                 ' The advanced path maps rows to configured channels: row 2 to channel1, 1 to
                 ' channel2, 3 to channel3, 0 to channel4, 6 to channel5, 5 to channel6, 7 to
                 ' channel7 and 4 to channel8. Rows whose channel name is empty are left at zero.
