@@ -1112,9 +1112,10 @@ Public Class Mini_Seis
         If getComments.Length > 0 Then
             For x = 0 To getComments.Length - 1
                 Dim thisAsc As Byte = Asc(Mid(getComments, x + 1, 1))
-                ' Any character code below 32, or 122 and up, makes the method return Nothing
-                ' rather than "". The characters come from code page 28591, so Asc fits in a Byte.
-                If thisAsc < 32 Or thisAsc >= 122 Then
+                ' Any character code below 32 other than the CR put between the lines above, or
+                ' 122 and up, makes the method return Nothing rather than "". The characters come
+                ' from code page 28591, so Asc fits in a Byte.
+                If (thisAsc < 32 And thisAsc <> 13) Or thisAsc >= 122 Then
                     getComments = Nothing
                     Return getComments
                 End If
