@@ -258,7 +258,7 @@ Public Class RecordMaker
     ''' <summary>
     ''' A record being built. TryAdd appends a piece of binary data unless a marker would end inside
     ''' it; the caller then changes the piece (one sample by one count, or a wider delta code) and
-    ''' tries again, so that no parser finds a marker in the data.
+    ''' tries again (the last try throws), so that no parser finds a marker in the data.
     ''' </summary>
     Private Class Buffer
         Public ReadOnly Bytes As New List(Of Byte)
@@ -272,7 +272,7 @@ Public Class RecordMaker
             Bytes.AddRange(Latin1.GetBytes(text))
         End Sub
 
-        Public Function TryAdd(piece As List(Of Byte)) As Boolean
+        Public Function TryAdd(piece As List(Of Byte), Optional lastTry As Boolean = False) As Boolean
             For Each m In markers
                 For start As Integer = Math.Max(0, Bytes.Count - m.Length + 1) To Bytes.Count + piece.Count - m.Length
                     Dim found As Boolean = True
@@ -280,6 +280,7 @@ Public Class RecordMaker
                         Dim p As Integer = start + j
                         If If(p < Bytes.Count, Bytes(p), piece(p - Bytes.Count)) <> m(j) Then found = False : Exit For
                     Next
+                    If found And lastTry Then Throw New InvalidOperationException("The data of this record forms a marker; change a peak slightly")
                     If found Then Return False
                 Next
             Next
@@ -288,8 +289,8 @@ Public Class RecordMaker
         End Function
 
         ' A fixed binary part (a summary or header): it must not hold a marker either.
-        Public Sub AddFixed(piece As List(Of Byte), what As String)
-            If Not TryAdd(piece) Then Throw New InvalidOperationException("The " & what & " of this record forms a marker; change a peak slightly")
+        Public Sub AddFixed(piece As List(Of Byte))
+            TryAdd(piece, True)
         End Sub
     End Class
 
@@ -302,7 +303,7 @@ Public Class RecordMaker
                 For Each r In rows
                     U16(piece, w(r)(q) + offset)
                 Next
-                If buf.TryAdd(piece) Then Exit For
+                If buf.TryAdd(piece, t = 4 * rows.Count - 1) Then Exit For
                 Nudge(w(rows(t Mod rows.Count)), q, t \ rows.Count)
             Next
         Next
@@ -369,8 +370,10 @@ Public Class RecordMaker
             Next
             AddCal(data, cal, rows, calSamples)
             data.Add("<HD" & vbCr)
+            ' Per interval: III A, R, V, T peaks, vector sum (squared), counts V, R, T, A; Pro V, R, T, (A)
+            ' each with its count, vector sum, then the second unit the same way.
+            Dim nudged() As Integer = If(s.AirOn And Not pro, New Integer() {0, 1, 2, 3}, New Integer() {2, 1, 3})
             For q As Integer = 1 To n
-                Dim vrt() As Integer = If(pro, New Integer() {2, 1, 3}, New Integer() {0, 1, 2, 3})
                 For t As Integer = 0 To 15
                     Dim piece As New List(Of Byte)
                     If pro Then
@@ -380,7 +383,7 @@ Public Class RecordMaker
                         Next
                         If second Then U32(piece, Squares(h, q, 4))
                     Else
-                        For Each r In vrt
+                        For Each r In {0, 1, 2, 3}
                             U16(piece, h(r)(q))
                         Next
                         U32(piece, Squares(h, q, 0))
@@ -388,9 +391,10 @@ Public Class RecordMaker
                             U16(piece, hz(r))
                         Next
                     End If
-                    If data.TryAdd(piece) Then Exit For
-                    Nudge(h(vrt(t Mod vrt.Length)), q, t \ vrt.Length)
-                    If h(vrt(t Mod vrt.Length))(q) < 0 Then h(vrt(t Mod vrt.Length))(q) = 1
+                    If data.TryAdd(piece, t = 15) Then Exit For
+                    Dim row() As Integer = h(nudged(t Mod nudged.Length))
+                    Nudge(row, q, t \ nudged.Length)
+                    If row(q) < 0 Then row(q) = 1
                 Next
             Next
             data.Add("HD>" & vbCr)
@@ -489,7 +493,7 @@ Public Class RecordMaker
             If ver >= 4 Then
                 F32(sd, 50) : sd.Add(If(mm, CByte(1), CByte(0))) : sd.Add(1)
             End If
-            rec.AddFixed(sd, "summary")
+            rec.AddFixed(sd)
             rec.Add("SD>" & vbCr)
             If s.Comments <> "" Then rec.Add("<CD" & vbCr & TextLines(s.Comments, 21) & "CD>" & vbCr)
         End If
@@ -566,8 +570,7 @@ Public Class RecordMaker
                 For Each r In deltaRows
                     PackDeltas(piece, w(r), b, width(r))
                 Next
-                If buf.TryAdd(piece) Then Exit For
-                If t = 64 Then Throw New InvalidOperationException("Compressed block " & k & " forms a marker")
+                If buf.TryAdd(piece, t = 64) Then Exit For
                 ' Another width changes the block's bytes without changing its samples.
                 Dim row As Integer = deltaRows(t Mod deltaRows.Count)
                 width(row) = If(width(row) < 16, width(row) + 1, DeltaWidth(w(row), b))
@@ -721,7 +724,7 @@ Public Class RecordMaker
                     If n = 1 And d <> 0 Then d += 128
                     piece.AddRange(Latin1.GetBytes((d And &HFF).ToString("X2")))
                 Next
-                If hex.TryAdd(piece) Then Exit For
+                If hex.TryAdd(piece, t = 15) Then Exit For
                 Nudge(w(t Mod 4), n, t \ 4)
             Next
         Next
@@ -792,7 +795,7 @@ Public Class RecordMaker
     Private Shared Function MsRecord(s As RecordSpec, header As List(Of Byte), body As String) As Byte()
         Dim rec As New Buffer(MSMarkers)
         rec.Add("#" & s.EventNumber.ToString("D3") & vbCrLf)
-        rec.AddFixed(header, "header")
+        rec.AddFixed(header)
         rec.Add(vbCrLf & body)
         rec.Add("<CD" & s.CalibrationDate.ToString("MM/dd/yyyy", Inv) & "CD>" & vbCrLf)
         rec.Add(TextLines(s.Comments, 40).Replace(vbCr, " ") & "OK" & vbCr)
@@ -837,7 +840,7 @@ Public Class RecordMaker
             For t As Integer = 0 To 11
                 Dim piece As New List(Of Byte) From {CByte(h(0)(q))}
                 U16BE(piece, ppv(q)) : U16BE(piece, vsum(q))
-                If data.TryAdd(piece) Then Exit For
+                If data.TryAdd(piece, t = 11) Then Exit For
                 Dim a() As Integer = If(t Mod 3 = 0, h(0), If(t Mod 3 = 1, ppv, vsum))
                 Nudge(a, q, t \ 3)
                 If a(q) < 0 Then a(q) = 1 Else If a(q) > If(t Mod 3 = 0, 255, 65535) Then a(q) -= 2
