@@ -442,7 +442,7 @@ Public Class RecordMaker
         Dim seisTrig As Integer = MidScale + CInt(Math.Round(0.02 * factor / seisScale * MidScale))
         Dim airTrig As Integer = MidScale + CInt(Math.Round(0.1 / airScale * MidScale))
         If pro Then
-            rec.Add(ProXml(s, ver, hist, isCal, samples, rate, seisScale, airScale, seisTrig, airTrig, mm, peaks, hz, vs, second))
+            rec.Add(ProXml(s, ver, hist, isCal, rate, seisScale, airScale, seisTrig, airTrig, mm, peaks, hz, vs, second))
         Else
             rec.Add("<SD" & vbCr)
             Dim sd As New List(Of Byte)
@@ -612,7 +612,7 @@ Public Class RecordMaker
     End Sub
 
     ' The Pro summary: XML with "." decimals; peaks are counts (scaled by maxScale / 32768).
-    Private Shared Function ProXml(s As RecordSpec, ver As Integer, hist As Boolean, isCal As Boolean, samples As Integer, rate As Integer, seisScale As Double, airScale As Double,
+    Private Shared Function ProXml(s As RecordSpec, ver As Integer, hist As Boolean, isCal As Boolean, rate As Integer, seisScale As Double, airScale As Double,
                                    seisTrig As Integer, airTrig As Integer, mm As Boolean, peaks() As Long, hz() As Integer, vs() As Long, second As Boolean) As String
         Dim x As New StringBuilder
         x.Append("<?xml version=""1.0""?>" & vbCrLf & "<Summary>" & vbCrLf)
