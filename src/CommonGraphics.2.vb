@@ -130,7 +130,7 @@ Partial Public Class CommonGraphics
     End Sub
 
     ''' <summary>
-    ''' Routes each channel to its analysisDT table: 1–3 for the first set (R, V, T), 4–6 for the
+    ''' Routes each channel to its analysisDT table: 1–3 for the first set (R, V, T), 5–7 for the
     ''' second. The second set reuses the first set's colours and is told apart only by symbol.
     ''' </summary>
     Private Shared Sub drawCurvesTogetherOrder(channelName As String, e As PrintPageEventArgs, g As Graphics, maxYLocation As Single, graphWidth As Integer, graphHeight As Integer, graphStart As Integer, yPoint As Single, multiplier As Single, selectedCurve As String, curvesStart As Integer, curvesEnd As Integer)
@@ -144,13 +144,13 @@ Partial Public Class CommonGraphics
             drawCurveData(e, g, maxYLocation, My.Settings.WFColorTransverse, graphWidth, graphHeight, analysisDT(3), graphStart, yPoint, multiplier,
                               selectedCurve, curvesStart, curvesEnd, "T")
         ElseIf channelName = "Radial #2" And My.Settings.WFShowRadial2 = True And summary.ContainsKey("MaxR2") Then
-            drawCurveData(e, g, maxYLocation, My.Settings.WFColorRadial, graphWidth, graphHeight, analysisDT(4), graphStart, yPoint, multiplier,
+            drawCurveData(e, g, maxYLocation, My.Settings.WFColorRadial, graphWidth, graphHeight, analysisDT(5), graphStart, yPoint, multiplier,
                               selectedCurve, curvesStart, curvesEnd, "R2")
         ElseIf channelName = "Vertical #2" And My.Settings.WFShowVertical2 = True And summary.ContainsKey("MaxV2") Then
-            drawCurveData(e, g, maxYLocation, My.Settings.WFColorVertical, graphWidth, graphHeight, analysisDT(5), graphStart, yPoint, multiplier,
+            drawCurveData(e, g, maxYLocation, My.Settings.WFColorVertical, graphWidth, graphHeight, analysisDT(6), graphStart, yPoint, multiplier,
                               selectedCurve, curvesStart, curvesEnd, "V2")
         ElseIf channelName = "Transverse #2" And My.Settings.WFShowTransverse2 = True And summary.ContainsKey("MaxT2") Then
-            drawCurveData(e, g, maxYLocation, My.Settings.WFColorTransverse, graphWidth, graphHeight, analysisDT(6), graphStart, yPoint, multiplier,
+            drawCurveData(e, g, maxYLocation, My.Settings.WFColorTransverse, graphWidth, graphHeight, analysisDT(7), graphStart, yPoint, multiplier,
                               selectedCurve, curvesStart, curvesEnd, "T2")
         End If
     End Sub

@@ -116,11 +116,11 @@ Public Class DRARONIADataExport
             hl(1) = 100 * sharedVariables.fftHL(1)
             hl(2) = 100 * sharedVariables.fftHL(2)
             hl(3) = 100 * sharedVariables.fftHL(3)
-            CommonAnalyses.Acceleration(Nothing)      'get acceleration
             ' The user's UseG choice is kept and written back to settings, so the export does not
             ' change it.
             Dim useG As Boolean = My.Settings.UseG
             My.Settings.UseG = True
+            CommonAnalyses.Acceleration(Nothing)      'get acceleration
             acceleration(1) = sharedVariables.analysisAmp(1)
             acceleration(2) = sharedVariables.analysisAmp(2)
             acceleration(3) = sharedVariables.analysisAmp(3)
