@@ -447,7 +447,9 @@ Public Module CommonAnalyses
                 If count = 0 Then Continue For
                 Dim value As Single = CSng(Math.Sqrt(sum / count))
                 Dim text As String
-                If row = 0 Or row = 4 Then
+                If (row = 0 Or row = 4) And My.Settings.AcousticUnits = "dB" Then
+                    text = CommonFunctions.getdBValue(summary, value) & " dB"
+                ElseIf row = 0 Or row = 4 Then
                     text = value.ToString(My.Settings.AcousticPrecision) & " " & summary("AirUnits")
                 Else
                     text = value.ToString(My.Settings.SeismicPrecision) & " " & My.Settings.SeismicUnits
