@@ -32,7 +32,7 @@ Public Module CommonAnalyses
         If fftTables Is compareFFTDT And compareSummary IsNot Nothing Then record = compareSummary
         Dim rate As Double = CDbl(record("Samplerate"))
 
-        Dim filtered As Boolean = False
+        Dim filtered As New List(Of Integer)
         For row As Integer = 0 To Math.Min(fftTables.Count - 1, data.GetUpperBound(0))
             Dim kind As String = "None"
             Dim low As Integer = 0
@@ -40,11 +40,14 @@ Public Module CommonAnalyses
             getFilter(row, kind, low, high)
             If kind <> "None" Then
                 filterRow(data, row, rate, kind, low, high)
-                filtered = True
+                filtered.Add(row)
             End If
         Next
-        ' The filtered record's peaks are what the filter status lines print.
-        If filtered And data Is wave Then CommonFunctions.getPeakPointers(wave, summary)
+        ' The filter status lines print the filtered record's peaks from summary.
+        If filtered.Count > 0 And data Is wave Then
+            If Not ReviewAnalyze.useAdvanced Then setFilteredPeaks(filtered)
+            CommonFunctions.getPeakPointers(wave, summary)
+        End If
 
         Dim first As Integer = Math.Max(windowLeft, 0)
         Dim last As Integer = Math.Min(windowRight, data.GetUpperBound(1))
@@ -527,6 +530,34 @@ Public Module CommonAnalyses
         FftSharp.FFT.Inverse(buffer)
         For i As Integer = 0 To last
             data(row, i) = CSng(buffer(i).Real)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Puts the peaks of the filtered rows of wave into summary (MaxA, MaxR... MaxT2, with MaxdB,
+    ''' PPV and PPV2 following them).
+    ''' </summary>
+    Private Sub setFilteredPeaks(rows As List(Of Integer))
+        Dim keys() As String = {"MaxA", "MaxR", "MaxV", "MaxT", "MaxA2", "MaxR2", "MaxV2", "MaxT2"}
+        For Each row As Integer In rows
+            If Not summary.ContainsKey(keys(row)) Then Continue For
+            Dim peak As Single = 0
+            For i As Integer = 0 To wave.GetUpperBound(1)
+                peak = Math.Max(peak, Math.Abs(wave(row, i)))
+            Next
+            If row = 0 Or row = 4 Then
+                summary(keys(row)) = peak.ToString(My.Settings.AcousticPrecision)
+                Dim dBKey As String = If(row = 0, "MaxdB", "MaxdB2")
+                If summary.ContainsKey(dBKey) And peak > 0 Then summary(dBKey) = CommonFunctions.getdBValue(summary, peak)
+            Else
+                summary(keys(row)) = peak.ToString(My.Settings.SeismicPrecision)
+            End If
+        Next
+        For unit As Integer = 0 To 1
+            Dim key As String = If(unit = 0, "PPV", "PPV2")
+            If Not summary.ContainsKey(key) Or Not summary.ContainsKey(keys(3 + 4 * unit)) Then Continue For
+            Dim ppv As Single = Math.Max(Math.Max(CSng(summary(keys(1 + 4 * unit))), CSng(summary(keys(2 + 4 * unit)))), CSng(summary(keys(3 + 4 * unit))))
+            summary(key) = ppv.ToString(My.Settings.SeismicPrecision)
         Next
     End Sub
 

@@ -63,12 +63,16 @@ Public Class CommonAnalysesTests
     <Fact>
     Public Sub LowPassFilterRemovesTheHigherSineFromTheWaveAndItsSpectrum()
         LoadRecord(Function(t) Math.Sin(2 * Math.PI * 10 * t) + Math.Sin(2 * Math.PI * 60 * t))
+        summary("MaxR") = "1.9" : summary("MaxV") = "0" : summary("MaxT") = "0" : summary("PPV") = "1.9"
         filterType = "Low Pass"
         filterSeismicLowPass = 20
         filterAcousticLowPass = 0
         CommonAnalyses.calcFFT(wave, True, fftDT)
         Dim largest = Enumerable.Range(0, Samples + 1).Max(Function(i) Math.Abs(wave(1, i)))
         Assert.InRange(largest, 0.97, 1.03)
+        ' The filter status lines print the filtered peaks.
+        Assert.Equal(largest.ToString("G3"), summary("MaxR"))
+        Assert.Equal(largest.ToString("G3"), summary("PPV"))
         Assert.True(CDbl(fftDT(1).Select("Hz = 60")(0)("Amp")) < 0.001)
         ' A power spectrum holds amplitude squared over 2.
         Assert.Equal(0.5, CDbl(fftDT(1).Select("Hz = 10")(0)("Amp")), 2)
