@@ -273,9 +273,9 @@ Partial Public Class CommonGraphics
             ' blank line between the text and the passed y.
             ypoint -= 2 * g.MeasureString("I", textFont).Height ' start one space up and then draw up
             Try
-                ' My.Application.Deployment throws when the program is not ClickOnce-deployed, so
-                ' the catch prints the footer without a version.
-                g.DrawString("Northvale Seismograph Data Analysis V13 - " & String.Format("Version {0}", My.Application.Deployment.CurrentVersion.ToString), _
+                ' The version is the program's own: ClickOnce deployment (System.Deployment) is not
+                ' to be had, and under Mono a reference to it fails this whole routine.
+                g.DrawString("Northvale Seismograph Data Analysis V13 - " & String.Format("Version {0}", My.Application.Info.Version.ToString), _
                               textFont, Brushes.Black, xpoint, ypoint, sf)
             Catch ex As Exception
                 g.DrawString("Northvale Seismograph Data Analysis V13", _
