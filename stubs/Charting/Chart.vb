@@ -51,35 +51,33 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             Using back As New SolidBrush(BackColor)
                 g.FillRectangle(back, bounds)
             End Using
-            Dim px As Single = PixelSize(g)
+            Dim ink As New Lettering(g)
+            Dim px As Single = ink.Px
             Dim pad As Single = 6 * px
             Dim area As RectangleF = bounds
             area.Inflate(-pad, -pad)
 
             ' Titles, one under another, centred across the top.
             Dim top As Single = area.Top
-            Using centre As New StringFormat With {.Alignment = StringAlignment.Center}
-                For Each t In Titles
-                    If t.Text <> "" Then
-                        Dim size As SizeF = g.MeasureString(t.Text, t.Font, CInt(area.Width), centre)
-                        g.DrawString(t.Text, t.Font, Brushes.Black, New RectangleF(area.Left, top, area.Width, size.Height), centre)
-                        top += size.Height
-                    End If
-                Next
-            End Using
+            For Each t In Titles
+                If t.Text <> "" Then
+                    ink.Write(t.Text, t.Font, area.Left + area.Width / 2, top, StringAlignment.Center)
+                    top += ink.Measure(t.Text, t.Font).Height
+                End If
+            Next
 
             ' Legends, one under another, at the right; a legend with no series in it is not drawn.
             Dim legendWidth As Single = 0
             For Each lg In Legends
                 For Each s In LegendMembers(lg)
-                    legendWidth = Math.Max(legendWidth, g.MeasureString(LegendLabel(s), lg.Font).Width + 32 * px)
+                    legendWidth = Math.Max(legendWidth, ink.Measure(LegendLabel(s), lg.Font).Width + 32 * px)
                 Next
             Next
             Dim legendTop As Single = top + pad
             For Each lg In Legends
                 Dim members = LegendMembers(lg)
                 If members.Count = 0 Then Continue For
-                Dim lineHeight As Single = g.MeasureString("0", lg.Font).Height
+                Dim lineHeight As Single = ink.Measure("0", lg.Font).Height
                 Dim box As New RectangleF(area.Right - legendWidth, legendTop, legendWidth, members.Count * lineHeight + 2 * px * 3)
                 Using frame As New Pen(Color.Gray, px)
                     g.DrawRectangle(frame, box.X, box.Y, box.Width, box.Height)
@@ -87,7 +85,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 Dim y As Single = box.Top + 3 * px
                 For Each s In members
                     DrawSample(g, s, New RectangleF(box.Left + 4 * px, y, 20 * px, lineHeight), px)
-                    g.DrawString(LegendLabel(s), lg.Font, Brushes.Black, box.Left + 28 * px, y)
+                    ink.Write(LegendLabel(s), lg.Font, box.Left + 28 * px, y, StringAlignment.Near)
                     y += lineHeight
                 Next
                 legendTop = box.Bottom + pad
@@ -95,22 +93,14 @@ Namespace System.Windows.Forms.DataVisualization.Charting
 
             If ChartAreas.Count > 0 Then
                 Dim right As Single = If(legendWidth > 0, area.Right - legendWidth - pad, area.Right)
-                DrawArea(g, ChartAreas(0), RectangleF.FromLTRB(area.Left, top + pad, right, area.Bottom), px)
+                DrawArea(g, ink, ChartAreas(0), RectangleF.FromLTRB(area.Left, top + pad, right, area.Bottom))
                 ' Notes are placed on the axes as just drawn.
                 For Each note In Annotations
-                    note.Draw(g, bounds)
+                    note.Draw(ink, bounds)
                 Next
             End If
             g.Restore(state)
         End Sub
-
-        ' One screen pixel (1/96 inch) in the units of g, so that marks keep their size on a printed page: the height of
-        ' the text font in g's units over its height in pixels at 96 dpi.
-        Private Shared Function PixelSize(g As Graphics) As Single
-            Dim size As Single = textFont.GetHeight(g) / textFont.GetHeight(96)
-            If Single.IsNaN(size) OrElse size <= 0 Then Return 1
-            Return size
-        End Function
 
         Private Function SeriesColor(s As Series) As Color
             If Not s.Color.IsEmpty Then Return s.Color
@@ -241,7 +231,8 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             Return CSng(axis.PixelStart + axis.PixelLength - f * axis.PixelLength)
         End Function
 
-        Private Sub DrawArea(g As Graphics, ca As ChartArea, box As RectangleF, px As Single)
+        Private Sub DrawArea(g As Graphics, ink As Lettering, ca As ChartArea, box As RectangleF)
+            Dim px As Single = ink.Px
             Dim list As List(Of Series) = Series.ToList()
             Dim ax As Axis = ca.AxisX
             Dim ay As Axis = ca.AxisY
@@ -249,14 +240,14 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             SetRange(ay, list)
             Dim xLabels As List(Of Double) = Marks(ax, ax.StepSize)
             Dim yLabels As List(Of Double) = Marks(ay, ay.StepSize)
-            Dim lineHeight As Single = g.MeasureString("0", textFont).Height
+            Dim lineHeight As Single = ink.Measure("0", textFont).Height
             Dim labelWidth As Single = 0
             For Each v In yLabels
-                labelWidth = Math.Max(labelWidth, g.MeasureString(LabelText(ay, v), textFont).Width)
+                labelWidth = Math.Max(labelWidth, ink.Measure(LabelText(ay, v), textFont).Width)
             Next
             Dim tick As Single = 5 * px
             Dim pad As Single = 4 * px
-            Dim lastWidth As Single = If(xLabels.Count > 0, g.MeasureString(LabelText(ax, xLabels.Last), textFont).Width / 2, 0)
+            Dim lastWidth As Single = If(xLabels.Count > 0, ink.Measure(LabelText(ax, xLabels.Last), textFont).Width / 2, 0)
             Dim plot As RectangleF = RectangleF.FromLTRB(
                 box.Left + If(ay.Title <> "", lineHeight + pad, 0) + labelWidth + tick + pad,
                 box.Top + lineHeight / 2,
@@ -350,33 +341,84 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                     For Each v In Marks(ay, If(ay.MajorTickMark.Interval > 0, ay.MajorTickMark.Interval, ay.StepSize)) : g.DrawLine(frame, plot.Left - tick, At(ay, v), plot.Left, At(ay, v)) : Next
                 End If
             End Using
-            Using format As New StringFormat With {.Alignment = StringAlignment.Center}
-                For Each v In xLabels
-                    g.DrawString(LabelText(ax, v), textFont, Brushes.Black, At(ax, v), plot.Bottom + tick, format)
-                Next
-                format.Alignment = StringAlignment.Far
-                format.LineAlignment = StringAlignment.Center
-                For Each v In yLabels
-                    g.DrawString(LabelText(ay, v), textFont, Brushes.Black, plot.Left - tick - px, At(ay, v), format)
-                Next
-            End Using
+            For Each v In xLabels
+                ink.Write(LabelText(ax, v), textFont, At(ax, v), plot.Bottom + tick, StringAlignment.Center)
+            Next
+            For Each v In yLabels
+                ink.Write(LabelText(ay, v), textFont, plot.Left - tick - px, At(ay, v) - lineHeight / 2, StringAlignment.Far)
+            Next
 
             ' Axis titles: X under its labels, Y turned to read upwards at the left.
-            Using format As New StringFormat
-                If ax.Title <> "" Then
-                    format.Alignment = ax.TitleAlignment
-                    g.DrawString(ax.Title, textFont, Brushes.Black, New RectangleF(plot.Left, plot.Bottom + tick + lineHeight + pad, plot.Width, lineHeight), format)
-                End If
-                If ay.Title <> "" Then
-                    format.Alignment = ay.TitleAlignment
-                    Dim turned As GraphicsState = g.Save()
-                    g.TranslateTransform(box.Left, plot.Top + plot.Height / 2)
-                    g.RotateTransform(-90)
-                    g.DrawString(ay.Title, textFont, Brushes.Black, New RectangleF(-plot.Height / 2, 0, plot.Height, lineHeight), format)
-                    g.Restore(turned)
-                End If
-            End Using
+            If ax.Title <> "" Then
+                ink.Write(ax.Title, textFont, AlongAxis(ax.TitleAlignment, plot.Left, plot.Width), plot.Bottom + tick + lineHeight + pad, ax.TitleAlignment)
+            End If
+            If ay.Title <> "" Then
+                Dim turned As GraphicsState = g.Save()
+                g.TranslateTransform(box.Left, plot.Top + plot.Height / 2)
+                g.RotateTransform(-90)
+                ink.Write(ay.Title, textFont, AlongAxis(ay.TitleAlignment, -plot.Height / 2, plot.Height), 0, ay.TitleAlignment)
+                g.Restore(turned)
+            End If
         End Sub
+
+        ' Where a title aligned Near, Center or Far starts along a side that begins at start.
+        Private Shared Function AlongAxis(alignment As StringAlignment, start As Single, length As Single) As Single
+            If alignment = StringAlignment.Near Then Return start
+            If alignment = StringAlignment.Far Then Return start + length
+            Return start + length / 2
+        End Function
+    End Class
+
+    ''' <summary>Writes and measures the chart's text in one Graphics. On a printed page libgdiplus measures text in
+    ''' 96-dpi pixels and places it in points, whatever the page unit; so each line is measured with a correction, placed
+    ''' by the chart itself and written at the origin of a transform moved to its place, which puts it right everywhere.</summary>
+    Friend Class Lettering
+        Private ReadOnly g As Graphics
+        Private ReadOnly scale As Single
+        ' One screen pixel (1/96 inch) in the units of g, so that marks keep their size on a printed page.
+        Friend ReadOnly Px As Single
+
+        Friend Sub New(g As Graphics)
+            Me.g = g
+            Dim font As New Font("Microsoft Sans Serif", 8)
+            If g.PageUnit = GraphicsUnit.Pixel Then
+                Px = g.DpiX / 96 / g.PageScale
+            Else
+                Px = font.GetHeight(g) / font.GetHeight(96)
+            End If
+            If Single.IsNaN(Px) OrElse Px <= 0 Then Px = 1
+            scale = Px * font.GetHeight(96) / font.GetHeight(g)
+            If Single.IsNaN(scale) OrElse scale <= 0 Then scale = 1
+        End Sub
+
+        Friend Function Measure(text As String, font As Font) As SizeF
+            Dim lines() As String = Split(text)
+            Dim width As Single = 0
+            For Each line In lines
+                width = Math.Max(width, g.MeasureString(line, font).Width * scale)
+            Next
+            Return New SizeF(width, lines.Length * g.MeasureString("I", font).Height * scale)
+        End Function
+
+        ''' <summary>Writes text from y down, each line aligned on x: Near starts there, Center is centred, Far ends there.</summary>
+        Friend Sub Write(text As String, font As Font, x As Single, y As Single, alignment As StringAlignment)
+            Dim lineHeight As Single = g.MeasureString("I", font).Height * scale
+            For Each line In Split(text)
+                Dim width As Single = g.MeasureString(line, font).Width * scale
+                Dim left As Single = x
+                If alignment = StringAlignment.Center Then left -= width / 2
+                If alignment = StringAlignment.Far Then left -= width
+                Dim state As GraphicsState = g.Save()
+                g.TranslateTransform(left, y)
+                g.DrawString(line, font, Brushes.Black, 0, 0)
+                g.Restore(state)
+                y += lineHeight
+            Next
+        End Sub
+
+        Private Shared Function Split(text As String) As String()
+            Return text.Replace(vbCrLf, vbLf).Split(CChar(vbLf))
+        End Function
     End Class
 
     ''' <summary>Draws the chart into a Graphics other than its own, such as a printed page or a bitmap.</summary>

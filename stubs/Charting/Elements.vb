@@ -278,7 +278,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public Property X As Double
         Public Property Y As Double
 
-        Friend MustOverride Sub Draw(g As Graphics, bounds As Rectangle)
+        Friend MustOverride Sub Draw(ink As Lettering, bounds As Rectangle)
 
         Friend Function Anchor(bounds As Rectangle) As PointF
             Dim px As Single = If(AxisX Is Nothing, CSng(bounds.Left + X * bounds.Width / 100), AxisX.ToPixel(X))
@@ -298,33 +298,36 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public Property Text As String = ""
         Public Property Alignment As ContentAlignment = ContentAlignment.MiddleCenter
 
-        Friend Overrides Sub Draw(g As Graphics, bounds As Rectangle)
+        Friend Overrides Sub Draw(ink As Lettering, bounds As Rectangle)
             Dim point As PointF = Anchor(bounds)
-            Dim size As SizeF = g.MeasureString(Text, Font)
+            Dim size As SizeF = ink.Measure(Text, Font)
             Dim box As New RectangleF(point.X - size.Width / 2, point.Y - size.Height / 2, size.Width, size.Height)
-            Using format As New StringFormat
-                Select Case Alignment
-                    Case ContentAlignment.TopLeft, ContentAlignment.MiddleLeft, ContentAlignment.BottomLeft
-                        format.Alignment = StringAlignment.Near
-                        box.X = point.X
-                    Case ContentAlignment.TopRight, ContentAlignment.MiddleRight, ContentAlignment.BottomRight
-                        format.Alignment = StringAlignment.Far
-                        box.X = point.X - size.Width
-                    Case Else
-                        format.Alignment = StringAlignment.Center
-                End Select
-                Select Case Alignment
-                    Case ContentAlignment.TopLeft, ContentAlignment.TopCenter, ContentAlignment.TopRight
-                        box.Y = point.Y
-                    Case ContentAlignment.BottomLeft, ContentAlignment.BottomCenter, ContentAlignment.BottomRight
-                        box.Y = point.Y - size.Height
-                End Select
-                ' A note placed on the axes is kept inside the plot that they span.
-                If AxisX IsNot Nothing Then box.X = Math.Max(AxisX.PixelStart, Math.Min(box.X, AxisX.PixelStart + AxisX.PixelLength - box.Width))
-                If AxisY IsNot Nothing Then box.Y = Math.Max(AxisY.PixelStart, Math.Min(box.Y, AxisY.PixelStart + AxisY.PixelLength - box.Height))
-                g.DrawString(Text, Font, Brushes.Black, box, format)
-            End Using
+            Dim lines As StringAlignment = StringAlignment.Center
+            Select Case Alignment
+                Case ContentAlignment.TopLeft, ContentAlignment.MiddleLeft, ContentAlignment.BottomLeft
+                    lines = StringAlignment.Near
+                    box.X = point.X
+                Case ContentAlignment.TopRight, ContentAlignment.MiddleRight, ContentAlignment.BottomRight
+                    lines = StringAlignment.Far
+                    box.X = point.X - size.Width
+            End Select
+            Select Case Alignment
+                Case ContentAlignment.TopLeft, ContentAlignment.TopCenter, ContentAlignment.TopRight
+                    box.Y = point.Y
+                Case ContentAlignment.BottomLeft, ContentAlignment.BottomCenter, ContentAlignment.BottomRight
+                    box.Y = point.Y - size.Height
+            End Select
+            ' A note placed on the axes is kept inside the plot that they span.
+            If AxisX IsNot Nothing Then box.X = Math.Max(AxisX.PixelStart, Math.Min(box.X, AxisX.PixelStart + AxisX.PixelLength - box.Width))
+            If AxisY IsNot Nothing Then box.Y = Math.Max(AxisY.PixelStart, Math.Min(box.Y, AxisY.PixelStart + AxisY.PixelLength - box.Height))
+            ink.Write(Text, Font, AlongLine(lines, box), box.Y, lines)
         End Sub
+
+        Private Shared Function AlongLine(lines As StringAlignment, box As RectangleF) As Single
+            If lines = StringAlignment.Near Then Return box.Left
+            If lines = StringAlignment.Far Then Return box.Right
+            Return box.Left + box.Width / 2
+        End Function
     End Class
 
 End Namespace
