@@ -10,6 +10,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Point
         Line
         Spline
+        ' Columns standing on the X axis, those of several series side by side.
         Bar
     End Enum
 
@@ -54,10 +55,6 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 If ItemName(other) = ItemName(entry) Then Throw New ArgumentException("A chart element named '" & ItemName(entry) & "' already exists.")
             Next
             MyBase.InsertItem(index, entry)
-            Changed()
-        End Sub
-        Protected Overrides Sub RemoveItem(index As Integer)
-            MyBase.RemoveItem(index)
             Changed()
         End Sub
         Protected Overrides Sub ClearItems()
@@ -128,8 +125,6 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public ReadOnly Property AxisY As New Axis(False)
         ' The columns are drawn flat even when 3-D is asked for.
         Public ReadOnly Property Area3DStyle As New ChartArea3DStyle
-        Public Sub New()
-        End Sub
     End Class
 
     Public Class ChartArea3DStyle
@@ -148,6 +143,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
 
     Public Class Grid
         Public Property Enabled As Boolean
+        ' 0 follows the axis, as for tick marks.
         Public Property Interval As Double
         Friend Sub New(enabled As Boolean)
             Me.Enabled = enabled
@@ -165,6 +161,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public Property Interval As Double
         Public Property Title As String = ""
         Public Property TitleAlignment As StringAlignment = StringAlignment.Center
+        ' The X axis' title is written across and the Y axis' turned to read upwards, whichever is set.
         Public Property TextOrientation As TextOrientation = TextOrientation.Auto
         Public ReadOnly Property MajorTickMark As New TickMark(True)
         Public ReadOnly Property MinorTickMark As New TickMark(False)
@@ -226,6 +223,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     Public Class Series
         Private ReadOnly properties As New Dictionary(Of String, String)
         Public Property Name As String = ""
+        ' Every series is drawn in the chart's first area.
         Public Property ChartArea As String = ""
         ' A series goes into the legend of this name, or into the chart's first legend when no legend has it.
         Public Property Legend As String = ""
@@ -237,9 +235,6 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public Property BorderWidth As Integer = 1
         Public Property Font As Font
         Public ReadOnly Property Points As New DataPointCollection
-
-        Public Sub New()
-        End Sub
 
         ''' <summary>Named settings of the series (PixelPointWidth: the width of a column in pixels).</summary>
         Default Public Property Item(name As String) As String
