@@ -157,6 +157,8 @@ Public Class ChartsTests
             Assert.Equal(2, AppMy.Settings.AnalysisDistributions)
             Assert.Contains("Particle Velocity Distributions", form.Chart1.Titles(0).Text)
         End Using
+        ' Disposed here, on this thread: Mono's finalizer fails on a form's ToolStripTextBox.
+        AppMy.MyProject.Forms.Analyze = Nothing
     End Sub
 
     <Fact>
@@ -178,5 +180,6 @@ Public Class ChartsTests
             Assert.Equal(4, form.Chart1.Series("Radial").Points.Count)
             Assert.Equal(4, AppMy.Settings.AnalysisDistributions)
         End Using
+        AppMy.MyProject.Forms.Analyze = Nothing
     End Sub
 End Class
