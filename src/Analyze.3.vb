@@ -271,7 +271,7 @@ Partial Public Class Analyze
             If summary Is Nothing Then Return False
             showNoData(bytes, hasData)
          ElseIf LCase(tstbRecord.Text).Contains(".bar") Then
-            getBarSummary(bytes)
+            Decompresssum_Bar(bytes)
             If summary Is Nothing Then Return False
             showNoData(bytes, hasData)
          ElseIf LCase(tstbRecord.Text).Contains(".absf") Then

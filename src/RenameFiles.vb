@@ -57,9 +57,9 @@ Public Class RenameFiles
                 ElseIf LCase(file.Contains(".hst")) Then
                     CommonFunctions.getHstSummary(fileBytes)
                 ElseIf file.Contains(".proevt") Or file.Contains(".procal") Then
-                    sharedVariables.summary = CommonFunctions.getProSummary(fileBytes)
+                    sharedVariables.summary = MSIIIFunctions.getProSummary(fileBytes)
                 ElseIf LCase(file.Contains(".prohst")) Then
-                    sharedVariables.summary = CommonFunctions.getProSummary(fileBytes)
+                    sharedVariables.summary = MSIIIFunctions.getProSummary(fileBytes)
                 End If
                 ' The summary must hold SN, RecordDate and EventNumber keys.
                 Dim NewFileName As String = sharedVariables.summary("SN")
