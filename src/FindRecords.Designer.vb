@@ -411,6 +411,7 @@ Partial Class FindRecords
         Me.tlp2.Controls.Add(Me.LabelDate, 0, 5)
         Me.tlp2.Controls.Add(Me.PanelDateRange, 1, 5)
         Me.tlp2.Controls.Add(Me.tbResults, 0, 10)
+        Me.tlp2.SetColumnSpan(Me.tbResults, 2)
         Me.tlp2.Controls.Add(Me.cbOmitSelfTest, 0, 9)
         Me.tlp2.Name = "tlp2"
         '
@@ -435,6 +436,11 @@ Partial Class FindRecords
         Me.cbOmitSelfTest.CheckState = System.Windows.Forms.CheckState.Checked
         Me.cbOmitSelfTest.Name = "cbOmitSelfTest"
         Me.cbOmitSelfTest.UseVisualStyleBackColor = True
+        '
+        'tbResults
+        '
+        resources.ApplyResources(Me.tbResults, "tbResults")
+        Me.tbResults.Name = "tbResults"
         '
         'FindRecords
         '
