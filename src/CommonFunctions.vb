@@ -88,10 +88,55 @@ Public Module CommonFunctions
     End Function
 
     ''' <summary>
-    ''' Simulation (.absf) records: returns the summary and fills wave with the simulated samples.
+    ''' Simulation (.absf) records: text of "Key=Value" summary lines, a line "Data", then one line
+    ''' per sample with radial, vertical and transverse velocity ("." decimals). A simulation has no
+    ''' air channel and no calibration pulse. Returns the summary and fills wave (rows 1 to 3).
     ''' </summary>
     Public Function getABSFSummary(path As String, ByRef wave(,) As Single) As Dictionary(Of String, String)
-        Throw New NotImplementedException("absf")
+        Dim recordText As String = System.Text.Encoding.GetEncoding(28591).GetString(My.Computer.FileSystem.ReadAllBytes(path))
+        Dim lines() As String = recordText.Split({vbCrLf, vbLf}, StringSplitOptions.None)
+        ' What the file does not give takes the values of a record without air, triggers or gains.
+        Dim mySummary As New Dictionary(Of String, String) From {
+            {"Seismograph", "Simulation"}, {"Type", "Simulation"}, {"Channels", 4}, {"AirOff", True}, {"AWeighted", False},
+            {"SeisTrig", "N/A"}, {"AirTrig", "N/A"}, {"dBTrig", "N/A"}, {"SeismicGain", "N/A"}, {"Voltage", "N/A"}, {"VoltageEnd", "N/A"},
+            {"MaxA", 0}, {"AHz", 0}, {"MaxdB", 0}, {"AirUnits", "Mb"}, {"CalSamples", 0}, {"Interval", "N/A"},
+            {"APointer", 0}, {"RPointer", 0}, {"VPointer", 0}, {"TPointer", 0}, {"VSPointer", 0},
+            {"CalibrationDateSeis", Nothing}, {"RecordComments", Nothing}, {"Status", "Okay"}}
+
+        Dim q As Integer = 0
+        Do While q < lines.Length AndAlso lines(q) <> "Data"
+            Dim separator As Integer = lines(q).IndexOf("="c)
+            If separator > 0 Then mySummary(lines(q).Substring(0, separator)) = lines(q).Substring(separator + 1)
+            q += 1
+        Loop
+        mySummary("RecordHeadings") = Mini_Seis.getHeadings(recordText)
+        mySummary("JobEndDateTime") = mySummary("RecordDate")
+        setTimeFormat(mySummary)
+
+        ' Velocities are shown in the SeismicUnits setting.
+        Dim convert As Single = 1
+        If My.Settings.SeismicUnits = "mm/s" And mySummary("SeisUnits") = "in/s" Then
+            convert = 25.4
+        ElseIf My.Settings.SeismicUnits = "in/s" And mySummary("SeisUnits") = "mm/s" Then
+            convert = 1 / 25.4
+        End If
+        For Each key As String In {"MaxR", "MaxV", "MaxT", "PPV", "MaxVS"}
+            mySummary(key) = (Val(mySummary(key)) * convert).ToString(My.Settings.SeismicPrecision)
+        Next
+        mySummary("SeisUnits") = My.Settings.SeismicUnits
+
+        ReDim wave(4, CInt(mySummary("Samples")))
+        For sample As Integer = 0 To wave.GetUpperBound(1)
+            q += 1
+            If q >= lines.Length Then Exit For
+            Dim values() As String = lines(q).Split(" "c)
+            If values.Length < 3 Then Exit For
+            For row As Integer = 1 To 3
+                wave(row, sample) = CSng(Val(values(row - 1)) * convert)
+            Next
+        Next
+
+        Return mySummary
     End Function
 
     ''' <summary>
@@ -356,14 +401,16 @@ Public Module CommonFunctions
     End Function
 
     ''' <summary>
-    ''' Returns the frequency of the half cycle that holds the sample: the sample rate over twice
-    ''' the run of samples of the same sign around it, to one decimal. 0 when the run reaches either
-    ''' end of the record.
+    ''' Returns the frequency of the half cycle that holds the sample, to one decimal: the sample
+    ''' rate over twice the samples between the zero crossings on either side of it (interpolated
+    ''' between the samples that straddle each crossing). 0 at a zero sample, or when the half
+    ''' cycle reaches either end of the record.
     ''' </summary>
     Public Function getLocatorFrequency(data(,) As Single, channel As Integer, sample As Integer, summary As Dictionary(Of String, String)) As Single
         Dim last As Integer = data.GetUpperBound(1)
         If sample < 0 Or sample > last Then Return 0
         Dim sign As Integer = Math.Sign(data(channel, sample))
+        If sign = 0 Then Return 0
         Dim first As Integer = sample
         Dim final As Integer = sample
         Do While first > 0 AndAlso Math.Sign(data(channel, first - 1)) = sign
@@ -373,7 +420,11 @@ Public Module CommonFunctions
             final += 1
         Loop
         If first = 0 Or final = last Then Return 0
-        Return CSng(Math.Round(CDbl(summary("Samplerate")) / (2 * (final - first + 1)), 1))
+        Dim before As Double = Math.Abs(data(channel, first - 1))
+        Dim after As Double = Math.Abs(data(channel, final + 1))
+        Dim startCrossing As Double = first - 1 + before / (before + Math.Abs(data(channel, first)))
+        Dim endCrossing As Double = final + Math.Abs(data(channel, final)) / (Math.Abs(data(channel, final)) + after)
+        Return CSng(Math.Round(CDbl(summary("Samplerate")) / (2 * (endCrossing - startCrossing)), 1))
     End Function
 
     ''' <summary>
@@ -644,8 +695,8 @@ Public Module CommonFunctions
         End If
 
         Dim file As String = LCase(CStr(row.Cells("Path").Value))
-        Dim isWaveform As Boolean = file.Contains(".evt") Or file.Contains(".dtb") Or file.Contains(".absf") Or file.Contains(".cal")
-        Dim isHistogram As Boolean = file.Contains(".hst")
+        Dim isWaveform As Boolean = file.Contains(".evt") Or file.Contains(".proevt") Or file.Contains(".dtb") Or file.Contains(".absf") Or file.Contains(".cal") Or file.Contains(".procal")
+        Dim isHistogram As Boolean = file.Contains(".hst") Or file.Contains(".prohst")
         Dim isBargraph As Boolean = file.Contains(".bar")
 
         If sScale = 0 And (isWaveform Or isHistogram Or isBargraph) Then
@@ -768,13 +819,17 @@ Public Module CommonFunctions
     End Sub
 
     ''' <summary>
-    ''' Sizes an image of the print document's page (hundredths of an inch, turned for landscape)
+    ''' Sizes an image of the print document's paper (hundredths of an inch, turned for landscape)
     ''' at the ImageResolution setting, and creates it.
     ''' </summary>
     Public Sub setImageData(ByRef width As Integer, ByRef height As Integer, ByRef img As Bitmap, docToPrint As PrintDocument)
-        Dim page As Rectangle = docToPrint.DefaultPageSettings.Bounds
-        width = CInt(page.Width * My.Settings.ImageResolution)
-        height = CInt(page.Height * My.Settings.ImageResolution)
+        Dim paper As PaperSize = docToPrint.DefaultPageSettings.PaperSize
+        width = CInt(paper.Width * My.Settings.ImageResolution)
+        height = CInt(paper.Height * My.Settings.ImageResolution)
+        If docToPrint.DefaultPageSettings.Landscape Then
+            width = CInt(paper.Height * My.Settings.ImageResolution)
+            height = CInt(paper.Width * My.Settings.ImageResolution)
+        End If
         img = New Bitmap(width, height)
         ' ImageResolution is the image's dots per inch over 96.
         img.SetResolution(96 * My.Settings.ImageResolution, 96 * My.Settings.ImageResolution)

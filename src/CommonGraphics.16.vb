@@ -272,15 +272,9 @@ Partial Public Class CommonGraphics
             ' The text is drawn downward from ypoint, so backing up two line heights leaves one
             ' blank line between the text and the passed y.
             ypoint -= 2 * g.MeasureString("I", textFont).Height ' start one space up and then draw up
-            Try
-                ' My.Application.Deployment throws when the program is not ClickOnce-deployed, so
-                ' the catch prints the footer without a version.
-                g.DrawString("Northvale Seismograph Data Analysis V13 - " & String.Format("Version {0}", My.Application.Deployment.CurrentVersion.ToString), _
-                              textFont, Brushes.Black, xpoint, ypoint, sf)
-            Catch ex As Exception
-                g.DrawString("Northvale Seismograph Data Analysis V13", _
-                             textFont, Brushes.Black, xpoint, ypoint, sf)
-            End Try
+            ' The version is the program's product version, the one the update check compares.
+            g.DrawString("Northvale Seismograph Data Analysis V13 - " & String.Format("Version {0}", Application.ProductVersion), _
+                          textFont, Brushes.Black, xpoint, ypoint, sf)
         End Using
     End Sub
 #End Region
