@@ -37,6 +37,7 @@ Public Module CommonFunctions
                     {"Seismograph", ""}, {"SN", ""}, {"EventNumber", ""}, {"Type", "Heartbeat"},
                     {"RecordDate", CDate(System.Text.Encoding.GetEncoding(28591).GetString(bytes))},
                     {"RecordHeadings", Nothing}, {"RecordComments", Nothing}, {"Status", "Okay"}}
+                setTimeFormat(summary)
             Else
                 summary = Nothing
             End If
@@ -128,7 +129,8 @@ Public Module CommonFunctions
         ReDim wave(4, CInt(mySummary("Samples")))
         For sample As Integer = 0 To wave.GetUpperBound(1)
             q += 1
-            If q >= lines.Length Then Exit For
+            ' A heading or notes block may follow the data.
+            If q >= lines.Length OrElse lines(q).StartsWith("<") Then Exit For
             Dim values() As String = lines(q).Split(" "c)
             If values.Length < 3 Then Exit For
             For row As Integer = 1 To 3

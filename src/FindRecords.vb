@@ -190,7 +190,7 @@ Public Class FindRecords
                     End If
 
                     ' Edit the selection based on the user's choice.
-                    If passes And cbOmitSelfTest.Checked And summary("Type") = "Waveform" Then
+                    If passes And cbOmitSelfTest.Checked And (summary("Type") = "Waveform" Or summary("Type") = "Cal") Then
                         If summary("Duration").Contains("N/A") Or summary("Type") = "Cal" Then
                             passes = False
                         End If
@@ -321,7 +321,7 @@ Public Class FindRecords
     ''' Test if a portion of the comments was entered in the search field.
     ''' </summary>
     Private Function testComments() As Boolean
-        If summary("RecordComments").Contains(tbComments.Text) Then
+        If summary("RecordComments") IsNot Nothing AndAlso summary("RecordComments").Contains(tbComments.Text) Then
             Return True
         End If
         Return False
