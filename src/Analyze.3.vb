@@ -282,6 +282,7 @@ Partial Public Class Analyze
          ElseIf LCase(tstbRecord.Text).Contains(".pro") Then
             summary = getProSummary(bytes)
             If summary Is Nothing Then Return False
+            ParseMSIIISummary.doProParse(summary)
          End If
       Catch ex As Exception
          MessageBox.Show(ex.Message, "Analyze.getSummary", MessageBoxButtons.OK, MessageBoxIcon.Error)
