@@ -207,13 +207,7 @@ Public Module CommonFunctions
         If CDbl(summary("Channels")) > 4 Then rows = 7
 
         For row As Integer = 0 To Math.Min(rows, wave.GetUpperBound(0))
-            Dim peak As Single = -1
-            For i As Integer = 0 To wave.GetUpperBound(1)
-                If Math.Abs(wave(row, i)) > peak Then
-                    peak = Math.Abs(wave(row, i))
-                    summary(keys(row)) = i
-                End If
-            Next
+            summary(keys(row)) = peakIndex(wave, row, 0)
         Next
 
         ' Vector sums need the three seismic rows of a set.
@@ -240,23 +234,10 @@ Public Module CommonFunctions
         If CDbl(summary("Channels")) > 4 Then sets = 1
 
         For row As Integer = 0 To 3 + 4 * sets
-            Dim peak As Single = -1
-            For i As Integer = 1 To histogram.GetUpperBound(1)
-                If histogram(row, i) > peak Then
-                    peak = histogram(row, i)
-                    summary(keys(row)) = i
-                End If
-            Next
+            summary(keys(row)) = peakIndex(histogram, row, 1)
         Next
-
         For s As Integer = 0 To sets
-            Dim peak As Single = -1
-            For i As Integer = 1 To vs.GetUpperBound(1)
-                If vs(s, i) > peak Then
-                    peak = vs(s, i)
-                    summary(If(s = 0, "VSPointer", "VSPointer2")) = i
-                End If
-            Next
+            summary(If(s = 0, "VSPointer", "VSPointer2")) = peakIndex(vs, s, 1)
         Next
     End Sub
 
@@ -267,15 +248,19 @@ Public Module CommonFunctions
     Public Sub getBarPointers()
         Dim keys() As String = {"APointer", "PPVPointer", "VSPointer"}
         For row As Integer = 0 To 2
-            Dim peak As Single = -1
-            For i As Integer = 1 To histogram.GetUpperBound(1)
-                If histogram(row, i) > peak Then
-                    peak = histogram(row, i)
-                    summary(keys(row)) = i
-                End If
-            Next
+            summary(keys(row)) = peakIndex(histogram, row, 1)
         Next
     End Sub
+
+    ''' <summary>
+    ''' The index of the first largest absolute value in one row, from index first on.
+    ''' </summary>
+    Private Function peakIndex(data(,) As Single, row As Integer, first As Integer) As Integer
+        peakIndex = first
+        For i As Integer = first To data.GetUpperBound(1)
+            If Math.Abs(data(row, i)) > Math.Abs(data(row, peakIndex)) Then peakIndex = i
+        Next
+    End Function
 
     ''' <summary>
     ''' Fills vs with the vector sum of R, V and T (and of the second set) from startSample to
