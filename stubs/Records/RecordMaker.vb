@@ -611,6 +611,11 @@ Public Class RecordMaker
         Next
     End Sub
 
+    ' The peak-to-peak counts of a channel's calibration pulse, which the program checks it against.
+    Private Shared Function CalTarget(s As RecordSpec, row As Integer, mm As Boolean, scale As Double) As Long
+        Return 2 * CLng(Math.Round(RowPeak(s, row, mm) / (scale / MidScale)))
+    End Function
+
     ' The Pro summary: XML with "." decimals; peaks are counts (scaled by maxScale / 32768).
     Private Shared Function ProXml(s As RecordSpec, ver As Integer, hist As Boolean, isCal As Boolean, rate As Integer, seisScale As Double, airScale As Double,
                                    seisTrig As Integer, airTrig As Integer, mm As Boolean, peaks() As Long, hz() As Integer, vs() As Long, second As Boolean) As String
@@ -641,10 +646,10 @@ Public Class RecordMaker
         el("sampleRate", rate)
         el("resolution", 16)
         el("compressed", If(s.Compressed And Not hist And Not isCal, 1, 0))
-        x.Append("<seisConfig><trigLvl>" & seisTrig & "</trigLvl><unit>" & If(mm, "mmps", "ips") & "</unit><maxScale>" & seisScale.ToString("0.###", Inv) & "</maxScale></seisConfig>" & vbCrLf)
+        x.Append("<seisConfig><trigLvl>" & seisTrig & "</trigLvl><unit>" & If(mm, "mmps", "ips") & "</unit><maxScale>" & seisScale.ToString("0.###", Inv) & "</maxScale><calTarget>" & CalTarget(s, 2, mm, seisScale) & "</calTarget></seisConfig>" & vbCrLf)
         If s.AirOn Then
             x.Append("<acousticConfig><aWeighted>0</aWeighted><trigLvl>" & airTrig & "</trigLvl><unit>mb</unit><maxScale>" & airScale.ToString("0.###", Inv) &
-                     "</maxScale><minScale>50</minScale></acousticConfig>" & vbCrLf)
+                     "</maxScale><minScale>50</minScale><calTarget>" & CalTarget(s, 0, mm, airScale) & "</calTarget></acousticConfig>" & vbCrLf)
         End If
         Dim rowOf() As Integer = {2, 1, 3, 0, 6, 5, 7, 4}
         For c As Integer = 1 To If(second, 8, 4)
