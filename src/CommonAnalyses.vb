@@ -132,12 +132,14 @@ Public Module CommonAnalyses
     ''' <summary>
     ''' Peak velocity against frequency for every half cycle of a waveform channel over the whole
     ''' record: "Time" of the peak in seconds from the trigger, "Amp" the absolute peak, and "Hz"
-    ''' one over twice the time between the half cycle's two zero crossings. The part before the
-    ''' first crossing and after the last one is not a whole half cycle and is left out.
+    ''' one over twice the time between the half cycle's two zero crossings (or the zero samples
+    ''' that bound it). The part before the first crossing and after the last one is not a whole
+    ''' half cycle and is left out. "Time" is
+    ''' an Object column, as in curvesHstAnalysis, so that CombineCurves can merge both kinds.
     ''' </summary>
     Public Function curvesAnalysis(channel As Integer) As DataTable
         Dim dt As New DataTable
-        dt.Columns.Add("Time", GetType(Single))
+        dt.Columns.Add("Time", GetType(Object))
         dt.Columns.Add("Amp", GetType(Single))
         dt.Columns.Add("Hz", GetType(Single))
         If wave Is Nothing OrElse channel > wave.GetUpperBound(0) Then Return dt
@@ -145,23 +147,28 @@ Public Module CommonAnalyses
         Dim preTrigger As Double = CDbl(summary("PreTrigger"))
 
         Dim lastCrossing As Double = -1
-        Dim sign As Integer = 0
+        Dim sign As Integer = Math.Sign(wave(channel, 0))
         Dim peak As Single = 0
         Dim peakAt As Integer = 0
-        For i As Integer = 0 To wave.GetUpperBound(1)
+        For i As Integer = 1 To wave.GetUpperBound(1)
             Dim value As Single = wave(channel, i)
             Dim valueSign As Integer = Math.Sign(value)
-            ' A sample of exactly zero continues the half cycle it is in.
-            If valueSign <> 0 And sign <> 0 And valueSign <> sign Then
-                ' The crossing is placed between the two samples by linear interpolation.
-                Dim crossing As Double = i - 1 + wave(channel, i - 1) / (wave(channel, i - 1) - value)
-                If lastCrossing >= 0 And crossing > lastCrossing Then
+            If valueSign <> sign Then
+                ' Between two signs the crossing is placed by linear interpolation; a run of zero
+                ' samples (a quiet stretch) bounds a half cycle at its zero sample next to it.
+                Dim crossing As Double = i - 1
+                If valueSign = 0 Then
+                    crossing = i
+                ElseIf sign <> 0 Then
+                    crossing = i - 1 + wave(channel, i - 1) / (wave(channel, i - 1) - value)
+                End If
+                If lastCrossing >= 0 And crossing > lastCrossing And peak > 0 Then
                     dt.Rows.Add(CSng((peakAt - preTrigger) / rate), peak, CSng(rate / (2 * (crossing - lastCrossing))))
                 End If
                 lastCrossing = crossing
                 peak = 0
+                sign = valueSign
             End If
-            If valueSign <> 0 Then sign = valueSign
             If Math.Abs(value) > peak Then
                 peak = Math.Abs(value)
                 peakAt = i
@@ -177,7 +184,7 @@ Public Module CommonAnalyses
     ''' </summary>
     Public Function curvesHstAnalysis(channel As Integer) As DataTable
         Dim dt As New DataTable
-        dt.Columns.Add("Time", GetType(Date))
+        dt.Columns.Add("Time", GetType(Object))
         dt.Columns.Add("Amp", GetType(Single))
         dt.Columns.Add("Hz", GetType(Single))
         If histogram Is Nothing OrElse channel > histogram.GetUpperBound(0) Then Return dt

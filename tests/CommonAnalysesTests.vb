@@ -107,7 +107,7 @@ Public Class CommonAnalysesTests
         dsCurves = CreateDatasets.curvesDataset()
         AppMy.Settings.WFCurvesSelectedItem = "OSM CFR 30"
         analysisDT(1) = CommonAnalyses.curvesAnalysis(1)
-        Assert.Equal(38, analysisDT(1).Rows.Count)
+        Assert.Equal(39, analysisDT(1).Rows.Count)
         For Each row As DataRow In analysisDT(1).Rows
             Assert.InRange(CSng(row("Hz")), 9.99F, 10.01F)
             Assert.InRange(CSng(row("Amp")), 1.99F, 2.0F)
