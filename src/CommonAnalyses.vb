@@ -76,7 +76,7 @@ Public Module CommonAnalyses
     ''' the HL pivot to the spectrum below it (fftHL).
     ''' </summary>
     Public Sub getMaxFFTs(channels As Integer, summary As Dictionary(Of String, String))
-        findMaxFFTs(fftDT, channels, summary)
+        findMaxFFTs(fftDT, channels)
     End Sub
 
     ''' <summary>
@@ -89,13 +89,11 @@ Public Module CommonAnalyses
     Public Sub startDrawFFT(e As PrintPageEventArgs, g As Graphics, summary As Dictionary(Of String, String), data(,) As Single, maxYLocation As Single, width As Integer, height As Integer, leftMargin As Integer, topMargin As Integer, powerSpectrum As Boolean, bw As BackgroundWorker, Optional rightMargin As Integer = 0, Optional bottomMargin As Integer = 0, Optional resolution As Single = 1, Optional second As Boolean = False, Optional overlay As Boolean = False)
         Dim tables As List(Of DataTable) = If(second, compareFFTDT, fftDT)
         If tables Is Nothing Or data Is Nothing Then Exit Sub
-        findMaxFFTs(tables, tables.Count, summary)
+        findMaxFFTs(tables, tables.Count)
 
         If Not ReviewAnalyze.useAdvanced Then
-            aFFTScale = My.Settings.AnalysisFFTFixedAScale
-            sFFTScale = My.Settings.AnalysisFFTFixedSScale
-            If aFFTScale <= 0 Then aFFTScale = 0
-            If sFFTScale <= 0 Then sFFTScale = 0
+            aFFTScale = Math.Max(My.Settings.AnalysisFFTFixedAScale, 0)
+            sFFTScale = Math.Max(My.Settings.AnalysisFFTFixedSScale, 0)
             For Each list As List(Of DataTable) In {fftDT, compareFFTDT}
                 ' Only the compare FFT puts a second record's spectra in compareFFTDT.
                 If list Is Nothing OrElse (list Is compareFFTDT And processType <> 6) Then Continue For
@@ -112,9 +110,7 @@ Public Module CommonAnalyses
         If Not overlay Then
             Dim title As String = If(powerSpectrum, "Power Spectrum", "FFT")
             If second Then title &= " - Second Waveform (Event " & summary("EventNumber") & ")"
-            Using sf As New StringFormat With {.Alignment = StringAlignment.Center}
-                g.DrawString(title, New Font(My.Settings.FontGraph.FontFamily, My.Settings.FontGraph.Size, FontStyle.Bold), New SolidBrush(My.Settings.FontGraphColor), CSng((leftMargin + width - rightMargin) / 2), maxYLocation, sf)
-            End Using
+            drawTitle(g, title, maxYLocation, leftMargin, width - rightMargin)
         End If
 
         Dim charts As List(Of Integer) = shownRows(summary, True)
@@ -134,8 +130,8 @@ Public Module CommonAnalyses
     ''' record: "Time" of the peak in seconds from the trigger, "Amp" the absolute peak, and "Hz"
     ''' one over twice the time between the half cycle's two zero crossings (or the zero samples
     ''' that bound it). The part before the first crossing and after the last one is not a whole
-    ''' half cycle and is left out. "Time" is
-    ''' an Object column, as in curvesHstAnalysis, so that CombineCurves can merge both kinds.
+    ''' half cycle and is left out. "Time" is an Object column, as in curvesHstAnalysis, so that
+    ''' CombineCurves can merge both kinds.
     ''' </summary>
     Public Function curvesAnalysis(channel As Integer) As DataTable
         Dim dt As New DataTable
@@ -205,12 +201,10 @@ Public Module CommonAnalyses
             analysisDT(row) = curvesAnalysis(row)
         Next
 
-        Using sf As New StringFormat With {.Alignment = StringAlignment.Center}
-            Dim title As String = "Velocity vs. Frequency"
-            Dim rw() As DataRow = dsCurves.Tables("Titles").Select("Criteria='" & selectedCurve.Replace("'", "''") & "'")
-            If rw.Length > 0 Then title &= " (" & rw(0)("Title") & ")"
-            g.DrawString(title, New Font(My.Settings.FontGraph.FontFamily, My.Settings.FontGraph.Size, FontStyle.Bold), New SolidBrush(My.Settings.FontGraphColor), CSng((leftMargin + width) / 2), maxYLocation, sf)
-        End Using
+        Dim title As String = "Velocity vs. Frequency"
+        Dim rw() As DataRow = dsCurves.Tables("Titles").Select("Criteria='" & selectedCurve.Replace("'", "''") & "'")
+        If rw.Length > 0 Then title &= " (" & rw(0)("Title") & ")"
+        drawTitle(g, title, maxYLocation, leftMargin, width)
 
         If My.Settings.CurvesOnOneChart Then
             If bw IsNot Nothing Then bw.ReportProgress(1)
@@ -605,7 +599,7 @@ Public Module CommonAnalyses
     ''' <summary>
     ''' Sets fftMax (or channelNFFTMaxHz in advanced mode) and fftHL from the given spectra.
     ''' </summary>
-    Private Sub findMaxFFTs(tables As List(Of DataTable), channels As Integer, record As Dictionary(Of String, String))
+    Private Sub findMaxFFTs(tables As List(Of DataTable), channels As Integer)
         For row As Integer = 0 To Math.Min(channels, tables.Count) - 1
             Dim startHz As Integer = My.Settings.AnalysisSFFTStart
             Dim endHz As Integer = My.Settings.AnalysisSFFTEnd
