@@ -44,9 +44,14 @@ Public Class CommonAnalysesTests
         initializeAnalysis()
     End Sub
 
-    Private Shared Function Canvas() As Graphics
-        Return Graphics.FromImage(New Bitmap(900, 600))
-    End Function
+    ''' <summary>
+    ''' Runs a drawing analysis on a 900 x 600 picture, as Analyze's worker does.
+    ''' </summary>
+    Private Shared Sub Draw(analysis As Action(Of Graphics))
+        Using bm As New Bitmap(900, 600), g As Graphics = Graphics.FromImage(bm)
+            analysis(g)
+        End Using
+    End Sub
 
     <Fact>
     Public Sub FFTOfATenHertzSinePeaksAtTenHertzWithItsAmplitude()
@@ -81,9 +86,7 @@ Public Class CommonAnalysesTests
     <Fact>
     Public Sub DisplacementOfASineIsItsAmplitudeOverTwoPiF()
         LoadRecord(Sine(1, 10))
-        Using g = Canvas()
-            CommonAnalyses.doDisplacement(Nothing, g, 0, 900, 600, 0, 0, Nothing)
-        End Using
+        Draw(Sub(g) CommonAnalyses.doDisplacement(Nothing, g, 0, 900, 600, 0, 0, Nothing))
         Assert.Equal(1 / (2 * Math.PI * 10), analysisAmp(1), 3)
         Assert.Equal(analysisAmp(1), analysisScale)
     End Sub
@@ -95,9 +98,7 @@ Public Class CommonAnalysesTests
         Assert.InRange(analysisAmp(1), 2 * Math.PI * 10 * 0.995, 2 * Math.PI * 10 * 1.001)
         AppMy.Settings.UseG = True
         analysisScale = 0
-        Using g = Canvas()
-            CommonAnalyses.doAcceleration(Nothing, g, 0, 900, 600, 0, 0, Nothing)
-        End Using
+        Draw(Sub(g) CommonAnalyses.doAcceleration(Nothing, g, 0, 900, 600, 0, 0, Nothing))
         Assert.InRange(analysisAmp(1), 2 * Math.PI * 10 / 386.0886 * 0.995, 2 * Math.PI * 10 / 386.0886 * 1.001)
     End Sub
 
@@ -140,9 +141,7 @@ Public Class CommonAnalysesTests
     <Fact>
     Public Sub ResponseSpectrumOfASinePeaksAtItsFrequency()
         LoadRecord(Sine(1, 10), Sine(1, 25))
-        Using g = Canvas()
-            CommonAnalyses.doPVRS(Nothing, g, 0, 900, 600, 0, 0, 2, 50, Nothing)
-        End Using
+        Draw(Sub(g) CommonAnalyses.doPVRS(Nothing, g, 0, 900, 600, 0, 0, 2, 50, Nothing))
         Assert.Equal(10.0F, analysisHz(1))
         Assert.Equal(25.0F, analysisHz(2))
         ' Row f - 1 is f Hz, as drawPVRSData reads it.
@@ -153,18 +152,14 @@ Public Class CommonAnalysesTests
     <Fact>
     Public Sub ResponseWaveformAtResonanceGrowsToTheAmplitudeOverTwiceTheDamping()
         LoadRecord(Sine(1, 10))
-        Using g = Canvas()
-            CommonAnalyses.doPVRSWaveform(Nothing, g, 0, 900, 600, 0, 0, Nothing)
-        End Using
+        Draw(Sub(g) CommonAnalyses.doPVRSWaveform(Nothing, g, 0, 900, 600, 0, 0, Nothing))
         Assert.InRange(analysisAmp(1), 9.5, 10.5)
     End Sub
 
     <Fact>
     Public Sub PonderationWeighsSixtyHertzByAHalfAndTenHertzByOne()
         LoadRecord(Sine(1, 60), Sine(1, 10))
-        Using g = Canvas()
-            CommonAnalyses.doPonderationHeading(Nothing, g, 0, 900, 600, 0, 0, Nothing)
-        End Using
+        Draw(Sub(g) CommonAnalyses.doPonderationHeading(Nothing, g, 0, 900, 600, 0, 0, Nothing))
         Assert.InRange(analysisAmp(1), 0.49, 0.51)
         Assert.InRange(analysisAmp(2), 0.99, 1.01)
     End Sub
