@@ -43,7 +43,7 @@ Partial Class Regression
         Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbNew, Me.tsbOpen, Me.tsbSave, Me.ToolStripSeparator1, Me.tsbRegression})
         Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip1.Name = "ToolStrip1"
-        Me.ToolStrip1.Size = New System.Drawing.Size(784, 25)
+        Me.ToolStrip1.Size = New System.Drawing.Size(1000, 25)
         Me.ToolStrip1.TabIndex = 0
         Me.ToolStrip1.Text = "ToolStrip1"
         '
@@ -101,7 +101,7 @@ Partial Class Regression
         Me.tbPath.Location = New System.Drawing.Point(127, 34)
         Me.tbPath.Name = "tbPath"
         Me.tbPath.ReadOnly = True
-        Me.tbPath.Size = New System.Drawing.Size(645, 20)
+        Me.tbPath.Size = New System.Drawing.Size(861, 20)
         Me.tbPath.TabIndex = 2
         '
         'dgvRecords
@@ -111,17 +111,18 @@ Partial Class Regression
         Me.dgvRecords.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.dgvRecords.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.dgvRecords.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvRecords.Location = New System.Drawing.Point(12, 63)
         Me.dgvRecords.Name = "dgvRecords"
-        Me.dgvRecords.Size = New System.Drawing.Size(760, 386)
+        Me.dgvRecords.Size = New System.Drawing.Size(976, 386)
         Me.dgvRecords.TabIndex = 3
         '
         'Regression
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(784, 461)
+        Me.ClientSize = New System.Drawing.Size(1000, 461)
         Me.Controls.Add(Me.dgvRecords)
         Me.Controls.Add(Me.tbPath)
         Me.Controls.Add(Me.Label1)
