@@ -78,7 +78,7 @@ Public Module RegressionFunctions
         Dim line = Fit.Line(x, y) ' Item1 is log10 of the intercept, Item2 the slope
         slope = line.Item2
         intercept = 10 ^ line.Item1
-        cc = Correlation.Pearson(x, y)
+        cc = Math.Abs(Correlation.Pearson(x, y)) ' shown as a percentage: 100% when every point lies on the line
         lowerCI = intercept
         upperCI = intercept
         ' Two points lie on the line and leave no degree of freedom for a spread

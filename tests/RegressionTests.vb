@@ -165,7 +165,7 @@ Public Class RegressionTests
         Assert.Equal({20.0F, 100.0F, 10.0F, 50.0F}, RegressionFunctions.Ds)
         Assert.Equal(-1.5, RegressionFunctions.slope, 4)
         Assert.Equal(100, RegressionFunctions.intercept, 2)
-        Assert.Equal(-1, RegressionFunctions.cc, 5)
+        Assert.Equal(1, RegressionFunctions.cc, 5)
         Assert.Equal(0, RegressionFunctions.sd, 4)
     End Sub
 
@@ -175,7 +175,7 @@ Public Class RegressionTests
         runParameters("PPV", "None")
         Assert.Equal(-1, RegressionFunctions.slope, 4)
         Assert.Equal(100, RegressionFunctions.intercept, 3)
-        Assert.Equal(-0.980581, RegressionFunctions.cc, 5)
+        Assert.Equal(0.980581, RegressionFunctions.cc, 5)
         Assert.Equal(0.141421, RegressionFunctions.sd, 5)
         Assert.Equal(95D, RegressionFunctions.ci)
         ' 10 ^ (2 -/+ 4.302653 * 0.141421)
