@@ -1,6 +1,7 @@
 Imports System.ComponentModel
 Imports System.Drawing.Printing
 Imports System.Numerics
+Imports MathNet.Numerics.IntegralTransforms
 
 ''' <summary>
 ''' The analyses of the Analyses menu, CombineCurves and the DRARONIA export. Each one reads the
@@ -411,7 +412,7 @@ Public Module CommonAnalyses
                 End If
                 buffer(k) *= weight
             Next
-            FftSharp.FFT.Inverse(buffer)
+            Fourier.Inverse(buffer, FourierOptions.Matlab)
             For i As Integer = 0 To wave.GetUpperBound(1)
                 analysis(row, i) = CSng(buffer(i).Real)
             Next
@@ -504,7 +505,7 @@ Public Module CommonAnalyses
         For i As Integer = first To last
             buffer(i - first) = New Complex(data(row, i), 0)
         Next
-        FftSharp.FFT.Forward(buffer)
+        Fourier.Forward(buffer, FourierOptions.Matlab)
         Return buffer
     End Function
 
@@ -528,7 +529,7 @@ Public Module CommonAnalyses
             End If
             If Not pass Then buffer(k) = Complex.Zero
         Next
-        FftSharp.FFT.Inverse(buffer)
+        Fourier.Inverse(buffer, FourierOptions.Matlab)
         For i As Integer = 0 To last
             data(row, i) = CSng(buffer(i).Real)
         Next
