@@ -261,7 +261,11 @@ Public Class CommunicationTests
             End Using
             Dim expected As List(Of RecordSpec) = Records(model).Where(Function(r) r.RecordDate >= Today.AddDays(-15)).ToList
             For Each r As RecordSpec In expected
-                Assert.Equal(FileText(r, "Quarry"), ReadLatin(folder & RecordMaker.FileName(r)))
+                Dim written As String = folder & RecordMaker.FileName(r)
+                Assert.Equal(FileText(r, "Quarry"), ReadLatin(written))
+                ' The program reads what it wrote.
+                Assert.True(CommonFunctions.getSummary(written, File.ReadAllBytes(written)))
+                Assert.Equal(r.EventNumber, CInt(summary("EventNumber")))
             Next
             Assert.Equal(expected.Count, Directory.GetFiles(folder).Length)
             Assert.Equal("", closer.AllText)
