@@ -318,7 +318,9 @@ Public Module Communication
                 Exit Sub
             End If
             Dim fields() As String = selected(n)
-            If fields.Length < 3 + peaks.Length Then
+            Dim value As Single
+            If fields.Length < 3 + peaks.Length OrElse
+                Not fields.Skip(3).Take(peaks.Length).All(Function(f) Single.TryParse(f, NumberStyles.Float, CultureInfo.InvariantCulture, value)) Then
                 report(bw, 0, If(miniSeis, "SummaryWrong", "NoList"))
                 Exit Sub
             End If

@@ -130,7 +130,7 @@ Public Class CommunicationTests
             Assert.Equal("Mini-Seis III Pro", instrumentType)
             Assert.Equal(2345, instrumentSN)
             Assert.Equal("2.1.3", firmware)
-            ' The next wake-up goes to the new unit.
+            ' Commands now go to the unit found.
             Assert.Equal("2.1.3", sendCommand("V#" & vbCr).Trim)
         End Using
     End Sub
