@@ -13,6 +13,8 @@ Public NotInheritable Class ModalCloser
     Private ReadOnly answers As New Queue(Of DialogResult)
     Private ReadOnly defaultAnswer As DialogResult
     Private WithEvents timer As New Timer With {.Interval = 50}
+    ' A box closes a moment after it is answered: each is answered once, by one closer.
+    Private Shared ReadOnly answered As New HashSet(Of Form)
 
     Public Sub New()
         Me.New(DialogResult.OK)
@@ -28,7 +30,7 @@ Public NotInheritable Class ModalCloser
 
     Private Sub timer_Tick(sender As Object, e As EventArgs) Handles timer.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-            If f.GetType.Name.Contains("MessageBox") AndAlso f.Visible Then
+            If f.GetType.Name.Contains("MessageBox") AndAlso f.Visible AndAlso answered.Add(f) Then
                 Dim field = f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 Messages.Add(f.Text & ": " & If(field Is Nothing, "", CStr(field.GetValue(f))))
                 f.DialogResult = If(answers.Count > 0, answers.Dequeue, defaultAnswer)
