@@ -107,9 +107,13 @@ Partial Public Class Preferences
                     fd(i).Delete()
                 Next
             End If
-            ' The title is deleted from the table itself: Mono's grid does not pass a row removal on
-            ' to its data source.
-            CType(dgvCurves.CurrentRow.DataBoundItem, DataRowView).Delete()
+            ' The title is deleted from the table itself, with no current row: Mono's grid does not
+            ' pass a row removal on to its data source, and when the current row's data goes it
+            ' enters a row that is no longer there. The first row is then made current.
+            Dim title As DataRowView = dgvCurves.CurrentRow.DataBoundItem
+            dgvCurves.CurrentCell = Nothing
+            title.Delete()
+            If dgvCurves.Rows.Count > 0 Then dgvCurves.CurrentCell = dgvCurves.Rows(0).Cells("Criteria")
             ' Saved at once with the schema so column types survive the reload; the file sits in
             ' the same folder as the preferences database.
             sharedVariables.dsCurves.WriteXml(Path.GetDirectoryName(My.Settings.PreferencesDatabase) & "\Curves.xml", XmlWriteMode.WriteSchema)

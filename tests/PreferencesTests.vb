@@ -411,7 +411,8 @@ Public Class PreferencesTests
     <Fact>
     Public Sub AddToCDCUploadsTheSelectedRecordsToTheChosenStation()
         Dim folder = NewFolder()
-        File.WriteAllText(Path.Combine(folder, "unit.hbt"), "2024-05-06 07:08:09")
+        Dim evt = Records.RecordMaker.WriteFile(New Records.RecordSpec With {.Kind = Records.RecordKind.Evt, .SerialNumber = 4321, .EventNumber = 7}, folder)
+        Records.RecordMaker.WriteFile(New Records.RecordSpec With {.Kind = Records.RecordKind.Hbt, .RecordDate = New Date(2024, 5, 6, 7, 8, 9)}, folder)
         AppMy.Settings.CDCServer = cdcServer
         AppMy.Settings.CDCDatabase = cdcDatabase
         AppMy.Settings.CDCUserName = ""
@@ -432,8 +433,9 @@ Public Class PreferencesTests
             review.tbDataPath.Text = folder
             review.rbStandardRecords.Checked = True
             review.btnLoadRecords.PerformClick()
-            Assert.True(WaitFor(Function() review.dgvRecords.Rows.Count = 1 And review.btnLoadRecords.Enabled))
+            Assert.True(WaitFor(Function() review.dgvRecords.Rows.Count = 2 And review.btnLoadRecords.Enabled))
             review.tsbSelectAll.PerformClick()
+            Assert.True(WaitFor(Function() review.recordsSelected = 1))
             review.tsmiCDC.PerformClick()
             Assert.Contains("There CDC credentials are invalid.", closer.AllText)
 
@@ -447,14 +449,22 @@ Public Class PreferencesTests
                 review.tsmiCDC.PerformClick()
             End Using
             Assert.Contains("Upload Complete!", closer.AllText)
+            Assert.Equal(station, review.cdcStationID)
+            ' The grid will not tick a heartbeat, so its row is handed to the upload directly.
+            Run(review, "doCDCUpload", review.dgvRecords.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("Type").Value = "Heartbeat"))
             Assert.DoesNotContain("Upload to CDC Error", closer.AllText)
             review.Close()
         End Using
         Using con As New MySql.Data.MySqlClient.MySqlConnection(connection)
             con.Open()
-            Dim query As New MySql.Data.MySqlClient.MySqlCommand("SELECT status, eventdatetime FROM records WHERE stationid=@station", con)
+            Dim query As New MySql.Data.MySqlClient.MySqlCommand("SELECT sn, event, eventtype, recorddata, status, eventdatetime FROM records WHERE stationid=@station ORDER BY recordid", con)
             query.Parameters.AddWithValue("@station", station)
             Using reader = query.ExecuteReader()
+                Assert.True(reader.Read())
+                Assert.Equal("4321", reader("sn"))
+                Assert.Equal(7, reader("event"))
+                Assert.Equal("Waveform", reader("eventtype"))
+                Assert.Equal(File.ReadAllBytes(evt), CType(reader("recorddata"), Byte()))
                 Assert.True(reader.Read())
                 Assert.Equal("Heartbeat", reader("status"))
                 Assert.Equal(New DateTime(2024, 5, 6, 7, 8, 9), reader("eventdatetime"))
