@@ -338,6 +338,7 @@ Public Class MainForm
         Dim file = saveFile("Create Preferences Database", "db3", "Preferences")
         If Not file Is Nothing Then
             createPreferencesDatabase(file)
+            readCurvesXML()
         End If
     End Sub
     Private Sub tsmiOpenDatabase_Click(sender As System.Object, e As System.EventArgs) Handles tsmiOpenDatabase.Click

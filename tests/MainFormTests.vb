@@ -53,7 +53,7 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
-    Public Sub CreateDatabaseMakesItsTablesAndSelectReadsCurvesBesideIt()
+    Public Sub CreateAndSelectDatabaseKeepCurvesBesideIt()
         Dim folder = NewFolder()
         Dim db = Path.Combine(folder, "Preferences.db3")
         AppMy.Settings.PreferencesDatabase = ""
@@ -63,6 +63,7 @@ Public Class MainFormTests
             End Using
             Assert.Contains("was created", closer.AllText)
             Assert.Equal(db, AppMy.Settings.PreferencesDatabase)
+            Assert.True(File.Exists(Path.Combine(folder, "Curves.xml")))
             Assert.True(form.tsmiHeadingsPreferences.Enabled And form.tsmiRemotePreferences.Enabled And form.tsmiRemoteContact.Enabled)
             Using con As New SQLiteConnection("Data Source=" & db & ";Version=3;")
                 con.Open()
@@ -72,6 +73,7 @@ Public Class MainFormTests
             End Using
 
             AppMy.Settings.PreferencesDatabase = ""
+            File.Delete(Path.Combine(folder, "Curves.xml"))
             Using New DialogDriver(Sub(f) AnswerFile(f, db))
                 form.tsmiOpenDatabase.PerformClick()
             End Using

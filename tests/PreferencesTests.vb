@@ -178,8 +178,14 @@ Public Class PreferencesTests
                      p.btnLogoSizeApply.PerformClick()
                      Assert.Equal(CInt(1.5 * p.CreateGraphics.DpiX), p.pbLogo.Image.Width)
                      Using New DialogDriver(Sub(f)
+                                                ' The previewed page, printed again into a picture, shows the red logo.
                                                 Dim preview = CType(f, PrintPreviewDialog)
-                                                previewed = WaitFor(Function() preview.PrintPreviewControl.Rows > 0, 3000)
+                                                Dim pages As New Printing.PreviewPrintController
+                                                preview.Document.PrintController = pages
+                                                preview.Document.Print()
+                                                Using page As New Bitmap(pages.GetPreviewPageInfo()(0).Image)
+                                                    previewed = Enumerable.Range(0, page.Width \ 4).Any(Function(x) Enumerable.Range(0, page.Height \ 4).Any(Function(y) page.GetPixel(x * 4, y * 4).ToArgb = Color.Red.ToArgb))
+                                                End Using
                                                 preview.Close()
                                             End Sub)
                          p.btnLogoPreview.PerformClick()
