@@ -6,8 +6,15 @@ Public Class PreferencesTests
     ''' <summary>A new preferences database made by MainForm's own code, with Curves.xml beside it.</summary>
     Private Shared Function NewDatabase() As String
         Dim db = Path.Combine(NewFolder(), "Preferences.db3")
-        AppMy.Settings.LogoPath = ""
-        AppMy.Settings.UseLogo = False
+        ' The values that OK checks, in the forms that Preferences itself saves.
+        With AppMy.Settings
+            .SeismicPrecision = "G3" : .AcousticPrecision = "G3" : .TimePrecision = "G7" : .ImageResolution = 1.5625
+            .SeismicFFTStart = 1 : .SeismicFFTEnd = 100 : .AcousticFFTStart = 1 : .AcousticFFTEnd = 100
+            .CurvesStart = 1 : .CurvesEnd = 100 : .NumTimeMarks = 10 : .AutoHstTimeMarks = True
+            .AutoSeismicScale = True : .ManualSeismicScale = 0 : .MinSeismicScale = 0
+            .AutoAcousticScale = True : .ManualAcousticScale = 0 : .MinAcousticScale = 0
+            .LogoPath = "" : .UseLogo = False
+        End With
         Using closer As New ModalCloser, main As New MainForm
             Run(main, "createPreferencesDatabase", db)
             Run(main, "readCurvesXML")
@@ -361,6 +368,7 @@ Public Class PreferencesTests
 
             Edit(closer, Function(m) m.tsmiCurvesPreferences, Sub(p) p.btnCurveReset.PerformClick())
         End Using
+        AppMy.Forms.AddCurvesRange = Nothing
         Assert.Equal(defaults, sharedVariables.dsCurves.Tables("Titles").Rows.Count)
         Assert.DoesNotContain(">Copied<", File.ReadAllText(xml))
     End Sub
@@ -386,6 +394,7 @@ Public Class PreferencesTests
             Assert.True(stillOpen)
             Assert.Same(p.tpGeneral, p.TabControl1.SelectedTab)
         End Using
+        AppMy.Forms.AccessCode = Nothing
     End Sub
 
     <Fact>
@@ -460,6 +469,7 @@ Public Class PreferencesTests
             Run(review, "doCDCUpload", review.dgvRecords.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("Type").Value = "Heartbeat"))
             Assert.DoesNotContain("Upload to CDC Error", closer.AllText)
             review.Close()
+            AppMy.Forms.SelectCDCStation = Nothing
         End Using
         Using con As New MySql.Data.MySqlClient.MySqlConnection(connection)
             con.Open()
