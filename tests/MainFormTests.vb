@@ -14,8 +14,8 @@ Public Class MainFormTests
             form.Show()
             Assert.True(IsOpen("SplashScreen"))
             Assert.False(form.tsmiPreferences.Enabled)
-            Assert.True(WaitFor(Function() Not IsOpen("SplashScreen"), 8000))
-            Assert.True(WaitFor(Function() closer.Messages.Count > 0))
+            Assert.True(PumpUntil(Function() Not IsOpen("SplashScreen"), 8000))
+            Assert.True(PumpUntil(Function() closer.Messages.Count > 0))
             Assert.Contains("A new preferences database must be created", closer.AllText)
             Assert.EndsWith("/SDAV13/InnoSetup/Version.txt 200", site.NextRequest())
             Assert.True(form.tsmiComunication.Enabled And form.tsmiDataProcessing.Enabled And form.tsmiPreferences.Enabled And form.tsmiDocumentation.Enabled)
@@ -28,11 +28,11 @@ Public Class MainFormTests
     Public Sub UpdateCheckOffersANewerVersionAndIsQuietWhenUpToDate()
         Using closer As New ModalCloser(DialogResult.No), form As New MainForm
             site.Serve("13.0.1.0")
-            Run(form, "checkForUpdate")
+            CallOwn(form, "checkForUpdate")
             Assert.Contains("There is a new version available", closer.AllText)
             closer.Messages.Clear()
             site.Serve("13.0.0.0")
-            Run(form, "checkForUpdate")
+            CallOwn(form, "checkForUpdate")
             Assert.EndsWith("/SDAV13/InnoSetup/Version.txt 200", site.NextRequest())
             Application.DoEvents()
             Assert.Empty(closer.Messages)
@@ -43,22 +43,22 @@ Public Class MainFormTests
     Public Sub ExitAsksFirstAndNoKeepsTheProgramOpen()
         Using closer As New ModalCloser(DialogResult.No, DialogResult.No, DialogResult.Yes), form As New MainForm
             Dim e As New FormClosingEventArgs(CloseReason.UserClosing, False)
-            Run(form, "MainForm_FormClosing", form, e)
+            CallOwn(form, "MainForm_FormClosing", form, e)
             Assert.True(e.Cancel)
             Assert.Contains("Close program. Are you sure?", closer.AllText)
             e = New FormClosingEventArgs(CloseReason.UserClosing, False)
-            Run(form, "MainForm_FormClosing", form, e)
+            CallOwn(form, "MainForm_FormClosing", form, e)
             Assert.False(e.Cancel)
         End Using
     End Sub
 
     <Fact>
     Public Sub CreateAndSelectDatabaseKeepCurvesBesideIt()
-        Dim folder = NewFolder()
+        Dim folder = NewTestFolder()
         Dim db = Path.Combine(folder, "Preferences.db3")
         AppMy.Settings.PreferencesDatabase = ""
         Using closer As New ModalCloser, form As New MainForm
-            Using New DialogDriver(Sub(f) AnswerFile(f, db))
+            Using New DialogDriver(Sub(f) AnswerFileDialog(f, db))
                 form.tsmiCreateDatabase.PerformClick()
             End Using
             Assert.Contains("was created", closer.AllText)
@@ -74,7 +74,7 @@ Public Class MainFormTests
 
             AppMy.Settings.PreferencesDatabase = ""
             File.Delete(Path.Combine(folder, "Curves.xml"))
-            Using New DialogDriver(Sub(f) AnswerFile(f, db))
+            Using New DialogDriver(Sub(f) AnswerFileDialog(f, db))
                 form.tsmiOpenDatabase.PerformClick()
             End Using
             Assert.Equal(db, AppMy.Settings.PreferencesDatabase)
@@ -85,9 +85,9 @@ Public Class MainFormTests
 
     <Fact>
     Public Sub AGoneDatabaseIsReportedAndCleared()
-        AppMy.Settings.PreferencesDatabase = Path.Combine(NewFolder(), "Gone.db3")
+        AppMy.Settings.PreferencesDatabase = Path.Combine(NewTestFolder(), "Gone.db3")
         Using closer As New ModalCloser, form As New MainForm
-            Run(form, "testForPreferencesDatabase")
+            CallOwn(form, "testForPreferencesDatabase")
             Assert.Contains("The preferences database no longer exists", closer.AllText)
             Assert.Equal("", AppMy.Settings.PreferencesDatabase)
         End Using
@@ -96,7 +96,7 @@ Public Class MainFormTests
     <Fact>
     Public Sub EachManualOpensWithTheDesktopOpener()
         ' A stand-in opener first in PATH notes what it is asked to open.
-        Dim bin = NewFolder()
+        Dim bin = NewTestFolder()
         Dim log = Path.Combine(bin, "opened")
         File.WriteAllText(Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> " & log & vbLf)
         Process.Start("chmod", "+x " & Path.Combine(bin, "xdg-open")).WaitForExit()
@@ -112,7 +112,7 @@ Public Class MainFormTests
                     item.PerformClick()
                 Next
                 Assert.Equal("", closer.AllText)
-                Assert.True(WaitFor(Function() File.Exists(log) AndAlso File.ReadAllLines(log).Length = 24))
+                Assert.True(PumpUntil(Function() File.Exists(log) AndAlso File.ReadAllLines(log).Length = 24))
                 Dim opened = File.ReadAllLines(log)
                 Assert.Equal(24, opened.Distinct.Count)
                 Assert.All(opened, Sub(p) Assert.True(File.Exists(p) And p.Contains("/Documentation/") And p.EndsWith(".pdf"), p))
@@ -138,12 +138,12 @@ End Class
 ''' </summary>
 Public Module PrefTestSupport
     ''' <summary>Runs a form's own private method or handler, as its events would.</summary>
-    Public Function Run(target As Object, name As String, ParamArray args() As Object) As Object
+    Public Function CallOwn(target As Object, name As String, ParamArray args() As Object) As Object
         Return target.GetType.GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(target, args)
     End Function
 
     ''' <summary>Pumps the message loop until the condition holds (True) or the time is up (False).</summary>
-    Public Function WaitFor(condition As Func(Of Boolean), Optional milliseconds As Integer = 10000) As Boolean
+    Public Function PumpUntil(condition As Func(Of Boolean), Optional milliseconds As Integer = 10000) As Boolean
         Dim until = Now.AddMilliseconds(milliseconds)
         Do Until condition()
             If Now > until Then Return False
@@ -153,14 +153,14 @@ Public Module PrefTestSupport
         Return True
     End Function
 
-    Public Function NewFolder() As String
+    Public Function NewTestFolder() As String
         Dim folder = Path.Combine(Path.GetTempPath(), "pref-tests", Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(folder)
         Return folder
     End Function
 
     ''' <summary>Answers Mono's open or save file dialog with a path.</summary>
-    Public Sub AnswerFile(dialogForm As Form, fileName As String)
+    Public Sub AnswerFileDialog(dialogForm As Form, fileName As String)
         Dim owner = dialogForm.GetType.GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialogForm)
         Dim field = Function(name As String) GetType(FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner)
         CType(field("fileNameComboBox"), ComboBox).Text = fileName

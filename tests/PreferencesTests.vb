@@ -5,7 +5,7 @@ Public Class PreferencesTests
 
     ''' <summary>A new preferences database made by MainForm's own code, with Curves.xml beside it.</summary>
     Private Shared Function NewDatabase() As String
-        Dim db = Path.Combine(NewFolder(), "Preferences.db3")
+        Dim db = Path.Combine(NewTestFolder(), "Preferences.db3")
         ' The values that OK checks, in the forms that Preferences itself saves.
         With AppMy.Settings
             .SeismicPrecision = "G3" : .AcousticPrecision = "G3" : .TimePrecision = "G7" : .ImageResolution = 1.5625
@@ -16,8 +16,8 @@ Public Class PreferencesTests
             .LogoPath = "" : .UseLogo = False
         End With
         Using closer As New ModalCloser, main As New MainForm
-            Run(main, "createPreferencesDatabase", db)
-            Run(main, "readCurvesXML")
+            CallOwn(main, "createPreferencesDatabase", db)
+            CallOwn(main, "readCurvesXML")
         End Using
         Return db
     End Function
@@ -164,7 +164,7 @@ Public Class PreferencesTests
     Public Sub LogoIsPickedPreviewedSavedAndSeenAgain()
         NewDatabase()
         AppMy.Settings.LogoUnits = "in"
-        Dim logo = Path.Combine(NewFolder(), "logo.png")
+        Dim logo = Path.Combine(NewTestFolder(), "logo.png")
         Using bmp As New Bitmap(192, 96)
             Graphics.FromImage(bmp).Clear(Color.Red)
             bmp.Save(logo, Imaging.ImageFormat.Png)
@@ -172,7 +172,7 @@ Public Class PreferencesTests
         Dim previewed As Boolean
         Using closer As New ModalCloser
             Edit(closer, Function(m) m.tsmiLogoPreferences, Sub(p)
-                     Using New DialogDriver(Sub(f) AnswerFile(f, logo))
+                     Using New DialogDriver(Sub(f) AnswerFileDialog(f, logo))
                          p.btnBrowseLogo.PerformClick()
                      End Using
                      Assert.NotNull(p.pbLogo.Image)
@@ -213,7 +213,7 @@ Public Class PreferencesTests
     <Fact>
     Public Sub HeadingsAreAddedAndImportedFromAV12Database()
         Dim db = NewDatabase()
-        Dim v12 = Path.Combine(NewFolder(), "V12.db3")
+        Dim v12 = Path.Combine(NewTestFolder(), "V12.db3")
         SQLiteConnection.CreateFile(v12)
         Using con As New SQLiteConnection("Data Source=" & v12 & ";Version=3;")
             con.Open()
@@ -225,7 +225,7 @@ Public Class PreferencesTests
                      p.tbHeadingCode.Text = "H1"
                      p.tbHeading.Text = "Main site"
                      p.btnAddUpdateHeading.PerformClick()
-                     Using New DialogDriver(Sub(f) AnswerFile(f, v12))
+                     Using New DialogDriver(Sub(f) AnswerFileDialog(f, v12))
                          p.tsbImportHeadings.PerformClick()
                      End Using
                  End Sub)
@@ -238,7 +238,7 @@ Public Class PreferencesTests
     <Fact>
     Public Sub RemoteEntriesAreCheckedAddedAndImportedFromAV12Database()
         Dim db = NewDatabase()
-        Dim v12 = Path.Combine(NewFolder(), "V12.db3")
+        Dim v12 = Path.Combine(NewTestFolder(), "V12.db3")
         SQLiteConnection.CreateFile(v12)
         Using con As New SQLiteConnection("Data Source=" & v12 & ";Version=3;")
             con.Open()
@@ -253,7 +253,7 @@ Public Class PreferencesTests
                      p.tbIP_DNS.Text = "127.0.0.1"
                      p.ntbPort.Text = "4001"
                      p.btnAddUpdateRemote.PerformClick()
-                     Using New DialogDriver(Sub(f) AnswerFile(f, v12))
+                     Using New DialogDriver(Sub(f) AnswerFileDialog(f, v12))
                          p.tsbImportRemote.PerformClick()
                      End Using
                  End Sub)
@@ -407,14 +407,14 @@ Public Class PreferencesTests
             p.tbCDCServerURL.Text = cdcServer
             p.tbCDCDatabaseName.Text = cdcDatabase
             p.tbCDCUserName.Text = cdcUser
-            Run(p, "BtnCDCTest_Click", p.btnCDCTest, EventArgs.Empty)
+            CallOwn(p, "BtnCDCTest_Click", p.btnCDCTest, EventArgs.Empty)
             Assert.Contains("must be entered", closer.AllText)
             p.tbCDCPassword.Text = "not the password"
-            Run(p, "BtnCDCTest_Click", p.btnCDCTest, EventArgs.Empty)
+            CallOwn(p, "BtnCDCTest_Click", p.btnCDCTest, EventArgs.Empty)
             Assert.Contains("Authentication Failed!", closer.AllText)
             Assert.Equal("", AppMy.Settings.CDCUserName)
             p.tbCDCPassword.Text = cdcPassword
-            Run(p, "BtnCDCTest_Click", p.btnCDCTest, EventArgs.Empty)
+            CallOwn(p, "BtnCDCTest_Click", p.btnCDCTest, EventArgs.Empty)
             Assert.Contains("Authentication Succeeded!", closer.AllText)
         End Using
         Assert.Equal(cdcServer, AppMy.Settings.CDCServer)
@@ -425,7 +425,7 @@ Public Class PreferencesTests
 
     <Fact>
     Public Sub AddToCDCUploadsTheSelectedRecordsToTheChosenStation()
-        Dim folder = NewFolder()
+        Dim folder = NewTestFolder()
         Dim evt = Records.RecordMaker.WriteFile(New Records.RecordSpec With {.Kind = Records.RecordKind.Evt, .SerialNumber = 4321, .EventNumber = 7}, folder)
         Records.RecordMaker.WriteFile(New Records.RecordSpec With {.Kind = Records.RecordKind.Hbt, .RecordDate = New Date(2024, 5, 6, 7, 8, 9)}, folder)
         AppMy.Settings.CDCServer = cdcServer
@@ -448,9 +448,9 @@ Public Class PreferencesTests
             review.tbDataPath.Text = folder
             review.rbStandardRecords.Checked = True
             review.btnLoadRecords.PerformClick()
-            Assert.True(WaitFor(Function() review.dgvRecords.Rows.Count = 2 And review.btnLoadRecords.Enabled))
+            Assert.True(PumpUntil(Function() review.dgvRecords.Rows.Count = 2 And review.btnLoadRecords.Enabled))
             review.tsbSelectAll.PerformClick()
-            Assert.True(WaitFor(Function() review.recordsSelected = 1))
+            Assert.True(PumpUntil(Function() review.recordsSelected = 1))
             review.tsmiCDC.PerformClick()
             Assert.Contains("There CDC credentials are invalid.", closer.AllText)
 
@@ -466,7 +466,7 @@ Public Class PreferencesTests
             Assert.Contains("Upload Complete!", closer.AllText)
             Assert.Equal(station, review.cdcStationID)
             ' The grid will not tick a heartbeat, so its row is handed to the upload directly.
-            Run(review, "doCDCUpload", review.dgvRecords.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("Type").Value = "Heartbeat"))
+            CallOwn(review, "doCDCUpload", review.dgvRecords.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("Type").Value = "Heartbeat"))
             Assert.DoesNotContain("Upload to CDC Error", closer.AllText)
             review.Close()
             AppMy.Forms.SelectCDCStation = Nothing
