@@ -486,6 +486,9 @@ Public Class PreferencesTests
                 Assert.Equal(New DateTime(2024, 5, 6, 7, 8, 9), reader("eventdatetime"))
                 Assert.False(reader.Read())
             End Using
+            Dim remove As New MySql.Data.MySqlClient.MySqlCommand("DELETE FROM records WHERE stationid=@station; DELETE FROM stations WHERE stationid=@station", con)
+            remove.Parameters.AddWithValue("@station", station)
+            remove.ExecuteNonQuery()
         End Using
     End Sub
 End Class
