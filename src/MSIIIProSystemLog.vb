@@ -178,7 +178,7 @@ Public Class MSIIIProSystemLog
         Dim bottomMargin As Single = My.Settings.LogMarginBottom
         Dim scale As Single = 1.0
 
-        If docToPrint Is Nothing Then    ' to InsureTheImageIsPrintedProperly 
+        If sender Is Nothing Then    ' to InsureTheImageIsPrintedProperly 
             'force Resolution to 100 dpi for preview and pdf
             scale = My.Settings.ImageResolution
             leftMargin *= scale
@@ -268,14 +268,17 @@ Public Class MSIIIProSystemLog
                     gr.Clear(Color.White) ' good idea to clear bitmap before reusing for next printing
                     Dim page = New PdfPage
                     document.Pages.Add(page)
-                    docToPrint.Print()
+                    ' The page is drawn into the bitmap by the code that prints it (sender Nothing).
+                    Dim pageArgs As New PrintPageEventArgs(gr, New Rectangle(0, 0, imageWidth, imageHeight), New Rectangle(0, 0, imageWidth, imageHeight), docToPrint.DefaultPageSettings)
+                    docToPrint_PrintPage(Nothing, pageArgs)
+                    done = Not pageArgs.HasMorePages
                     Dim xgr As XGraphics = XGraphics.FromPdfPage(page)
                     Dim stream As New System.IO.MemoryStream()
                     scaledImage.Save(stream, Imaging.ImageFormat.Bmp)
                     Dim img As XImage = XImage.FromStream(stream)
                     xgr.DrawImage(img, 0, 0, page.Width, page.Height)
                     My.Application.DoEvents()
-                Loop While done
+                Loop Until done
                 document.Save(saveFileDialog.FileName)
                 document.Close()
 

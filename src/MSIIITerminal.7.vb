@@ -209,10 +209,11 @@ Partial Public Class MSIIITerminal
                     If sentence.Length > 0 Then
                         Return sentence
                     End If
-                ElseIf (s.Contains("ER") Or s.Contains("HB") And sentence.Contains(vbCr) = True) Then
+                ElseIf ((s.Contains("ER") Or s.Contains("HB")) And sentence.Contains(vbCr) = True) Then
+                    ' The mode comes first: ER 0|1, "2 HH MM" or "3 n"; HB 0 or "1 HH MM".
                     Dim num As Integer = 0
-                    If (Integer.TryParse(sentence, num) = True) Then
-                        If (num = 1 Or num = 0) Then
+                    If (Integer.TryParse(Trim(sentence).Split(" "c)(0), num) = True) Then
+                        If (num >= 0 And num <= 3) Then
                             ' The line ending is stripped so callers can compare the reply to "0"
                             ' or "1" directly.
                             Return sentence.Replace(vbCrLf, "")
