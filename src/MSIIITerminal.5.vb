@@ -98,7 +98,7 @@ Partial Public Class MSIIITerminal
 
                 End If
 
-            ElseIf row.Cells(0).Value.ToString.Contains("Interval") And row.Cells(2).FormattedValue.ToString.Length > 0 Then
+            ElseIf row.Cells(0).Value.ToString.Contains("Histogram Interval") And row.Cells(2).FormattedValue.ToString.Length > 0 Then
 
                 If CInt(row.Cells(1).Value) <> CInt(row.Cells(2).Value) Then
 
@@ -205,16 +205,16 @@ Partial Public Class MSIIITerminal
             ElseIf row.Cells(0).Value.ToString = "Interval Timer On Enabled" And row.Cells(2).FormattedValue.ToString.Length > 0 Then
 
                 'Change the interval timer on enabled state.
-                If CInt(row.Cells(1).Value) <> CInt(row.Cells(2).Value) Then
+                If row.Cells(1).Value <> row.Cells(2).Value Then
 
                     ' Every timer row, edited or not, loads its field. The final HIT command must
                     ' carry all five values, and this flag only says whether any of them changed.
                     setIntervalTimer = True
-                    intervalTimerStartOn = CInt(row.Cells(2).Value)
+                    intervalTimerStartOn = If(row.Cells(2).Value = "On", 1, 0)
 
                 Else
 
-                    intervalTimerStartOn = CInt(row.Cells(1).Value)
+                    intervalTimerStartOn = If(row.Cells(1).Value = "On", 1, 0)
 
                 End If
 
