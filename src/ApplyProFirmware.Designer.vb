@@ -42,7 +42,7 @@ Partial Class ApplyProFirmware
         'lblStatus
         '
         Me.lblStatus.AutoSize = True
-        Me.lblStatus.Location = New System.Drawing.Point(12, 62)
+        Me.lblStatus.Location = New System.Drawing.Point(12, 40)
         Me.lblStatus.Name = "lblStatus"
         Me.lblStatus.Size = New System.Drawing.Size(83, 13)
         Me.lblStatus.TabIndex = 4
@@ -50,14 +50,14 @@ Partial Class ApplyProFirmware
         '
         'pbUpdate
         '
-        Me.pbUpdate.Location = New System.Drawing.Point(15, 82)
+        Me.pbUpdate.Location = New System.Drawing.Point(15, 60)
         Me.pbUpdate.Name = "pbUpdate"
         Me.pbUpdate.Size = New System.Drawing.Size(320, 20)
         Me.pbUpdate.TabIndex = 5
         '
         'btnApply
         '
-        Me.btnApply.Location = New System.Drawing.Point(187, 116)
+        Me.btnApply.Location = New System.Drawing.Point(187, 94)
         Me.btnApply.Name = "btnApply"
         Me.btnApply.Size = New System.Drawing.Size(67, 23)
         Me.btnApply.TabIndex = 0
@@ -66,7 +66,7 @@ Partial Class ApplyProFirmware
         '
         'btnCancel
         '
-        Me.btnCancel.Location = New System.Drawing.Point(268, 116)
+        Me.btnCancel.Location = New System.Drawing.Point(268, 94)
         Me.btnCancel.Name = "btnCancel"
         Me.btnCancel.Size = New System.Drawing.Size(67, 23)
         Me.btnCancel.TabIndex = 1
@@ -82,7 +82,7 @@ Partial Class ApplyProFirmware
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(350, 152)
+        Me.ClientSize = New System.Drawing.Size(350, 130)
         Me.Controls.Add(Me.btnCancel)
         Me.Controls.Add(Me.btnApply)
         Me.Controls.Add(Me.pbUpdate)

@@ -502,6 +502,46 @@ Public Class TerminalTests
     End Sub
 #End Region
 
+#Region "Reply checks"
+    ' MSIIITerminal.readStream picks its check by a substring of the command, first match wins.
+    <Theory>
+    <InlineData("SM HI", "HI BUSY" & vbCrLf, "HI BUSY" & vbCrLf)>
+    <InlineData("SSP 1", "1 10.24 0 0" & vbCrLf, "1 10.24 0 0" & vbCrLf)>
+    <InlineData("HIT", "0 8 0 17 0" & vbCrLf, "0 8 0 17 0" & vbCrLf)>
+    <InlineData("SP", "900" & vbCrLf, "900")>
+    <InlineData("RT", "200000" & vbCrLf, "Timeout")>
+    <InlineData("TA", "33424" & vbCrLf, "656")>
+    <InlineData("TS", "32768" & vbCrLf, "Timeout")>
+    <InlineData("EM", "Erase Complete" & vbCrLf, "Erase Complete" & vbCrLf)>
+    <InlineData("ER", "3 4" & vbCrLf, "3 4")>
+    <InlineData("HB", "1 06 30" & vbCrLf, "1 06 30")>
+    <InlineData("TDL", "Time: 2024-03-05 08:00:00 Entry 1: Power on" & vbCrLf, "Time: 2024-03-05 08:00:00 Entry 1: Power on" & vbCrLf)>
+    <InlineData("COMP 0", "Compression Disabled" & vbCrLf, "Compression Disabled" & vbCrLf)>
+    Public Sub TheReplyCheckOfEachCommand(command As String, reply As String, expected As String)
+        AppMy.Settings.Latency = 1
+        Using terminal As New MSIIITerminal
+            MainForm.stream = New ReplyStream(reply)
+            Assert.Equal(expected, CStr(Run(terminal, "sendCommand", command & vbCr)))
+        End Using
+    End Sub
+
+    ' The III takes its sample rate in units of 1024 samples per second, the Pro in samples per second.
+    <Theory>
+    <InlineData("Mini-Seis III", "RT 2" & vbCr)>
+    <InlineData("Mini-Seis III Pro", "RT 2048" & vbCr)>
+    Public Sub TheSampleRateIsSentAsTheModelTakesIt(model As String, sent As String)
+        AppMy.Settings.Latency = 1
+        instrumentType = model
+        Using terminal As New MSIIITerminal
+            Dim line As New ReplyStream("2048" & vbCrLf)
+            MainForm.stream = line
+            terminal.dgvReview.Rows.Add("Sample Rate (sps)", "1024", "2048")
+            Assert.True(CBool(Run(terminal, "setSamplerate", terminal.dgvReview.Rows(0))))
+            Assert.Equal(sent, line.Sent)
+        End Using
+    End Sub
+#End Region
+
 #Region "Helpers"
     ''' <summary>MSIIITerminal (its default instance, as the program opens it) after local contact.</summary>
     Private Shared Function Open(unit As StandIn) As MSIIITerminal
@@ -634,3 +674,57 @@ Friend Module TerminalTestSupport
         Return folder & "/"
     End Function
 End Module
+
+''' <summary>
+''' A line on which the unit gives one answer, for the reply checks: what is written is kept, and a
+''' read with nothing left fails as a read timeout does.
+''' </summary>
+Friend Class ReplyStream
+    Inherits Stream
+    Private ReadOnly answer() As Byte
+    Private taken As Integer
+    Public Sent As String = ""
+
+    Public Sub New(reply As String)
+        answer = Text.Encoding.GetEncoding(28591).GetBytes(reply)
+    End Sub
+
+    Public Overrides Function Read(buffer() As Byte, offset As Integer, count As Integer) As Integer
+        If taken >= answer.Length Then Throw New IOException("The operation has timed out.")
+        Dim n As Integer = Math.Min(count, answer.Length - taken)
+        Array.Copy(answer, taken, buffer, offset, n)
+        taken += n
+        Return n
+    End Function
+
+    Public Overrides Sub Write(buffer() As Byte, offset As Integer, count As Integer)
+        Sent &= Text.Encoding.GetEncoding(28591).GetString(buffer, offset, count)
+    End Sub
+
+    Public Overrides Property ReadTimeout As Integer
+    Public Overrides ReadOnly Property CanTimeout As Boolean = True
+    Public Overrides ReadOnly Property CanRead As Boolean = True
+    Public Overrides ReadOnly Property CanWrite As Boolean = True
+    Public Overrides ReadOnly Property CanSeek As Boolean = False
+    Public Overrides ReadOnly Property Length As Long
+        Get
+            Throw New NotSupportedException
+        End Get
+    End Property
+    Public Overrides Property Position As Long
+        Get
+            Throw New NotSupportedException
+        End Get
+        Set(value As Long)
+            Throw New NotSupportedException
+        End Set
+    End Property
+    Public Overrides Sub Flush()
+    End Sub
+    Public Overrides Function Seek(offset As Long, origin As SeekOrigin) As Long
+        Throw New NotSupportedException
+    End Function
+    Public Overrides Sub SetLength(value As Long)
+        Throw New NotSupportedException
+    End Sub
+End Class
