@@ -359,6 +359,8 @@ Public Class Unit
                 Return list()
             Case "DL"
                 Return download(a)
+            Case "FW", "FL", "FE"
+                Return firmwareAnswer(t(0).ToUpperInvariant, line)
         End Select
         Return text("?")
     End Function
