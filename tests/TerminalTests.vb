@@ -304,7 +304,7 @@ Public Class TerminalTests
             Assert.Equal({Today.AddDays(-100).ToString("d"), Today.AddDays(-90).ToString("d"), notApplicable,
                           If(model.Contains("Pro"), Today.AddDays(-90).ToString("d"), "Not Applicable")}, dates)
 
-            ' Without lab and licence codes the terminal refuses to set calibration information.
+            ' With wrong lab and licence codes the terminal refuses to set calibration information.
             terminal.tsmiUploadSNCal.PerformClick()
             Assert.Contains("You do not have the proper codes to access this feature.", closer.AllText)
             Assert.Null(driver.Shown(Of SetCalInformation))
@@ -346,7 +346,8 @@ Public Class TerminalTests
                        End Sub)
             terminal.tsmiLabCodes.PerformClick()
             Assert.Contains("Invalid Lab Code", closer.AllText)
-            Assert.Equal("", AppMy.Settings.LabPassword)
+            Assert.Equal("12345", AppMy.Settings.LabPassword)
+            Assert.Equal("99999", AppMy.Settings.LicensePassword)
             Assert.True(terminal.Visible)
             Close(terminal)
         End Using
@@ -433,10 +434,11 @@ Public Class TerminalTests
     Public Sub MSTerminalOneKeyCommands(item As String)
         Using unit As New StandIn("Mini-Seis", "1234", "10.2"), closer As New ModalCloser
             Dim terminal As MSTerminal = OpenMS(unit)
+            AppMy.Settings.Latency = 3
             Dim started As Date = Now
             CType(GetType(MSTerminal).GetProperty(item, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(terminal), ToolStripMenuItem).PerformClick()
-            ' The unit answers at once, and the action takes its answer off the line.
-            Assert.True((Now - started).TotalMilliseconds < 900)
+            ' The unit answers at once (well within the latency), and the action takes its answer off the line.
+            Assert.True((Now - started).TotalMilliseconds < 2000)
             Dim until As Date = Now.AddMilliseconds(1200)
             PumpUntil(Function() Now > until)
             Assert.Equal("", terminal.TextBox1.Text)
@@ -587,13 +589,13 @@ End Class
 
 ''' <summary>Helpers of the terminal and firmware tests.</summary>
 Friend Module TerminalTestSupport
-    ''' <summary>The settings the jobs read; no lab or licence code is held.</summary>
+    ''' <summary>The settings the jobs read; the lab and licence codes held are wrong ones.</summary>
     Sub Prepare()
         AppMy.Settings.Latency = 1
         AppMy.Settings.Retries = 2
         AppMy.Settings.BaudRate = 19200
-        AppMy.Settings.LabPassword = ""
-        AppMy.Settings.LicensePassword = ""
+        AppMy.Settings.LabPassword = "12345"
+        AppMy.Settings.LicensePassword = "99999"
         Communication.cancel = False
         useSN = False
     End Sub
