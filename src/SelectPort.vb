@@ -51,12 +51,14 @@ Public Class SelectPort
             MessageBox.Show(ex.Message, "Open Com Port", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
-        portTimer.Stop()
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub Cancel_Button_Click(sender As Object, e As EventArgs) Handles Cancel_Button.Click
-        portTimer.Stop()
         Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+    End Sub
+
+    Private Sub SelectPort_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        portTimer.Stop()
     End Sub
 End Class
