@@ -41,7 +41,7 @@ Partial Public Class AdvancedAnalysisParameters
     ''' Shows only the tab that matches the current analysis and fills just that tab. The other
     ''' tabs' boxes keep their designer values.
     ''' </summary>
-    Private Sub AdvancedAnalysisParameters_Load(sender As Object, e As EventArgs)
+    Private Sub AdvancedAnalysisParameters_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         With Me.TabControl1
             ' All five pages are removed first so that at most one page, the one for the current
             ' analysis, is added back below.

@@ -334,4 +334,115 @@ Partial Public Class Analyze
         My.Computer.FileSystem.WriteAllBytes(CStr(ReviewAnalyze.dgvRows(recordCounter).Cells("Path").Value), theData, False)
     End Sub
 
+    ''' <summary>
+    ''' The left and right arrow keys move the locator one sample, within the window.
+    ''' </summary>
+    Private Sub pbAnalysis_KeyDown(sender As Object, e As KeyEventArgs) Handles pbAnalysis.KeyDown
+        If processType = 6 Or Not nudLocator.Enabled Then Return
+        If e.KeyCode = Keys.Left And nudLocator.Value > Math.Max(windowLeft, nudLocator.Minimum) Then
+            nudLocator.Value -= 1
+        ElseIf e.KeyCode = Keys.Right And nudLocator.Value < Math.Min(windowRight, nudLocator.Maximum) Then
+            nudLocator.Value += 1
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' A PictureBox cannot take the focus, so the arrow keys are handed to pbAnalysis.KeyDown here,
+    ''' unless a text box or the locator box has the focus and uses them itself.
+    ''' </summary>
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
+        If (keyData = Keys.Left Or keyData = Keys.Right) And Not TypeOf ActiveControl Is TextBoxBase And Not TypeOf ActiveControl Is UpDownBase Then
+            pbAnalysis_KeyDown(pbAnalysis, New KeyEventArgs(keyData))
+            Return True
+        End If
+        Return MyBase.ProcessCmdKey(msg, keyData)
+    End Function
+
+    ''' <summary>
+    ''' The graph is drawn at the picture box size, so it is drawn again at the new size. Nothing is
+    ''' drawn before the first record has been shown.
+    ''' </summary>
+    Private Sub pbAnalysis_Resize(sender As Object, e As EventArgs) Handles pbAnalysis.Resize
+        If bw Is Nothing Or startView Is Nothing Or pbAnalysis.Width = 0 Or pbAnalysis.Height = 0 Then Return
+        runAnalysis()
+    End Sub
+
+    Private Sub tsmiDistribution_Click(sender As Object, e As EventArgs) Handles tsmiDistribution.Click
+        ' The distribution is scaled to the larger peak of the two sensor sets.
+        AmplitudeDistribution.ppv = CSng(summary("PPV"))
+        If summary("Channels") > 4 Then
+            If CSng(summary("PPV2")) > AmplitudeDistribution.ppv Then AmplitudeDistribution.ppv = CSng(summary("PPV2"))
+        End If
+        AmplitudeDistribution.ShowDialog()
+        AmplitudeDistribution.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Turns the horizontal offset correction on or off. On, the radial and transverse channels
+    ''' are turned through Offset.angle; off, the record is read again from its file.
+    ''' </summary>
+    Private Sub tsmiOffsetCorrect_Click(sender As Object, e As EventArgs) Handles tsmiOffsetCorrect.Click
+        If isCorrected Then
+            getRecord()
+        ElseIf Offset.ShowDialog() = DialogResult.OK Then
+            correctOffset(1, 3)
+            If summary("Channels") > 4 Then correctOffset(5, 7)
+            getPeakPointers(wave, summary)
+            isCorrected = True
+            tsmiOffsetCorrect.Checked = True
+            runAnalysis()
+        End If
+        Offset.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' The geophone's radial axis lies angle degrees off the line to the source, so each sample
+    ''' of the radial and transverse pair is turned back through that angle.
+    ''' </summary>
+    Private Sub correctOffset(radial As Integer, transverse As Integer)
+        Dim radians As Double = Offset.angle * Math.PI / 180
+        For i As Integer = 0 To wave.GetUpperBound(1)
+            Dim r As Single = wave(radial, i)
+            Dim t As Single = wave(transverse, i)
+            wave(radial, i) = CSng(r * Math.Cos(radians) + t * Math.Sin(radians))
+            wave(transverse, i) = CSng(t * Math.Cos(radians) - r * Math.Sin(radians))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Prints one page for each record, as Preview All Records shows them.
+    ''' </summary>
+    Private Sub tsmiPrintAll_Click(sender As Object, e As EventArgs) Handles tsmiPrintAll.Click
+        printAll = True
+        printCounter = 0
+        Dim counter As Integer = recordCounter
+        Using diag As New PrintDialog
+            diag.Document = docToPrint
+            If diag.ShowDialog = DialogResult.OK Then
+                docToPrint.Print()
+            End If
+        End Using
+        recordCounter = counter
+        getRecord()
+    End Sub
+
+    Private Sub tsmiRMS_Click(sender As Object, e As EventArgs) Handles tsmiRMS.Click
+        clearAnalysisChecks()
+        needRMs = True
+        tsmiRMS.CheckState = CheckState.Checked
+        runAnalysis()
+    End Sub
+
+    Private Sub tsmiDRARONIAExport_Click(sender As Object, e As EventArgs) Handles tsmiDRARONIAExport.Click
+        If summary("Type") = "Waveform" Then
+            DRARONIADataExport.ShowDialog()
+        Else
+            MessageBox.Show("This menu selection can only be used with a waveform data file.", "Non-Waveform Data File", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End If
+    End Sub
+
+    Private Sub tsmiCloseForm_Click(sender As Object, e As EventArgs) Handles tsmiCloseForm.Click
+        Me.Close()
+    End Sub
+
 End Class

@@ -230,6 +230,7 @@ Partial Public Class Analyze
       ' CompareOffset is a stored setting and is cleared for every new record.
       My.Settings.CompareOffset = 0
       isCorrected = False
+      tsmiOffsetCorrect.Checked = False
       locatorTop = 0
    End Sub
    Private Sub initializeView()

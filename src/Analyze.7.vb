@@ -422,6 +422,7 @@ Partial Public Class Analyze
         tsmiResponseSpectra.CheckState = CheckState.Unchecked
         tsmiResponseWaveform.CheckState = CheckState.Unchecked
         tsmiPonderation.CheckState = CheckState.Unchecked
+        tsmiRMS.CheckState = CheckState.Unchecked
 
     End Sub
     Private Sub btnChangeParameters_Click(sender As Object, e As EventArgs) Handles btnChangeParameters.Click
@@ -498,7 +499,7 @@ Partial Public Class Analyze
 
 #Region "Save a Text File"
 
-    Private Sub tsmiSaveAsText_Click(sender As Object, e As EventArgs) Handles tsmiSaveAsText.Click
+    Private Sub tsmiSaveAsText_Click(sender As Object, e As EventArgs) Handles tsmiSaveAsText.Click, tsmiSaveAllAsText.Click
 
         'Select the type of file to save.
         If My.Settings.SaveAsType = "Text" Then
@@ -526,7 +527,19 @@ Partial Public Class Analyze
                 My.Settings.SaveAsType = "XML"
             End If
             My.Settings.Save()
-            saveAsTextXML()
+            If sender Is tsmiSaveAllAsText Then
+                ' Every record is loaded and saved in turn, then the current one is shown again.
+                Dim temp As Integer = recordCounter
+                For i As Integer = 0 To ReviewAnalyze.dgvRows.Count - 1
+                    recordCounter = i
+                    getRecord()
+                    saveAsTextXML()
+                Next
+                recordCounter = temp
+                getRecord()
+            Else
+                saveAsTextXML()
+            End If
         End If
 
         ' Disposed on cancel as well, so the next open re-reads the settings.

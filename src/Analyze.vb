@@ -22,7 +22,7 @@ Partial Public Class Analyze
     ''' Because it is WithEvents, assigning a new PrintDocument moves any Handles-based handlers
     ''' from the old instance to the new one, and setting it to Nothing detaches them.
     ''' </summary>
-    Private WithEvents docToPrint As PrintDocument
+    Private WithEvents docToPrint As New PrintDocument
     Private recordCounter As Integer ' iterator
     Private locatorTop As Single ' coordinate of top of locator
     Private topLeft As Point ' coordinates of top left of event plot
