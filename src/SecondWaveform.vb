@@ -22,10 +22,11 @@ Public Class SecondWaveform
             Exit Sub
         End If
 
-        ' The readers fill summary and wave, so the current record's are kept and put back.
+        ' The readers fill summary, wave and waveCal, so the current record's are kept and put back.
         Dim file As String = dgvRecords.CurrentRow.Cells("Path").Value
         Dim currentSummary As Dictionary(Of String, String) = summary
         Dim currentWave(,) As Single = wave
+        Dim currentCal(,) As Integer = waveCal
         Dim loaded As Boolean = False
         Try
             Dim bytes() As Byte = My.Computer.FileSystem.ReadAllBytes(file)
@@ -43,6 +44,7 @@ Public Class SecondWaveform
         End Try
         summary = currentSummary
         wave = currentWave
+        waveCal = currentCal
 
         If loaded Then
             Me.DialogResult = Windows.Forms.DialogResult.OK

@@ -79,8 +79,8 @@ Public Class ShowRecords
                         Exit Sub
                     Else
                         ReviewAnalyze.useAcousticRange = True
-                        ReviewAnalyze.seismicRange(0) = CSng(ntbAcousticFrom.Text)
-                        ReviewAnalyze.seismicRange(1) = CSng(ntbAcousticTo.Text)
+                        ReviewAnalyze.acousticRange(0) = CSng(ntbAcousticFrom.Text)
+                        ReviewAnalyze.acousticRange(1) = CSng(ntbAcousticTo.Text)
                     End If
                 Else
                     ReviewAnalyze.useAcousticRange = False
