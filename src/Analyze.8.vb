@@ -226,7 +226,7 @@ Partial Public Class Analyze
 
             ' Example: record "Site1.dat" with processType 1 gives "Site1 FFT", then "<path>\Site1
             ' FFT.png". ChangeExtension replaces any text after a dot in the suffixed name.
-            file = path & "\" & IO.Path.ChangeExtension(file, selectedType)
+            file = IO.Path.Combine(path, IO.Path.ChangeExtension(file, selectedType))
 
             If My.Computer.FileSystem.FileExists(file) Then
                 ' The default button is No, so pressing Enter keeps the existing file.

@@ -847,6 +847,17 @@ Public Class PrintRecords
                                                         ElseIf testStatus3 = "Cancel" Then
                                                             Exit Sub
                                                         End If
+                                                    Else
+                                                        Dim testStatus3 As String
+                                                        testStatus3 = testImageExists(fldDlg.SelectedPath, dgvr, "Standard", extType, imageName)
+                                                        If testStatus3 = "Yes" Then
+                                                            g.Clear(Color.White)
+                                                            hiProcessType = 0
+                                                            doPrint(dgvr, Nothing, g, imageWidth, imageHeight, Nothing, 0, 0, False, False, "")
+                                                            myImage.Save(imageName, fileType)
+                                                        ElseIf testStatus3 = "Cancel" Then
+                                                            Exit Sub
+                                                        End If
                                                     End If
                                                 End If
                                             End If
@@ -897,19 +908,19 @@ Public Class PrintRecords
     ''' </summary>
     Private Function testImageExists(ByVal selectedPath As String, ByVal row As DataGridViewRow, ByVal process As String, ByVal selectedType As String, ByRef imageName As String) As String
         'test if filename already exists in the output folder, ask the user if file should be replaced if it exists
-        imageName = selectedPath & "\" & System.IO.Path.ChangeExtension(My.Computer.FileSystem.GetName(CStr(row.Cells("Record").Value)), selectedType)
+        imageName = System.IO.Path.Combine(selectedPath, System.IO.Path.ChangeExtension(My.Computer.FileSystem.GetName(CStr(row.Cells("Record").Value)), selectedType))
         If process = "Standard" Then
-            imageName = selectedPath & "\" & System.IO.Path.ChangeExtension(My.Computer.FileSystem.GetName(CStr(row.Cells("Record").Value)), selectedType)
+            imageName = System.IO.Path.Combine(selectedPath, System.IO.Path.ChangeExtension(My.Computer.FileSystem.GetName(CStr(row.Cells("Record").Value)), selectedType))
         ElseIf process = "FFT" Then
             ' The other page types add a suffix before the extension, so "A1.evt" gives
             ' "A1FFT.png" and no page overwrites another.
-            imageName = selectedPath & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(row.Cells("Record").Value)) & "FFT." & selectedType
+            imageName = System.IO.Path.Combine(selectedPath, System.IO.Path.GetFileNameWithoutExtension(CStr(row.Cells("Record").Value)) & "FFT." & selectedType)
         ElseIf process = "Curves" Then
-            imageName = selectedPath & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(row.Cells("Record").Value)) & "Curves." & selectedType
+            imageName = System.IO.Path.Combine(selectedPath, System.IO.Path.GetFileNameWithoutExtension(CStr(row.Cells("Record").Value)) & "Curves." & selectedType)
         ElseIf process = "Acceleration" Then
-            imageName = selectedPath & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(row.Cells("Record").Value)) & "Acceleration." & selectedType
+            imageName = System.IO.Path.Combine(selectedPath, System.IO.Path.GetFileNameWithoutExtension(CStr(row.Cells("Record").Value)) & "Acceleration." & selectedType)
         ElseIf process = "Displacement" Then
-            imageName = selectedPath & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(row.Cells("Record").Value)) & "Displacement." & selectedType
+            imageName = System.IO.Path.Combine(selectedPath, System.IO.Path.GetFileNameWithoutExtension(CStr(row.Cells("Record").Value)) & "Displacement." & selectedType)
         End If
 
         If My.Computer.FileSystem.FileExists(imageName) Then   'test if file exists

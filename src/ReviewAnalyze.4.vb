@@ -239,6 +239,9 @@ Partial Public Class ReviewAnalyze
         Using g As Graphics = Graphics.FromImage(myImage)
             g.Clear(Color.White)
             Try
+                ' The thumbnail and the preview show the whole record.
+                windowLeft = 1
+                If summary("Type") = "Cal" Then windowRight = CInt(summary("CalSamples")) Else windowRight = CInt(summary("Samples"))
                 If LCase(file).Contains(".evt") Or LCase(file).Contains(".proevt") Then
                     getWaveformData(LCase(file), bytes)
                     If wave IsNot Nothing Then

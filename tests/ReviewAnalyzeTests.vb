@@ -1,0 +1,381 @@
+Imports System.Reflection
+Imports System.Threading
+Imports Records
+
+''' <summary>
+''' Review and Analyze under test: a folder of records from the record maker, the window opened as
+''' MainForm opens it (its default instance), and the dialogs that the jobs open answered from a
+''' timer (file and folder dialogs and the program's own dialogs).
+''' </summary>
+Friend Module ReviewSupport
+
+    ''' <summary>Pumps the message loop until the condition holds; fails after the time given.</summary>
+    Sub WaitFor(condition As Func(Of Boolean), Optional seconds As Integer = 60)
+        Dim limit As Date = Now.AddSeconds(seconds)
+        Do Until condition() OrElse Now > limit
+            Application.DoEvents()
+            Thread.Sleep(5)
+        Loop
+        Assert.True(condition(), "timed out")
+    End Sub
+
+    Function NewFolder() As String
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "ra-" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(folder)
+        Return folder
+    End Function
+
+    ''' <summary>The settings every Review and Analyze test starts from.</summary>
+    Sub ResetSettings()
+        ' Every setting back to its default: under Mono a saved user.config can hold settings that
+        ' no one set as empty values, which Reset does not undo.
+        For Each setting As Configuration.SettingsProperty In AppMy.Settings.Properties
+            AppMy.Settings(setting.Name) = ComponentModel.TypeDescriptor.GetConverter(setting.PropertyType).ConvertFromInvariantString(CStr(setting.DefaultValue))
+        Next
+        AppMy.Settings.SeismicUnits = "in/s"
+        AppMy.Settings.AcousticUnits = "Linear"
+        AppMy.Settings.ShowThumbnails = True
+        AppMy.Settings.UseLogo = False
+        ' The curves criteria that MainForm loads at start-up, as it makes them without a Curves.xml.
+        sharedVariables.dsCurves = CreateDatasets.curvesDataset()
+        ReviewAnalyze.useAdvanced = False
+        sharedVariables.filterType = "None"
+        sharedVariables.processType = 0
+        sharedVariables.hiProcessType = 0
+    End Sub
+
+    ''' <summary>Opens Review and Analyze as MainForm.tsmiReviewAnalyze does and loads the folder's records.</summary>
+    Function OpenReview(folder As String, Optional advanced As Boolean = False) As ReviewAnalyze
+        Dim review As ReviewAnalyze = AppMy.MyProject.Forms.ReviewAnalyze
+        AppMy.Settings.DataFolder = folder
+        review.Show()
+        review.tbDataPath.Text = folder
+        review.rbAdvancedRecords.Checked = advanced
+        review.rbStandardRecords.Checked = Not advanced
+        review.btnLoadRecords.PerformClick()
+        WaitFor(Function() review.lblStatus.Text.EndsWith("Records Loaded"))
+        Return review
+    End Function
+
+    Sub SelectAll(review As ReviewAnalyze)
+        review.tsbSelectAll.PerformClick()
+        WaitFor(Function() review.lblStatus.Text = "Status: Selection Finished")
+    End Sub
+
+    Sub CloseAll()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            f.Close()
+        Next
+        AppMy.MyProject.Forms.Analyze = Nothing
+        AppMy.MyProject.Forms.ReviewAnalyze = Nothing
+    End Sub
+
+    ''' <summary>Pixels of an image that are not (near) white.</summary>
+    Function Ink(image As Image) As Integer
+        Dim bitmap As New Bitmap(image)
+        Dim count As Integer = 0
+        For x As Integer = 0 To bitmap.Width - 1
+            For y As Integer = 0 To bitmap.Height - 1
+                Dim c As Color = bitmap.GetPixel(x, y)
+                If c.A > 0 And (c.R < 200 Or c.G < 200 Or c.B < 200) Then count += 1
+            Next
+        Next
+        Return count
+    End Function
+
+    ''' <summary>The PDF files the CUPS PDF printer has written since the time given.</summary>
+    Function PrintedSince(start As Date) As List(Of String)
+        Dim folder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "PDF")
+        If Not Directory.Exists(folder) Then Return New List(Of String)
+        Return Directory.GetFiles(folder, "*.pdf").Where(Function(f) File.GetLastWriteTime(f) >= start).ToList
+    End Function
+
+    ''' <summary>Runs answer on each visible form that opens, from a timer, until disposed.</summary>
+    Friend NotInheritable Class DialogDriver
+        Implements IDisposable
+        Private ReadOnly answer As Func(Of Form, Boolean)
+        Private ReadOnly answered As New HashSet(Of Form)
+        Private WithEvents timer As New System.Windows.Forms.Timer With {.Interval = 100}
+
+        ''' <summary>answer returns True once it has dealt with the form.</summary>
+        Public Sub New(answer As Func(Of Form, Boolean))
+            Me.answer = answer
+            timer.Start()
+        End Sub
+
+        ''' <summary>
+        ''' A form counts as answered while its answer runs, since a dialog that the answer opens
+        ''' lets the timer tick again.
+        ''' </summary>
+        Private Sub timer_Tick(sender As Object, e As EventArgs) Handles timer.Tick
+            For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                If f.Visible AndAlso answered.Add(f) AndAlso Not answer(f) Then answered.Remove(f)
+            Next
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            timer.Stop()
+            timer.Dispose()
+        End Sub
+
+        ''' <summary>
+        ''' Answers a folder dialog with a folder, a file dialog with a file, or a print dialog, and
+        ''' accepts it. Mono shows these in a form of its own whose owner is the dialog.
+        ''' </summary>
+        Public Shared Function Accept(f As Form, pathName As String) As Boolean
+            Dim owner As FieldInfo = f.GetType.GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)
+            If owner Is Nothing Then Return False
+            Dim dialog As Object = owner.GetValue(f)
+            If TypeOf dialog Is FolderBrowserDialog Then
+                CType(dialog, FolderBrowserDialog).SelectedPath = pathName
+                f.DialogResult = DialogResult.OK
+            ElseIf TypeOf dialog Is FileDialog Then
+                f.Controls.OfType(Of ComboBox).ElementAt(1).Text = pathName
+                f.Controls.OfType(Of Button).First(Function(b) b.Text = "Save" Or b.Text = "Open").PerformClick()
+            ElseIf TypeOf dialog Is PrintDialog Then
+                f.DialogResult = DialogResult.OK
+            Else
+                Return False
+            End If
+            Return True
+        End Function
+
+        ''' <summary>
+        ''' Closes a print preview once it has made its pages, and returns how many it made (Mono's
+        ''' preview control keeps them in page_infos).
+        ''' </summary>
+        Public Shared Function ClosePreview(f As Form) As Integer
+            Dim control As PrintPreviewControl = CType(f, PrintPreviewDialog).PrintPreviewControl
+            Dim pages As FieldInfo = GetType(PrintPreviewControl).GetField("page_infos", BindingFlags.NonPublic Or BindingFlags.Instance)
+            WaitFor(Function() pages.GetValue(control) IsNot Nothing)
+            Dim count As Integer = CType(pages.GetValue(control), Array).Length
+            f.Close()
+            Return count
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' A preferences database made as MainForm makes it, with one Advanced row: channels 1 to 4 of
+    ''' the serial number, named, with a range of 10 in/s (air 1 mb).
+    ''' </summary>
+    Sub CreateAdvancedDatabase(folder As String, serialNumber As Integer)
+        Dim database As String = Path.Combine(folder, "Preferences.db3")
+        GetType(MainForm).GetMethod("createPreferencesDatabase", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(New MainForm, {database})
+        Using connection As New Data.SQLite.SQLiteConnection("Data Source=" & database & ";Version=3;")
+            connection.Open()
+            Using command As New Data.SQLite.SQLiteCommand("INSERT INTO Advanced (SN, Inactive, Channel1Name, Channel1Label, Channel1Units, Channel1Range, Channel2Name, Channel2Label, Channel2Units, Channel2Range, " &
+                                                           "Channel3Name, Channel3Label, Channel3Units, Channel3Range, Channel4Name, Channel4Label, Channel4Units, Channel4Range) " &
+                                                           "VALUES (@SN, 0, 'Vertical', 'V', 'in/s', 10, 'Radial', 'R', 'in/s', 10, 'Transverse', 'T', 'in/s', 10, 'Air', 'A', 'mb', 1)", connection)
+                command.Parameters.AddWithValue("@SN", serialNumber)
+                command.ExecuteNonQuery()
+            End Using
+        End Using
+        AppMy.Settings.PreferencesDatabase = database
+    End Sub
+
+End Module
+
+Public Class ReviewAnalyzeTests
+    Implements IDisposable
+
+    Private ReadOnly folder As String = NewFolder()
+
+    Public Sub New()
+        ResetSettings()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CloseAll()
+        Directory.Delete(folder, True)
+    End Sub
+
+    Private Function write(kind As RecordKind, Optional eventNumber As Integer = 1) As String
+        Return RecordMaker.WriteFile(New RecordSpec With {.Kind = kind, .EventNumber = eventNumber}, folder)
+    End Function
+
+    ''' <summary>
+    ''' Every kind of record loads into the grid with its thumbnail, and entering a row draws its
+    ''' preview.
+    ''' </summary>
+    <Fact>
+    Public Sub LoadsEveryKindOfRecordWithThumbnailsAndPreview()
+        For Each kind As RecordKind In [Enum].GetValues(GetType(RecordKind))
+            write(kind, 1 + kind)
+        Next
+        Using closer As New ModalCloser
+            Dim review As ReviewAnalyze = OpenReview(folder)
+            Assert.Equal("", closer.AllText)
+            Assert.Equal(10, review.dgvRecords.Rows.Count)
+            For Each row As DataGridViewRow In review.dgvRecords.Rows
+                If row.Cells("Type").Value <> "Heartbeat" Then Assert.True(Ink(row.Cells("Image").Value) > 50, row.Cells("Record").Value & " has no thumbnail")
+            Next
+            review.dgvRecords.CurrentCell = review.dgvRecords.Rows(3).Cells(1)
+            Assert.True(Ink(review.pbReview.BackgroundImage) > 500)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A folder of more than 100 records asks which to load; only records in both the event range
+    ''' and the acoustic range are loaded.
+    ''' </summary>
+    <Fact>
+    Public Sub LargeFolderLoadsOnlyTheRecordsInsideTheFilters()
+        For i As Integer = 1 To 101
+            RecordMaker.WriteFile(New RecordSpec With {.Kind = RecordKind.Hst, .EventNumber = i, .Intervals = 4, .AirPeak = If(i Mod 2 = 0, 0.5, 0.1)}, folder)
+        Next
+        Using driver As New DialogDriver(Function(f)
+                                             If TypeOf f IsNot ShowRecords Then Return False
+                                             Dim filters As ShowRecords = f
+                                             filters.rbLoadSelected.Checked = True
+                                             filters.cbEventRange.Checked = True
+                                             filters.ntbEventFrom.Text = "10"
+                                             filters.ntbEventTo.Text = "20"
+                                             filters.cbAcousticRange.Checked = True
+                                             filters.ntbAcousticFrom.Text = "0.4"
+                                             filters.ntbAcousticTo.Text = "0.6"
+                                             filters.OK_Button.PerformClick()
+                                             Return True
+                                         End Function)
+            Dim review As ReviewAnalyze = OpenReview(folder)
+            Dim events = review.dgvRecords.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("Number").Value)).OrderBy(Function(n) n)
+            Assert.Equal({10, 12, 14, 16, 18, 20}, events)
+            Assert.Equal("Filtered: Yes", review.tsslFiltered.Text)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Advanced records load only for serial numbers in the preferences database's Advanced table,
+    ''' with the channel columns named there.
+    ''' </summary>
+    <Fact>
+    Public Sub AdvancedRecordsLoadForTheSerialNumbersOfTheAdvancedTable()
+        RecordMaker.WriteFile(New RecordSpec With {.Kind = RecordKind.Evt, .SerialNumber = 1234}, folder)
+        RecordMaker.WriteFile(New RecordSpec With {.Kind = RecordKind.Evt, .SerialNumber = 4321}, folder)
+        Using closer As New ModalCloser
+            CreateAdvancedDatabase(folder, 1234)
+            Dim review As ReviewAnalyze = OpenReview(folder, True)
+            Assert.Contains("serial number is not in the Advanced Database", closer.AllText)
+            Assert.Equal(1, review.dgvRecords.Rows.Count)
+            Dim vertical() As String = CStr(review.dgvRecords.Rows(0).Cells("Channel1").Value).Split(" "c)
+            Assert.True(CSng(vertical(0)) > 0)
+            Assert.Equal("in/s", vertical(1))
+            Assert.False(review.tsbGraphPeaks.Enabled)
+        End Using
+    End Sub
+
+    ''' <summary>Record Properties shows the properties of the current record.</summary>
+    <Fact>
+    Public Sub RecordPropertiesShowTheCurrentRecord()
+        RecordMaker.WriteFile(New RecordSpec With {.Kind = RecordKind.Evt, .SerialNumber = 2468}, folder)
+        Dim review As ReviewAnalyze = OpenReview(folder)
+        review.dgvRecords.CurrentCell = review.dgvRecords.Rows(0).Cells(1)
+        Dim shown As String = Nothing
+        Using driver As New DialogDriver(Function(f)
+                                             If TypeOf f IsNot RecordProperties Then Return False
+                                             shown = CType(f, RecordProperties).tbProperties.Text
+                                             f.Close()
+                                             Return True
+                                         End Function)
+            review.tsbRecordProperties.PerformClick()
+        End Using
+        Assert.Contains("2468", shown)
+        Assert.Contains("PPV: 0.5", shown)
+    End Sub
+
+    ''' <summary>
+    ''' The selected records are copied, then moved (keeping the one already at the destination when
+    ''' asked), then deleted.
+    ''' </summary>
+    <Fact>
+    Public Sub SelectedRecordsAreCopiedMovedAndDeleted()
+        Dim first As String = write(RecordKind.Evt, 1)
+        Dim second As String = write(RecordKind.Hst, 2)
+        Dim copies As String = NewFolder()
+        Dim moved As String = NewFolder()
+        File.WriteAllText(Path.Combine(moved, Path.GetFileName(first)), "kept")
+        Try
+            Dim review As ReviewAnalyze = OpenReview(folder)
+            SelectAll(review)
+            Using driver As New DialogDriver(Function(f) DialogDriver.Accept(f, copies))
+                review.tsbCopyRecords.PerformClick()
+                WaitFor(Function() review.lblStatus.Text = "Status: Process Finished")
+            End Using
+            Assert.Equal(2, Directory.GetFiles(copies).Length)
+            Assert.Equal(2, review.dgvRecords.Rows.Count)
+
+            ' The record already at the destination is kept: No to the question.
+            Using closer As New ModalCloser(DialogResult.No), driver As New DialogDriver(Function(f) DialogDriver.Accept(f, moved))
+                review.lblStatus.Text = ""
+                review.tsbMoveRecords.PerformClick()
+                WaitFor(Function() review.lblStatus.Text = "Status: Process Finished")
+                Assert.Contains("already exists in the destination folder", closer.AllText)
+            End Using
+            Assert.Equal("kept", File.ReadAllText(Path.Combine(moved, Path.GetFileName(first))))
+            Assert.True(File.Exists(Path.Combine(moved, Path.GetFileName(second))))
+            Assert.False(File.Exists(second))
+            Assert.Equal(1, review.dgvRecords.Rows.Count)
+
+            Using closer As New ModalCloser(DialogResult.Yes)
+                review.lblStatus.Text = ""
+                review.tsbDeleteRecords.PerformClick()
+                WaitFor(Function() review.lblStatus.Text = "Status: Process Finished")
+            End Using
+            Assert.False(File.Exists(first))
+            Assert.Equal(0, review.dgvRecords.Rows.Count)
+        Finally
+            Directory.Delete(copies, True)
+            Directory.Delete(moved, True)
+        End Try
+    End Sub
+
+    ''' <summary>Ctrl+Shift+F12 moves every listed record into a folder for its year and month.</summary>
+    <Fact>
+    Public Sub CtrlShiftF12MovesTheRecordsIntoMonthFolders()
+        Dim record As String = write(RecordKind.Evt)
+        Dim review As ReviewAnalyze = OpenReview(folder)
+        Using closer As New ModalCloser(DialogResult.Yes)
+            review.GetType.GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(review, {New KeyEventArgs(Keys.F12 Or Keys.Control Or Keys.Shift)})
+            Assert.Contains("Auto move records", closer.AllText)
+        End Using
+        Assert.True(File.Exists(Path.Combine(folder, "2024", "2024-03-31", Path.GetFileName(record))))
+        Assert.Equal(0, review.dgvRecords.Rows.Count)
+    End Sub
+
+    ''' <summary>
+    ''' Print Records prints the selected records to the printer (the CUPS PDF queue), previews
+    ''' them, and saves them as BMP, GIF, JPEG, PNG and PDF files.
+    ''' </summary>
+    <Fact>
+    Public Sub PrintRecordsPrintsPreviewsAndSavesEachImageFormat()
+        Dim waveform As String = write(RecordKind.Evt, 1)
+        Dim histogram As String = write(RecordKind.Hst, 2)
+        AppMy.Settings.WFIncludeStandard = True
+        Dim review As ReviewAnalyze = OpenReview(folder)
+        SelectAll(review)
+        Dim images As String = NewFolder()
+        Dim printRecords As PrintRecords = AppMy.MyProject.Forms.PrintRecords
+        printRecords.Show()
+        Dim previewPages As Integer = 0
+        Dim start As Date = Now
+        Using closer As New ModalCloser, driver As New DialogDriver(Function(f)
+                                                                      If TypeOf f IsNot PrintPreviewDialog Then Return DialogDriver.Accept(f, images)
+                                                                      previewPages = DialogDriver.ClosePreview(f)
+                                                                      Return True
+                                                                  End Function)
+            printRecords.tsbPrint.PerformClick()
+            printRecords.tsbPreview.PerformClick()
+            For Each button As ToolStripItem In {printRecords.tsbBMP, printRecords.tsbGIF, printRecords.tsbJPEG, printRecords.tsbPNG, printRecords.tsbPDF}
+                button.PerformClick()
+            Next
+            Assert.Equal("", closer.AllText)
+        End Using
+        Assert.Equal(2, previewPages)
+        WaitFor(Function() PrintedSince(start).Count = 1, 20)
+        For Each extension As String In {"bmp", "gif", "jpeg", "png", "pdf"}
+            Assert.True(File.Exists(Path.Combine(images, Path.ChangeExtension(Path.GetFileName(waveform), extension))), extension)
+        Next
+        Assert.True(File.Exists(Path.Combine(images, Path.ChangeExtension(Path.GetFileName(histogram), "pdf"))))
+        Assert.True(File.Exists(Path.Combine(images, Path.ChangeExtension(Path.GetFileName(histogram), "png"))))
+        Directory.Delete(images, True)
+    End Sub
+End Class
