@@ -111,6 +111,7 @@ Partial Public Class WriteTextXML
             ' WriteEndDocument closes any elements still open and ends the document, so nothing
             ' can be written after it.
             xmlWR.WriteEndDocument()
+            xmlWR.Close()
 
 
         Catch ex As Exception

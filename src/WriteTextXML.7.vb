@@ -318,6 +318,7 @@ Partial Public Class WriteTextXML
             xmlWR.WriteEndElement()
             ' Closes any elements still open and completes the document.
             xmlWR.WriteEndDocument()
+            xmlWR.Close()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Program Error - writeTextXML.writeAnalysisWaveformXMLData", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

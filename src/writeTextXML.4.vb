@@ -280,6 +280,7 @@ Partial Public Class WriteTextXML
 				' WriteEndDocument closes any elements still open, so the document ends
 				' well-formed even if a branch left one open.
 				.WriteEndDocument()
+				.Close()
 			End With
 
 

@@ -85,6 +85,7 @@ Partial Public Class WriteTextXML
                 ' started. After this call the caller can write nothing more to xmlWR. It runs on
                 ' both branches, but not when an exception is thrown first.
                 .WriteEndDocument()
+                .Close()
             End With
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Program Error - writeTextXML.writeBargraphXMLData", MessageBoxButtons.OK, MessageBoxIcon.Error)

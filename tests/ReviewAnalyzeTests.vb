@@ -25,8 +25,18 @@ Friend Module ReviewSupport
         Return folder
     End Function
 
+    ''' <summary>
+    ''' Exceptions that a form's event handler let through. Without a handler for them Mono ends
+    ''' the application, closing every form of the tests that follow.
+    ''' </summary>
+    Private ReadOnly threadErrors As New List(Of Exception)
+    Private errorsHandled As Boolean
+
     ''' <summary>The settings every Review and Analyze test starts from.</summary>
     Sub ResetSettings()
+        If Not errorsHandled Then AddHandler Application.ThreadException, Sub(sender, e) threadErrors.Add(e.Exception)
+        errorsHandled = True
+        threadErrors.Clear()
         ' Every setting back to its default: under Mono a saved user.config can hold settings that
         ' no one set as empty values, which Reset does not undo.
         For Each setting As Configuration.SettingsProperty In AppMy.Settings.Properties
@@ -68,6 +78,7 @@ Friend Module ReviewSupport
         Next
         AppMy.MyProject.Forms.Analyze = Nothing
         AppMy.MyProject.Forms.ReviewAnalyze = Nothing
+        Assert.Empty(threadErrors)
     End Sub
 
     ''' <summary>Pixels of an image that are not (near) white.</summary>
@@ -104,13 +115,24 @@ Friend Module ReviewSupport
         End Sub
 
         ''' <summary>
-        ''' A form counts as answered while its answer runs, since a dialog that the answer opens
-        ''' lets the timer tick again.
+        ''' The answer runs outside the tick (Mono does not tick a timer again inside its own tick,
+        ''' and an answer may open a dialog that needs answering too). A form counts as answered
+        ''' while its answer runs.
         ''' </summary>
         Private Sub timer_Tick(sender As Object, e As EventArgs) Handles timer.Tick
             For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                If f.Visible AndAlso answered.Add(f) AndAlso Not answer(f) Then answered.Remove(f)
+                If f.Visible AndAlso answered.Add(f) Then f.BeginInvoke(New MethodInvoker(Sub() answerForm(f)))
             Next
+        End Sub
+
+        ''' <summary>A failing answer closes its form, so that the test goes on to report it.</summary>
+        Private Sub answerForm(f As Form)
+            Try
+                If Not answer(f) Then answered.Remove(f)
+            Catch ex As Exception
+                threadErrors.Add(ex)
+                f.Close()
+            End Try
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
@@ -158,7 +180,7 @@ Friend Module ReviewSupport
     ''' A preferences database made as MainForm makes it, with one Advanced row: channels 1 to 4 of
     ''' the serial number, named, with a range of 10 in/s (air 1 mb).
     ''' </summary>
-    Sub CreateAdvancedDatabase(folder As String, serialNumber As Integer)
+    Sub CreatePreferencesDatabase(folder As String, serialNumber As Integer)
         Dim database As String = Path.Combine(folder, "Preferences.db3")
         GetType(MainForm).GetMethod("createPreferencesDatabase", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(New MainForm, {database})
         Using connection As New Data.SQLite.SQLiteConnection("Data Source=" & database & ";Version=3;")
@@ -252,7 +274,7 @@ Public Class ReviewAnalyzeTests
         RecordMaker.WriteFile(New RecordSpec With {.Kind = RecordKind.Evt, .SerialNumber = 1234}, folder)
         RecordMaker.WriteFile(New RecordSpec With {.Kind = RecordKind.Evt, .SerialNumber = 4321}, folder)
         Using closer As New ModalCloser
-            CreateAdvancedDatabase(folder, 1234)
+            CreatePreferencesDatabase(folder, 1234)
             Dim review As ReviewAnalyze = OpenReview(folder, True)
             Assert.Contains("serial number is not in the Advanced Database", closer.AllText)
             Assert.Equal(1, review.dgvRecords.Rows.Count)
@@ -377,5 +399,206 @@ Public Class ReviewAnalyzeTests
         Assert.True(File.Exists(Path.Combine(images, Path.ChangeExtension(Path.GetFileName(histogram), "pdf"))))
         Assert.True(File.Exists(Path.Combine(images, Path.ChangeExtension(Path.GetFileName(histogram), "png"))))
         Directory.Delete(images, True)
+    End Sub
+
+    ''' <summary>Answers the SaveAs dialog with the file type and delimiter given.</summary>
+    Private Shared Function answerSaveAs(f As Form, text As Boolean, comma As Boolean) As Boolean
+        If TypeOf f IsNot SaveAs Then Return False
+        Dim dialog As SaveAs = f
+        dialog.rbText.Checked = text
+        dialog.rbXML.Checked = Not text
+        dialog.rbComma.Checked = comma
+        dialog.rbTab.Checked = Not comma
+        dialog.OK_Button.PerformClick()
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Save As writes each selected record as tab or comma delimited text, or as XML: waveform,
+    ''' histogram and bargraph records.
+    ''' </summary>
+    <Fact>
+    Public Sub SelectedRecordsAreSavedAsTextOrXml()
+        For Each kind As RecordKind In {RecordKind.Evt, RecordKind.Hst, RecordKind.Bar}
+            write(kind, 1 + kind)
+        Next
+        Dim review As ReviewAnalyze = OpenReview(folder)
+        SelectAll(review)
+        For Each format As String In {"Tab", "Comma", "XML"}
+            Dim saved As String = NewFolder()
+            Using closer As New ModalCloser, driver As New DialogDriver(Function(f) answerSaveAs(f, format <> "XML", format = "Comma") OrElse DialogDriver.Accept(f, saved))
+                review.tsbSaveAsText.PerformClick()
+                Assert.Equal("", closer.AllText)
+            End Using
+            Dim files() As String = Directory.GetFiles(saved)
+            Assert.Equal(3, files.Length)
+            For Each savedFile As String In files
+                If format = "XML" Then
+                    Assert.Equal(".xml", Path.GetExtension(savedFile))
+                    Xml.Linq.XDocument.Load(savedFile)
+                Else
+                    Assert.Equal(".txt", Path.GetExtension(savedFile))
+                    Assert.Contains("SN" & If(format = "Tab", vbTab, ",") & "1234", File.ReadAllText(savedFile))
+                End If
+            Next
+            Assert.Equal(format, If(AppMy.Settings.SaveAsType = "XML", "XML", AppMy.Settings.SaveAsDelimiter))
+            Directory.Delete(saved, True)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Saving over files that exist asks what to do: leave them all, or replace them all.
+    ''' </summary>
+    <Fact>
+    Public Sub SavingOverExistingFilesAsksToLeaveOrReplaceThem()
+        write(RecordKind.Evt, 1)
+        write(RecordKind.Evt, 2)
+        Dim saved As String = NewFolder()
+        For Each record As String In Directory.GetFiles(folder)
+            File.WriteAllText(Path.Combine(saved, Path.GetFileNameWithoutExtension(record) & ".txt"), "old")
+        Next
+        Dim review As ReviewAnalyze = OpenReview(folder)
+        SelectAll(review)
+        For Each replace As Boolean In {False, True}
+            Dim asked As Integer = 0
+            Using driver As New DialogDriver(Function(f)
+                                                 If TypeOf f Is DuplicateFile Then
+                                                     asked += 1
+                                                     Dim duplicate As DuplicateFile = f
+                                                     duplicate.cbDoForAll.Checked = True
+                                                     If replace Then duplicate.btnReplace.PerformClick() Else duplicate.btnLeave.PerformClick()
+                                                     Return True
+                                                 End If
+                                                 Return answerSaveAs(f, True, True) OrElse DialogDriver.Accept(f, saved)
+                                             End Function)
+                review.tsbSaveAsText.PerformClick()
+            End Using
+            Assert.Equal(1, asked)
+            Assert.All(Directory.GetFiles(saved), Sub(savedFile) Assert.Equal(replace, File.ReadAllText(savedFile) <> "old"))
+        Next
+        Directory.Delete(saved, True)
+    End Sub
+
+    ''' <summary>Save Headings writes the heading into each selected record file.</summary>
+    <Fact>
+    Public Sub SaveHeadingsWritesTheHeadingIntoTheSelectedRecords()
+        Dim records() As String = {write(RecordKind.Evt, 1), write(RecordKind.Dtb, 2)}
+        Dim review As ReviewAnalyze = OpenReview(folder)
+        SelectAll(review)
+        Using closer As New ModalCloser, driver As New DialogDriver(Function(f)
+                                                                      If TypeOf f IsNot AddHeadings Then Return False
+                                                                      CType(f, AddHeadings).tbHeadings.Text = "North Pit Blast 7"
+                                                                      CType(f, AddHeadings).btnOK.PerformClick()
+                                                                      Return True
+                                                                  End Function)
+            CreatePreferencesDatabase(folder, 1234)
+            review.tsbAddHeadings.PerformClick()
+        End Using
+        For Each record As String In records
+            Assert.True(CommonFunctions.getSummary(record, File.ReadAllBytes(record)))
+            ' The Mini-Seis reader keeps the CR that follows "<UH".
+            Assert.Equal("North Pit Blast 7", sharedVariables.summary("RecordHeadings").TrimStart(ChrW(13)))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Graph Peaks draws a bar for the chosen peak of every selected record and saves the graph as
+    ''' PDF.
+    ''' </summary>
+    <Fact>
+    Public Sub GraphPeaksGraphsTheChosenPeakAndSavesItAsPdf()
+        For i As Integer = 1 To 3
+            RecordMaker.WriteFile(New RecordSpec With {.Kind = RecordKind.Evt, .EventNumber = i, .RadialPeak = 0.2 * i}, folder)
+        Next
+        Dim review As ReviewAnalyze = OpenReview(folder)
+        SelectAll(review)
+        Dim pdf As String = Path.Combine(folder, "Graph Peaks.pdf")
+        Dim inks As New List(Of Integer)
+        Using closer As New ModalCloser, driver As New DialogDriver(Function(f)
+                                                                      If TypeOf f IsNot GraphPeaks Then Return DialogDriver.Accept(f, pdf)
+                                                                      Dim graph As GraphPeaks = f
+                                                                      inks.Add(Ink(graph.pbPeaks.Image))
+                                                                      graph.tsbData.DropDownItems.Cast(Of ToolStripItem).First(Function(item) item.Text = "Transverse").PerformClick()
+                                                                      inks.Add(Ink(graph.pbPeaks.Image))
+                                                                      graph.tsbPDF.PerformClick()
+                                                                      graph.btnClose.PerformClick()
+                                                                      Return True
+                                                                  End Function)
+            review.tsbGraphPeaks.PerformClick()
+            Assert.Equal("", closer.AllText)
+        End Using
+        Assert.Equal("Transverse", AppMy.Settings.GraphPeaksData)
+        ' The PPV bars rise to the largest; the equal transverse peaks give three full bars.
+        Assert.True(inks(0) > 0 And inks(1) > inks(0))
+        Assert.True(New FileInfo(pdf).Length > 1000)
+    End Sub
+
+    ''' <summary>
+    ''' Combine Curves draws the curves of the selected waveform and histogram records together and
+    ''' saves them as PDF.
+    ''' </summary>
+    <Fact>
+    Public Sub CombineCurvesDrawsTheSelectedRecordsCurvesAndSavesThemAsPdf()
+        write(RecordKind.Evt, 1)
+        write(RecordKind.Hst, 2)
+        Dim review As ReviewAnalyze = OpenReview(folder)
+        SelectAll(review)
+        Dim pdf As String = Path.Combine(folder, "Combined Curves.pdf")
+        Dim curves As Integer = 0
+        Using closer As New ModalCloser, driver As New DialogDriver(Function(f)
+                                                                      If TypeOf f IsNot CombineCurves Then Return DialogDriver.Accept(f, pdf)
+                                                                      Dim combine As CombineCurves = f
+                                                                      curves = Ink(combine.pbCurves.Image)
+                                                                      combine.tsbPDF.PerformClick()
+                                                                      combine.btnClose.PerformClick()
+                                                                      Return True
+                                                                  End Function)
+            review.tsbCombineCurves.PerformClick()
+            Assert.Equal("", closer.AllText)
+        End Using
+        Assert.True(curves > 2000)
+        Assert.True(New FileInfo(pdf).Length > 1000)
+    End Sub
+
+    ''' <summary>
+    ''' Summarize lists the selected records with the columns chosen in Summary Setup, and saves the
+    ''' report as PDF.
+    ''' </summary>
+    <Fact>
+    Public Sub SummaryReportListsTheChosenColumnsOfTheSelectedRecords()
+        RecordMaker.WriteFile(New RecordSpec With {.Kind = RecordKind.Evt, .EventNumber = 1, .SerialNumber = 1357}, folder)
+        RecordMaker.WriteFile(New RecordSpec With {.Kind = RecordKind.Hst, .EventNumber = 2, .SerialNumber = 1357}, folder)
+        Dim review As ReviewAnalyze = OpenReview(folder)
+        SelectAll(review)
+        Dim pdf As String = Path.Combine(folder, "Summary Report.pdf")
+        Dim report As New List(Of String)
+        Using closer As New ModalCloser, driver As New DialogDriver(Function(f)
+                                                                      If TypeOf f Is SummarySetup Then
+                                                                          Dim setup As SummarySetup = f
+                                                                          For Each box As CheckBox In {setup.cbFileName, setup.cbSN, setup.cbRadial, setup.cbRDisplacement, setup.cbInterval, setup.cbImage}
+                                                                              box.Checked = True
+                                                                          Next
+                                                                          setup.cbComments.Checked = False
+                                                                          setup.OK_Button.PerformClick()
+                                                                          Return True
+                                                                      ElseIf TypeOf f Is SummaryReport Then
+                                                                          Dim summaryReport As SummaryReport = f
+                                                                          For Each row As DataGridViewRow In summaryReport.dgvRecords.Rows
+                                                                              report.Add(row.Cells("Record").Value & " " & row.Cells("SN").Value & " " & row.Cells("MaxR").Value & " " & row.Cells("RDisplacement").Value & " " & row.Cells("Interval").Value)
+                                                                          Next
+                                                                          Assert.False(summaryReport.dgvRecords.Columns.Contains("RecordComments"))
+                                                                          summaryReport.tsbPDF.PerformClick()
+                                                                          summaryReport.Close()
+                                                                          Return True
+                                                                      End If
+                                                                      Return DialogDriver.Accept(f, pdf)
+                                                                  End Function)
+            review.tsbSummaryReport.PerformClick()
+            Assert.Equal("", closer.AllText)
+        End Using
+        Assert.Equal(2, report.Count)
+        Assert.Matches("\.evt 1357 0\.5 0\.0\d+ N/A$", report(0))
+        Assert.Matches("\.hst 1357 0\.5  60$", report(1))
+        Assert.True(New FileInfo(pdf).Length > 1000)
     End Sub
 End Class
