@@ -186,7 +186,7 @@ Partial Public Class AdvancedAnalysisParameters
         ' Start and end are not compared, so an end below the start is kept as typed.
         If Not Integer.TryParse(ntbChannel1FFTStart.Text, sharedVariables.channel1FFTStart) Then sharedVariables.channel1FFTStart = 1
         If Not Integer.TryParse(ntbChannel1FFTEnd.Text, sharedVariables.channel1FFTend) Then sharedVariables.channel1FFTend = 100
-        If Not Single.TryParse(ntbChannel1FFTScale.Text, sharedVariables.channel2FFTScale) Then sharedVariables.channel2FFTScale = 0
+        If Not Single.TryParse(ntbChannel1FFTScale.Text, sharedVariables.channel1FFTScale) Then sharedVariables.channel1FFTScale = 0
         If Not Integer.TryParse(ntbChannel2FFTStart.Text, sharedVariables.channel2FFTStart) Then sharedVariables.channel2FFTStart = 1
         If Not Integer.TryParse(ntbChannel2FFTEnd.Text, sharedVariables.channel2FFTend) Then sharedVariables.channel2FFTend = 100
         If Not Single.TryParse(ntbChannel2FFTScale.Text, sharedVariables.channel2FFTScale) Then sharedVariables.channel2FFTScale = 0

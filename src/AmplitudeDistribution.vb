@@ -316,11 +316,15 @@ Public Class AmplitudeDistribution
 
     Private Sub tsbPreview_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbPreview.Click
 
+        ' Mono's preview leaves a print controller of its own on the document, which then
+        ' fails to print; the document's own controller is put back after it.
+        Dim controller As System.Drawing.Printing.PrintController = docToPrint.PrintController
         Using ppvw As New PrintPreviewDialog
             ppvw.Document = docToPrint
             ppvw.WindowState = FormWindowState.Maximized
             ppvw.ShowDialog()
         End Using
+        docToPrint.PrintController = controller
     End Sub
     Private Sub tsbPDF_Click(sender As Object, e As EventArgs) Handles tsbPDF.Click
         Dim strLclFileName As String = Analyze.tstbRecord.Text

@@ -286,11 +286,15 @@ Partial Public Class Analyze
         ' Keeps the current record position so it can be restored and reloaded once the preview
         ' closes.
         Dim counter As Integer = recordCounter
+        ' Mono's preview leaves a print controller of its own on the document, which then
+        ' fails to print; the document's own controller is put back after it.
+        Dim controller As System.Drawing.Printing.PrintController = docToPrint.PrintController
         Using ppv = New PrintPreviewDialog()
             ppv.Document = docToPrint
             ppv.WindowState = FormWindowState.Maximized
             ppv.ShowDialog()
         End Using
+        docToPrint.PrintController = controller
         recordCounter = counter
         getRecord()
     End Sub
@@ -301,9 +305,9 @@ Partial Public Class Analyze
             processType = 6
             tsmiCompareFFT.CheckState = CheckState.Checked
             tsmiListCurves.Enabled = False
-            ' The compare FFT lays out its spectra from locatorTop, and the locator is reset to 0
-            ' before the run.
-            nudLocator.Value = 0
+            ' The compare FFT lays out its spectra from locatorTop, and the locator is reset to its
+            ' first sample before the run.
+            nudLocator.Value = nudLocator.Minimum
             runAnalysis()
         End If
         SecondWaveform.Dispose()

@@ -134,6 +134,8 @@ Partial Public Class Analyze
       End If
    End Sub
    Private Sub setupBindingNavigator()
+      ' The navigator refreshes its own position, count and buttons from its binding source.
+      bnRecords.BindingSource = New BindingSource(ReviewAnalyze.dgvRows, Nothing)
       bnCountItem.Text = ReviewAnalyze.dgvRows.Count
       bnPositionItem.Text = 1
       bnMoveFirstItem.Enabled = True

@@ -275,11 +275,15 @@ Partial Public Class Analyze
             printAll = False
 
             'launch preview dialog, maximized
+            ' Mono's preview leaves a print controller of its own on the document, which then
+            ' fails to print; the document's own controller is put back after it.
+            Dim controller As System.Drawing.Printing.PrintController = docToPrint.PrintController
             Using preview As New PrintPreviewDialog()
                 preview.Document = docToPrint
                 preview.WindowState = FormWindowState.Maximized
                 preview.ShowDialog()
             End Using
+            docToPrint.PrintController = controller
         End If
 
     End Sub

@@ -175,11 +175,15 @@ Public Class GraphPeaks
     End Sub
 
     Private Sub tsbPreview_Click(sender As Object, e As EventArgs) Handles tsbPreview.Click
+        ' Mono's preview leaves a print controller of its own on the document, which then
+        ' fails to print; the document's own controller is put back after it.
+        Dim controller As System.Drawing.Printing.PrintController = docToPrint.PrintController
         Using dialog As New PrintPreviewDialog
             dialog.Document = docToPrint
             dialog.WindowState = FormWindowState.Maximized
             dialog.ShowDialog()
         End Using
+        docToPrint.PrintController = controller
     End Sub
 
     Private Sub tsbPrint_Click(sender As Object, e As EventArgs) Handles tsbPrint.Click

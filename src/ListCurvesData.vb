@@ -403,11 +403,15 @@ Public Class ListCurvesData
         ' Paging state lives in fields and carries across PrintPage calls, so it is reset before
         ' each preview. dgv = Nothing makes doPrint start at the first visible grid.
         pageNumber = 0 : rowIndex = 0 : dgv = Nothing
+        ' Mono's preview leaves a print controller of its own on the document, which then
+        ' fails to print; the document's own controller is put back after it.
+        Dim controller As System.Drawing.Printing.PrintController = docToPrint.PrintController
         Using printPreview As New PrintPreviewDialog
             printPreview.Document = docToPrint
             DirectCast(printPreview, Form).WindowState = FormWindowState.Maximized
             printPreview.ShowDialog()
         End Using
+        docToPrint.PrintController = controller
     End Sub
 
     Private Sub tsbPrint_Click(sender As Object, e As EventArgs) Handles tsbPrint.Click

@@ -353,11 +353,15 @@ Public Class ListHstData
         pageNumber = 0
         rowIndex = 0
         colIndex = 0
+        ' Mono's preview leaves a print controller of its own on the document, which then
+        ' fails to print; the document's own controller is put back after it.
+        Dim controller As System.Drawing.Printing.PrintController = docToPrint.PrintController
         Using dialogPreview As New PrintPreviewDialog
             dialogPreview.Document = docToPrint
             CType(dialogPreview, Form).WindowState = FormWindowState.Maximized
             dialogPreview.ShowDialog()
         End Using
+        docToPrint.PrintController = controller
     End Sub
 
     Private Sub tsbPrint_Click(sender As System.Object, e As System.EventArgs) Handles tsbPrint.Click

@@ -233,12 +233,16 @@ Public Class PrintRecords
             ' PrintPage resumes from printCounter, so without this reset a second preview would
             ' start after the last record.
             printCounter = 0
+            ' Mono's preview leaves a print controller of its own on the document, which then
+            ' fails to print; the document's own controller is put back after it.
+            Dim controller As System.Drawing.Printing.PrintController = docToPrint.PrintController
             Using printPreview As New PrintPreviewDialog()
                 printPreview.Document = docToPrint
                 ' PrintPreviewDialog inherits from Form, and the cast reaches its WindowState.
                 CType(printPreview, Form).WindowState = FormWindowState.Maximized
                 printPreview.ShowDialog()
             End Using
+            docToPrint.PrintController = controller
         End If
     End Sub
 

@@ -101,6 +101,23 @@ Friend Module ReviewSupport
         Return Directory.GetFiles(folder, "*.pdf").Where(Function(f) File.GetLastWriteTime(f) >= start).ToList
     End Function
 
+    ''' <summary>
+    ''' Waits for the one PDF that the CUPS PDF printer writes for a job printed since the time
+    ''' given, and returns its number of pages.
+    ''' </summary>
+    Function PrintedPages(start As Date) As Integer
+        Dim info As String = ""
+        WaitFor(Function()
+                    Dim printed As List(Of String) = PrintedSince(start)
+                    If printed.Count <> 1 Then Return False
+                    Using pdfinfo As Process = Process.Start(New ProcessStartInfo("pdfinfo", """" & printed(0) & """") With {.RedirectStandardOutput = True, .UseShellExecute = False})
+                        info = pdfinfo.StandardOutput.ReadToEnd
+                    End Using
+                    Return info.Contains("Pages:")
+                End Function, 20)
+        Return CInt(Text.RegularExpressions.Regex.Match(info, "Pages:\s+(\d+)").Groups(1).Value)
+    End Function
+
     ''' <summary>Runs answer on each visible form that opens, from a timer, until disposed.</summary>
     Friend NotInheritable Class DialogDriver
         Implements IDisposable
@@ -152,7 +169,10 @@ Friend Module ReviewSupport
                 CType(dialog, FolderBrowserDialog).SelectedPath = pathName
                 f.DialogResult = DialogResult.OK
             ElseIf TypeOf dialog Is FileDialog Then
-                f.Controls.OfType(Of ComboBox).ElementAt(1).Text = pathName
+                ' Given a folder, the file keeps the name that the dialog proposes.
+                Dim fileName As ComboBox = f.Controls.OfType(Of ComboBox).ElementAt(1)
+                If Directory.Exists(pathName) Then pathName = Path.Combine(pathName, fileName.Text)
+                fileName.Text = pathName
                 f.Controls.OfType(Of Button).First(Function(b) b.Text = "Save" Or b.Text = "Open").PerformClick()
             ElseIf TypeOf dialog Is PrintDialog Then
                 f.DialogResult = DialogResult.OK
@@ -392,7 +412,7 @@ Public Class ReviewAnalyzeTests
             Assert.Equal("", closer.AllText)
         End Using
         Assert.Equal(2, previewPages)
-        WaitFor(Function() PrintedSince(start).Count = 1, 20)
+        Assert.Equal(2, PrintedPages(start))
         For Each extension As String In {"bmp", "gif", "jpeg", "png", "pdf"}
             Assert.True(File.Exists(Path.Combine(images, Path.ChangeExtension(Path.GetFileName(waveform), extension))), extension)
         Next
