@@ -338,6 +338,7 @@ Public Class MainForm
         Dim file = saveFile("Create Preferences Database", "db3", "Preferences")
         If Not file Is Nothing Then
             createPreferencesDatabase(file)
+            readCurvesXML()
         End If
     End Sub
     Private Sub tsmiOpenDatabase_Click(sender As System.Object, e As System.EventArgs) Handles tsmiOpenDatabase.Click
@@ -451,6 +452,13 @@ Public Class MainForm
     Private Sub tsmiVFCurvesPreferencesDoc_Click(sender As System.Object, e As System.EventArgs) Handles tsmiVFCurvesPreferencesDoc.Click
         Try
             System.Diagnostics.Process.Start("Documentation\VFCurvesPreferencesDoc.pdf")
+        Catch ex As Exception
+            MessageBox.Show("Error: " & ex.Message, "Documentation", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+    Private Sub tsmiIPDNSPreferencesDoc_Click(sender As System.Object, e As System.EventArgs) Handles tsmiIPDNSPreferencesDoc.Click
+        Try
+            System.Diagnostics.Process.Start("Documentation\IPDNSPreferencesDoc.pdf")
         Catch ex As Exception
             MessageBox.Show("Error: " & ex.Message, "Documentation", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
