@@ -8,7 +8,7 @@ Imports Records
 Public Class AnalyzeTests
     Implements IDisposable
 
-    Private ReadOnly folder As String = NewFolder()
+    Private ReadOnly folder As String = NewRecordsFolder()
     Private analyze As Analyze
 
     Public Sub New()
@@ -115,7 +115,7 @@ Public Class AnalyzeTests
     <Fact>
     Public Sub ChannelsToShowAndPolarityChangeTheChannelsDrawn()
         open(spec(RecordKind.Evt))
-        Using driver As New DialogDriver(Function(f)
+        Using driver As New ReviewDialogs(Function(f)
                                              If TypeOf f IsNot ChannelsToShow Then Return False
                                              CType(f, ChannelsToShow).cbWFAcoustic.Checked = False
                                              CType(f, ChannelsToShow).OK_Button.PerformClick()
@@ -138,7 +138,7 @@ Public Class AnalyzeTests
     Public Sub FilterIsAppliedAndRemoved()
         open(spec(RecordKind.Evt))
         Dim transverse As Single = CSng(sharedVariables.summary("MaxT"))
-        Using driver As New DialogDriver(Function(f)
+        Using driver As New ReviewDialogs(Function(f)
                                              If TypeOf f IsNot Filter Then Return False
                                              CType(f, Filter).rbLowPass.Checked = True
                                              CType(f, Filter).ntbSeismicLowPass.Text = "10"
@@ -166,7 +166,7 @@ Public Class AnalyzeTests
         open(spec(RecordKind.Evt), New RecordSpec With {.Kind = RecordKind.Evt, .SerialNumber = 5678, .RadialPeak = 1.5})
         Dim record As String = analyze.tstbRecord.Text
         For Each item As ToolStripMenuItem In {analyze.tsmiCompare, analyze.tsmiCompareFFT}
-            Using driver As New DialogDriver(Function(f)
+            Using driver As New ReviewDialogs(Function(f)
                                                  If TypeOf f IsNot SecondWaveform Then Return False
                                                  Dim second As SecondWaveform = f
                                                  Assert.Equal(1, second.dgvRecords.Rows.Count)
@@ -197,7 +197,7 @@ Public Class AnalyzeTests
         Dim sample As Integer = CInt(sharedVariables.summary("RPointer"))
         Dim radial As Single = sharedVariables.wave(1, sample)
         Dim transverse As Single = sharedVariables.wave(3, sample)
-        Using driver As New DialogDriver(Function(f)
+        Using driver As New ReviewDialogs(Function(f)
                                              If TypeOf f IsNot Offset Then Return False
                                              CType(f, Offset).ntbAngle.Text = "30"
                                              CType(f, Offset).OK_Button.PerformClick()
@@ -219,7 +219,7 @@ Public Class AnalyzeTests
     Public Sub AmplitudeDistributionChartsTheRecord()
         open(spec(RecordKind.Evt))
         Dim points As Integer = 0
-        Using closer As New ModalCloser, driver As New DialogDriver(Function(f)
+        Using closer As New ModalCloser, driver As New ReviewDialogs(Function(f)
                                                                       If TypeOf f IsNot AmplitudeDistribution Then Return False
                                                                       Dim distribution As AmplitudeDistribution = f
                                                                       Assert.Equal(0.5F, distribution.ppv)
@@ -270,9 +270,9 @@ Public Class AnalyzeTests
                 End If
                 ' The file dialogs add the extension.
                 dialogs += 1
-                Return DialogDriver.Accept(f, Path.Combine(folder, "list" & dialogs))
+                Return ReviewDialogs.Accept(f, Path.Combine(folder, "list" & dialogs))
             End Function
-        Using closer As New ModalCloser, driver As New DialogDriver(answer)
+        Using closer As New ModalCloser, driver As New ReviewDialogs(answer)
             drawn(Sub() analyze.tsmiCurves.DropDownItems(0).PerformClick())
             analyze.tsmiListCurves.PerformClick()
             drawn(Sub() analyze.bnMoveNextItem.PerformClick())
@@ -297,16 +297,16 @@ Public Class AnalyzeTests
     Public Sub PagesArePreviewedAndPrintedOneOrAll()
         open(spec(RecordKind.Evt), spec(RecordKind.Hst), spec(RecordKind.Dtb))
         Dim previews As New List(Of Integer)
-        Using closer As New ModalCloser, driver As New DialogDriver(Function(f)
+        Using closer As New ModalCloser, driver As New ReviewDialogs(Function(f)
                                                                       If TypeOf f Is PrintPreviewDialog Then
-                                                                          previews.Add(DialogDriver.ClosePreview(f))
+                                                                          previews.Add(ReviewDialogs.ClosePreview(f))
                                                                           Return True
                                                                       ElseIf TypeOf f Is PageSetup Then
                                                                           CType(f, PageSetup).rbLandscape.Checked = True
                                                                           CType(f, PageSetup).OK_Button.PerformClick()
                                                                           Return True
                                                                       End If
-                                                                      Return DialogDriver.Accept(f, "")
+                                                                      Return ReviewDialogs.Accept(f, "")
                                                                   End Function)
             analyze.tsmiPageSetup.PerformClick()
             analyze.tsmiPreview.PerformClick()
@@ -330,17 +330,17 @@ Public Class AnalyzeTests
     <Fact>
     Public Sub RecordsAreSavedAsTextOneOrAllAsXml()
         open(spec(RecordKind.Evt), spec(RecordKind.Hst))
-        Dim saved As String = NewFolder()
+        Dim saved As String = NewRecordsFolder()
         For Each item As ToolStripMenuItem In {analyze.tsmiSaveAsText, analyze.tsmiSaveAllAsText}
             Dim text As Boolean = item Is analyze.tsmiSaveAsText
-            Using closer As New ModalCloser, driver As New DialogDriver(Function(f)
+            Using closer As New ModalCloser, driver As New ReviewDialogs(Function(f)
                                                                           If TypeOf f Is SaveAs Then
                                                                               CType(f, SaveAs).rbText.Checked = text
                                                                               CType(f, SaveAs).rbXML.Checked = Not text
                                                                               CType(f, SaveAs).OK_Button.PerformClick()
                                                                               Return True
                                                                           End If
-                                                                          Return DialogDriver.Accept(f, saved)
+                                                                          Return ReviewDialogs.Accept(f, saved)
                                                                       End Function)
                 If text Then item.PerformClick() Else drawn(Sub() item.PerformClick())
                 Assert.Equal("", closer.AllText)
@@ -360,8 +360,8 @@ Public Class AnalyzeTests
     <Fact>
     Public Sub GraphIsSavedAsPdfJpegAndPngOneOrAll()
         open(spec(RecordKind.Evt), spec(RecordKind.Bar))
-        Dim images As String = NewFolder()
-        Using closer As New ModalCloser(DialogResult.Yes), driver As New DialogDriver(Function(f) DialogDriver.Accept(f, images))
+        Dim images As String = NewRecordsFolder()
+        Using closer As New ModalCloser(DialogResult.Yes), driver As New ReviewDialogs(Function(f) ReviewDialogs.Accept(f, images))
             For Each item As ToolStripMenuItem In {analyze.tsmiSaveAsPDF, analyze.tsmiSaveAsJPEG, analyze.tsmiSaveAsPNG, analyze.tsmiSaveAllAsPDF}
                 item.PerformClick()
             Next
@@ -381,7 +381,7 @@ Public Class AnalyzeTests
     Public Sub HeadingAndNotesAreSavedIntoTheRecordFile()
         open(spec(RecordKind.Evt))
         Dim record As String = ReviewAnalyze.dgvRows(0).Cells("Path").Value
-        Using closer As New ModalCloser, driver As New DialogDriver(Function(f)
+        Using closer As New ModalCloser, driver As New ReviewDialogs(Function(f)
                                                                       If TypeOf f IsNot AddHeadings Then Return False
                                                                       CType(f, AddHeadings).tbHeadings.Text = "Bench 3 West"
                                                                       CType(f, AddHeadings).btnOK.PerformClick()
@@ -405,7 +405,7 @@ Public Class AnalyzeTests
     Public Sub DraroniaExportOpensForWaveformsAndCloseFormCloses()
         open(spec(RecordKind.Evt), spec(RecordKind.Hst))
         Dim shown As String = Nothing
-        Using closer As New ModalCloser, driver As New DialogDriver(Function(f)
+        Using closer As New ModalCloser, driver As New ReviewDialogs(Function(f)
                                                                       If TypeOf f IsNot DRARONIADataExport Then Return False
                                                                       shown = CType(f, DRARONIADataExport).lblSN.Text
                                                                       f.Close()
@@ -434,7 +434,7 @@ Public Class AnalyzeTests
         open(spec(RecordKind.Evt))
         drawn(Sub() analyze.tsmiFFT.PerformClick())
         Dim pages As String = Nothing
-        Using closer As New ModalCloser, driver As New DialogDriver(
+        Using closer As New ModalCloser, driver As New ReviewDialogs(
             Function(f)
                 If TypeOf f Is AdvancedAnalysisParameters Then
                     Dim parameters As AdvancedAnalysisParameters = f

@@ -19,7 +19,7 @@ Friend Module ReviewSupport
         Assert.True(condition(), "timed out")
     End Sub
 
-    Function NewFolder() As String
+    Function NewRecordsFolder() As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), "ra-" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(folder)
         Return folder
@@ -119,7 +119,7 @@ Friend Module ReviewSupport
     End Function
 
     ''' <summary>Runs answer on each visible form that opens, from a timer, until disposed.</summary>
-    Friend NotInheritable Class DialogDriver
+    Friend NotInheritable Class ReviewDialogs
         Implements IDisposable
         Private ReadOnly answer As Func(Of Form, Boolean)
         Private ReadOnly answered As New HashSet(Of Form)
@@ -220,7 +220,7 @@ End Module
 Public Class ReviewAnalyzeTests
     Implements IDisposable
 
-    Private ReadOnly folder As String = NewFolder()
+    Private ReadOnly folder As String = NewRecordsFolder()
 
     Public Sub New()
         ResetSettings()
@@ -265,7 +265,7 @@ Public Class ReviewAnalyzeTests
         For i As Integer = 1 To 101
             RecordMaker.WriteFile(New RecordSpec With {.Kind = RecordKind.Hst, .EventNumber = i, .Intervals = 4, .AirPeak = If(i Mod 2 = 0, 0.5, 0.1)}, folder)
         Next
-        Using driver As New DialogDriver(Function(f)
+        Using driver As New ReviewDialogs(Function(f)
                                              If TypeOf f IsNot ShowRecords Then Return False
                                              Dim filters As ShowRecords = f
                                              filters.rbLoadSelected.Checked = True
@@ -312,7 +312,7 @@ Public Class ReviewAnalyzeTests
         Dim review As ReviewAnalyze = OpenReview(folder)
         review.dgvRecords.CurrentCell = review.dgvRecords.Rows(0).Cells(1)
         Dim shown As String = Nothing
-        Using driver As New DialogDriver(Function(f)
+        Using driver As New ReviewDialogs(Function(f)
                                              If TypeOf f IsNot RecordProperties Then Return False
                                              shown = CType(f, RecordProperties).tbProperties.Text
                                              f.Close()
@@ -332,13 +332,13 @@ Public Class ReviewAnalyzeTests
     Public Sub SelectedRecordsAreCopiedMovedAndDeleted()
         Dim first As String = write(RecordKind.Evt, 1)
         Dim second As String = write(RecordKind.Hst, 2)
-        Dim copies As String = NewFolder()
-        Dim moved As String = NewFolder()
+        Dim copies As String = NewRecordsFolder()
+        Dim moved As String = NewRecordsFolder()
         File.WriteAllText(Path.Combine(moved, Path.GetFileName(first)), "kept")
         Try
             Dim review As ReviewAnalyze = OpenReview(folder)
             SelectAll(review)
-            Using driver As New DialogDriver(Function(f) DialogDriver.Accept(f, copies))
+            Using driver As New ReviewDialogs(Function(f) ReviewDialogs.Accept(f, copies))
                 review.tsbCopyRecords.PerformClick()
                 WaitFor(Function() review.lblStatus.Text = "Status: Process Finished")
             End Using
@@ -346,7 +346,7 @@ Public Class ReviewAnalyzeTests
             Assert.Equal(2, review.dgvRecords.Rows.Count)
 
             ' The record already at the destination is kept: No to the question.
-            Using closer As New ModalCloser(DialogResult.No), driver As New DialogDriver(Function(f) DialogDriver.Accept(f, moved))
+            Using closer As New ModalCloser(DialogResult.No), driver As New ReviewDialogs(Function(f) ReviewDialogs.Accept(f, moved))
                 review.lblStatus.Text = ""
                 review.tsbMoveRecords.PerformClick()
                 WaitFor(Function() review.lblStatus.Text = "Status: Process Finished")
@@ -394,14 +394,14 @@ Public Class ReviewAnalyzeTests
         AppMy.Settings.WFIncludeStandard = True
         Dim review As ReviewAnalyze = OpenReview(folder)
         SelectAll(review)
-        Dim images As String = NewFolder()
+        Dim images As String = NewRecordsFolder()
         Dim printRecords As PrintRecords = AppMy.MyProject.Forms.PrintRecords
         printRecords.Show()
         Dim previewPages As Integer = 0
         Dim start As Date = Now
-        Using closer As New ModalCloser, driver As New DialogDriver(Function(f)
-                                                                      If TypeOf f IsNot PrintPreviewDialog Then Return DialogDriver.Accept(f, images)
-                                                                      previewPages = DialogDriver.ClosePreview(f)
+        Using closer As New ModalCloser, driver As New ReviewDialogs(Function(f)
+                                                                      If TypeOf f IsNot PrintPreviewDialog Then Return ReviewDialogs.Accept(f, images)
+                                                                      previewPages = ReviewDialogs.ClosePreview(f)
                                                                       Return True
                                                                   End Function)
             printRecords.tsbPrint.PerformClick()
@@ -445,8 +445,8 @@ Public Class ReviewAnalyzeTests
         Dim review As ReviewAnalyze = OpenReview(folder)
         SelectAll(review)
         For Each format As String In {"Tab", "Comma", "XML"}
-            Dim saved As String = NewFolder()
-            Using closer As New ModalCloser, driver As New DialogDriver(Function(f) answerSaveAs(f, format <> "XML", format = "Comma") OrElse DialogDriver.Accept(f, saved))
+            Dim saved As String = NewRecordsFolder()
+            Using closer As New ModalCloser, driver As New ReviewDialogs(Function(f) answerSaveAs(f, format <> "XML", format = "Comma") OrElse ReviewDialogs.Accept(f, saved))
                 review.tsbSaveAsText.PerformClick()
                 Assert.Equal("", closer.AllText)
             End Using
@@ -473,7 +473,7 @@ Public Class ReviewAnalyzeTests
     Public Sub SavingOverExistingFilesAsksToLeaveOrReplaceThem()
         write(RecordKind.Evt, 1)
         write(RecordKind.Evt, 2)
-        Dim saved As String = NewFolder()
+        Dim saved As String = NewRecordsFolder()
         For Each record As String In Directory.GetFiles(folder)
             File.WriteAllText(Path.Combine(saved, Path.GetFileNameWithoutExtension(record) & ".txt"), "old")
         Next
@@ -481,7 +481,7 @@ Public Class ReviewAnalyzeTests
         SelectAll(review)
         For Each replace As Boolean In {False, True}
             Dim asked As Integer = 0
-            Using driver As New DialogDriver(Function(f)
+            Using driver As New ReviewDialogs(Function(f)
                                                  If TypeOf f Is DuplicateFile Then
                                                      asked += 1
                                                      Dim duplicate As DuplicateFile = f
@@ -489,7 +489,7 @@ Public Class ReviewAnalyzeTests
                                                      If replace Then duplicate.btnReplace.PerformClick() Else duplicate.btnLeave.PerformClick()
                                                      Return True
                                                  End If
-                                                 Return answerSaveAs(f, True, True) OrElse DialogDriver.Accept(f, saved)
+                                                 Return answerSaveAs(f, True, True) OrElse ReviewDialogs.Accept(f, saved)
                                              End Function)
                 review.tsbSaveAsText.PerformClick()
             End Using
@@ -505,7 +505,7 @@ Public Class ReviewAnalyzeTests
         Dim records() As String = {write(RecordKind.Evt, 1), write(RecordKind.Dtb, 2)}
         Dim review As ReviewAnalyze = OpenReview(folder)
         SelectAll(review)
-        Using closer As New ModalCloser, driver As New DialogDriver(Function(f)
+        Using closer As New ModalCloser, driver As New ReviewDialogs(Function(f)
                                                                       If TypeOf f IsNot AddHeadings Then Return False
                                                                       CType(f, AddHeadings).tbHeadings.Text = "North Pit Blast 7"
                                                                       CType(f, AddHeadings).btnOK.PerformClick()
@@ -534,8 +534,8 @@ Public Class ReviewAnalyzeTests
         SelectAll(review)
         Dim pdf As String = Path.Combine(folder, "Graph Peaks.pdf")
         Dim inks As New List(Of Integer)
-        Using closer As New ModalCloser, driver As New DialogDriver(Function(f)
-                                                                      If TypeOf f IsNot GraphPeaks Then Return DialogDriver.Accept(f, pdf)
+        Using closer As New ModalCloser, driver As New ReviewDialogs(Function(f)
+                                                                      If TypeOf f IsNot GraphPeaks Then Return ReviewDialogs.Accept(f, pdf)
                                                                       Dim graph As GraphPeaks = f
                                                                       inks.Add(Ink(graph.pbPeaks.Image))
                                                                       graph.tsbData.DropDownItems.Cast(Of ToolStripItem).First(Function(item) item.Text = "Transverse").PerformClick()
@@ -559,14 +559,15 @@ Public Class ReviewAnalyzeTests
     ''' </summary>
     <Fact>
     Public Sub CombineCurvesDrawsTheSelectedRecordsCurvesAndSavesThemAsPdf()
+        AppMy.Settings.WFCurvesSelectedItem = "USBM RI 8507"
         write(RecordKind.Evt, 1)
         write(RecordKind.Hst, 2)
         Dim review As ReviewAnalyze = OpenReview(folder)
         SelectAll(review)
         Dim pdf As String = Path.Combine(folder, "Combined Curves.pdf")
         Dim curves As Integer = 0
-        Using closer As New ModalCloser, driver As New DialogDriver(Function(f)
-                                                                      If TypeOf f IsNot CombineCurves Then Return DialogDriver.Accept(f, pdf)
+        Using closer As New ModalCloser, driver As New ReviewDialogs(Function(f)
+                                                                      If TypeOf f IsNot CombineCurves Then Return ReviewDialogs.Accept(f, pdf)
                                                                       Dim combine As CombineCurves = f
                                                                       curves = Ink(combine.pbCurves.Image)
                                                                       combine.tsbPDF.PerformClick()
@@ -592,7 +593,7 @@ Public Class ReviewAnalyzeTests
         SelectAll(review)
         Dim pdf As String = Path.Combine(folder, "Summary Report.pdf")
         Dim report As New List(Of String)
-        Using closer As New ModalCloser, driver As New DialogDriver(Function(f)
+        Using closer As New ModalCloser, driver As New ReviewDialogs(Function(f)
                                                                       If TypeOf f Is SummarySetup Then
                                                                           Dim setup As SummarySetup = f
                                                                           For Each box As CheckBox In {setup.cbFileName, setup.cbSN, setup.cbRadial, setup.cbRDisplacement, setup.cbInterval, setup.cbImage}
@@ -611,7 +612,7 @@ Public Class ReviewAnalyzeTests
                                                                           summaryReport.Close()
                                                                           Return True
                                                                       End If
-                                                                      Return DialogDriver.Accept(f, pdf)
+                                                                      Return ReviewDialogs.Accept(f, pdf)
                                                                   End Function)
             review.tsbSummaryReport.PerformClick()
             Assert.Equal("", closer.AllText)
