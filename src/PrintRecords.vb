@@ -679,7 +679,7 @@ Public Class PrintRecords
                                             bw.ReportProgress(cntr, imageName)
 
                                             If sender Is tsbPDF Or sender Is tsmiPDF Then
-                                                ' A new PDF document is created for each record.
+                                                ' A new PDF document is created for each file.
                                                 Dim doc As PdfDocument = New PdfDocument()
                                                 Dim testStatus As String
                                                 ' The export path branches on the summary Type,
@@ -695,6 +695,7 @@ Public Class PrintRecords
                                                             setupPDF(g, doc, dgvr, imageHeight, imageWidth, myImage)
                                                             doc.Save(imageName)
                                                             doc.Close()
+                                                            doc = New PdfDocument()
 
                                                         End If
                                                     End If
@@ -706,6 +707,7 @@ Public Class PrintRecords
                                                             setupPDF(g, doc, dgvr, imageHeight, imageWidth, myImage)
                                                             doc.Save(imageName)
                                                             doc.Close()
+                                                            doc = New PdfDocument()
                                                         End If
                                                     End If
                                                     If cbWFIncludeCurves.Checked Then
@@ -716,6 +718,7 @@ Public Class PrintRecords
                                                             setupPDF(g, doc, dgvr, imageHeight, imageWidth, myImage)
                                                             doc.Save(imageName)
                                                             doc.Close()
+                                                            doc = New PdfDocument()
                                                         End If
                                                     End If
 
@@ -728,8 +731,8 @@ Public Class PrintRecords
                                                             setupPDF(g, doc, dgvr, imageHeight, imageWidth, myImage)
                                                             doc.Save(imageName)
                                                             doc.Close()
+                                                            doc = New PdfDocument()
                                                         End If
-                                                        setupPDF(g, doc, dgvr, imageHeight, imageWidth, myImage)
                                                     End If
                                                     If cbWFIncludeDisplacement.Checked Then
                                                         Dim testStatus1 As String
@@ -740,8 +743,8 @@ Public Class PrintRecords
                                                             setupPDF(g, doc, dgvr, imageHeight, imageWidth, myImage)
                                                             doc.Save(imageName)
                                                             doc.Close()
+                                                            doc = New PdfDocument()
                                                         End If
-                                                        setupPDF(g, doc, dgvr, imageHeight, imageWidth, myImage)
                                                     End If
                                                 ElseIf CStr(summary("Type")) = "Histogram" Then
                                                     ' As with printing, histograms export the curves
@@ -755,6 +758,7 @@ Public Class PrintRecords
                                                             setupPDF(g, doc, dgvr, imageHeight, imageWidth, myImage)
                                                             doc.Save(imageName)
                                                             doc.Close()
+                                                            doc = New PdfDocument()
                                                         End If
                                                     Else
                                                         Dim testStatus3 As String
@@ -764,6 +768,7 @@ Public Class PrintRecords
                                                             setupPDF(g, doc, dgvr, imageHeight, imageWidth, myImage)
                                                             doc.Save(imageName)
                                                             doc.Close()
+                                                            doc = New PdfDocument()
                                                         End If
                                                     End If
                                                 End If

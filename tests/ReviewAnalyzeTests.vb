@@ -106,16 +106,20 @@ Friend Module ReviewSupport
     ''' given, and returns its number of pages.
     ''' </summary>
     Function PrintedPages(start As Date) As Integer
-        Dim info As String = ""
+        Dim pages As Integer = 0
         WaitFor(Function()
                     Dim printed As List(Of String) = PrintedSince(start)
-                    If printed.Count <> 1 Then Return False
-                    Using pdfinfo As Process = Process.Start(New ProcessStartInfo("pdfinfo", """" & printed(0) & """") With {.RedirectStandardOutput = True, .UseShellExecute = False})
-                        info = pdfinfo.StandardOutput.ReadToEnd
-                    End Using
-                    Return info.Contains("Pages:")
+                    If printed.Count = 1 Then pages = PdfPages(printed(0))
+                    Return pages > 0
                 End Function, 20)
-        Return CInt(Text.RegularExpressions.Regex.Match(info, "Pages:\s+(\d+)").Groups(1).Value)
+        Return pages
+    End Function
+
+    ''' <summary>The pages of a PDF file (pdfinfo), or 0 while it cannot be read.</summary>
+    Function PdfPages(pdf As String) As Integer
+        Using pdfinfo As Process = Process.Start(New ProcessStartInfo("pdfinfo", """" & pdf & """") With {.RedirectStandardOutput = True, .RedirectStandardError = True, .UseShellExecute = False})
+            Return Val(Text.RegularExpressions.Regex.Match(pdfinfo.StandardOutput.ReadToEnd, "Pages:\s+(\d+)").Groups(1).Value)
+        End Using
     End Function
 
     ''' <summary>Runs answer on each visible form that opens, from a timer, until disposed.</summary>
@@ -392,6 +396,7 @@ Public Class ReviewAnalyzeTests
         Dim waveform As String = write(RecordKind.Evt, 1)
         Dim histogram As String = write(RecordKind.Hst, 2)
         AppMy.Settings.WFIncludeStandard = True
+        AppMy.Settings.WFIncludeFFT = True
         Dim review As ReviewAnalyze = OpenReview(folder)
         SelectAll(review)
         Dim images As String = NewRecordsFolder()
@@ -411,11 +416,15 @@ Public Class ReviewAnalyzeTests
             Next
             Assert.Equal("", closer.AllText)
         End Using
-        Assert.Equal(2, previewPages)
-        Assert.Equal(2, PrintedPages(start))
+        Assert.Equal(3, previewPages)
+        ' The waveform's standard and FFT pages, then the histogram's.
+        Assert.Equal(3, PrintedPages(start))
         For Each extension As String In {"bmp", "gif", "jpeg", "png", "pdf"}
             Assert.True(File.Exists(Path.Combine(images, Path.ChangeExtension(Path.GetFileName(waveform), extension))), extension)
+            Assert.True(File.Exists(Path.Combine(images, Path.GetFileNameWithoutExtension(waveform) & "FFT." & extension)), "FFT " & extension)
         Next
+        ' Each page is a PDF file of its own.
+        Assert.Equal(1, PdfPages(Path.Combine(images, Path.GetFileNameWithoutExtension(waveform) & "FFT.pdf")))
         Assert.True(File.Exists(Path.Combine(images, Path.ChangeExtension(Path.GetFileName(histogram), "pdf"))))
         Assert.True(File.Exists(Path.Combine(images, Path.ChangeExtension(Path.GetFileName(histogram), "png"))))
         Directory.Delete(images, True)
