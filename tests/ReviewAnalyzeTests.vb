@@ -16,7 +16,7 @@ Friend Module ReviewSupport
             Application.DoEvents()
             Thread.Sleep(5)
         Loop
-        Assert.True(condition(), "timed out")
+        Assert.True(condition(), "timed out " & String.Join(vbLf, threadErrors))
     End Sub
 
     Function NewRecordsFolder() As String
@@ -34,6 +34,9 @@ Friend Module ReviewSupport
 
     ''' <summary>The settings every Review and Analyze test starts from.</summary>
     Sub ResetSettings()
+        ' The background workers report through the context of the thread that starts them, which
+        ' must be the forms' own, as under Application.Run, not the test runner's.
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         If Not errorsHandled Then AddHandler Application.ThreadException, Sub(sender, e) threadErrors.Add(e.Exception)
         errorsHandled = True
         threadErrors.Clear()
