@@ -275,11 +275,15 @@ Partial Public Class Analyze
             printAll = False
 
             'launch preview dialog, maximized
+            ' Mono's preview leaves a print controller of its own on the document, which then
+            ' fails to print; the document's own controller is put back after it.
+            Dim controller As System.Drawing.Printing.PrintController = docToPrint.PrintController
             Using preview As New PrintPreviewDialog()
                 preview.Document = docToPrint
                 preview.WindowState = FormWindowState.Maximized
                 preview.ShowDialog()
             End Using
+            docToPrint.PrintController = controller
         End If
 
     End Sub
@@ -422,6 +426,7 @@ Partial Public Class Analyze
         tsmiResponseSpectra.CheckState = CheckState.Unchecked
         tsmiResponseWaveform.CheckState = CheckState.Unchecked
         tsmiPonderation.CheckState = CheckState.Unchecked
+        tsmiRMS.CheckState = CheckState.Unchecked
 
     End Sub
     Private Sub btnChangeParameters_Click(sender As Object, e As EventArgs) Handles btnChangeParameters.Click
@@ -498,7 +503,7 @@ Partial Public Class Analyze
 
 #Region "Save a Text File"
 
-    Private Sub tsmiSaveAsText_Click(sender As Object, e As EventArgs) Handles tsmiSaveAsText.Click
+    Private Sub tsmiSaveAsText_Click(sender As Object, e As EventArgs) Handles tsmiSaveAsText.Click, tsmiSaveAllAsText.Click
 
         'Select the type of file to save.
         If My.Settings.SaveAsType = "Text" Then
@@ -526,7 +531,19 @@ Partial Public Class Analyze
                 My.Settings.SaveAsType = "XML"
             End If
             My.Settings.Save()
-            saveAsTextXML()
+            If sender Is tsmiSaveAllAsText Then
+                ' Every record is loaded and saved in turn, then the current one is shown again.
+                Dim temp As Integer = recordCounter
+                For i As Integer = 0 To ReviewAnalyze.dgvRows.Count - 1
+                    recordCounter = i
+                    getRecord()
+                    saveAsTextXML()
+                Next
+                recordCounter = temp
+                getRecord()
+            Else
+                saveAsTextXML()
+            End If
         End If
 
         ' Disposed on cancel as well, so the next open re-reads the settings.

@@ -233,12 +233,16 @@ Public Class PrintRecords
             ' PrintPage resumes from printCounter, so without this reset a second preview would
             ' start after the last record.
             printCounter = 0
+            ' Mono's preview leaves a print controller of its own on the document, which then
+            ' fails to print; the document's own controller is put back after it.
+            Dim controller As System.Drawing.Printing.PrintController = docToPrint.PrintController
             Using printPreview As New PrintPreviewDialog()
                 printPreview.Document = docToPrint
                 ' PrintPreviewDialog inherits from Form, and the cast reaches its WindowState.
                 CType(printPreview, Form).WindowState = FormWindowState.Maximized
                 printPreview.ShowDialog()
             End Using
+            docToPrint.PrintController = controller
         End If
     End Sub
 
@@ -675,7 +679,7 @@ Public Class PrintRecords
                                             bw.ReportProgress(cntr, imageName)
 
                                             If sender Is tsbPDF Or sender Is tsmiPDF Then
-                                                ' A new PDF document is created for each record.
+                                                ' A new PDF document is created for each file.
                                                 Dim doc As PdfDocument = New PdfDocument()
                                                 Dim testStatus As String
                                                 ' The export path branches on the summary Type,
@@ -691,6 +695,7 @@ Public Class PrintRecords
                                                             setupPDF(g, doc, dgvr, imageHeight, imageWidth, myImage)
                                                             doc.Save(imageName)
                                                             doc.Close()
+                                                            doc = New PdfDocument()
 
                                                         End If
                                                     End If
@@ -702,6 +707,7 @@ Public Class PrintRecords
                                                             setupPDF(g, doc, dgvr, imageHeight, imageWidth, myImage)
                                                             doc.Save(imageName)
                                                             doc.Close()
+                                                            doc = New PdfDocument()
                                                         End If
                                                     End If
                                                     If cbWFIncludeCurves.Checked Then
@@ -712,6 +718,7 @@ Public Class PrintRecords
                                                             setupPDF(g, doc, dgvr, imageHeight, imageWidth, myImage)
                                                             doc.Save(imageName)
                                                             doc.Close()
+                                                            doc = New PdfDocument()
                                                         End If
                                                     End If
 
@@ -724,8 +731,8 @@ Public Class PrintRecords
                                                             setupPDF(g, doc, dgvr, imageHeight, imageWidth, myImage)
                                                             doc.Save(imageName)
                                                             doc.Close()
+                                                            doc = New PdfDocument()
                                                         End If
-                                                        setupPDF(g, doc, dgvr, imageHeight, imageWidth, myImage)
                                                     End If
                                                     If cbWFIncludeDisplacement.Checked Then
                                                         Dim testStatus1 As String
@@ -736,8 +743,8 @@ Public Class PrintRecords
                                                             setupPDF(g, doc, dgvr, imageHeight, imageWidth, myImage)
                                                             doc.Save(imageName)
                                                             doc.Close()
+                                                            doc = New PdfDocument()
                                                         End If
-                                                        setupPDF(g, doc, dgvr, imageHeight, imageWidth, myImage)
                                                     End If
                                                 ElseIf CStr(summary("Type")) = "Histogram" Then
                                                     ' As with printing, histograms export the curves
@@ -751,6 +758,7 @@ Public Class PrintRecords
                                                             setupPDF(g, doc, dgvr, imageHeight, imageWidth, myImage)
                                                             doc.Save(imageName)
                                                             doc.Close()
+                                                            doc = New PdfDocument()
                                                         End If
                                                     Else
                                                         Dim testStatus3 As String
@@ -760,6 +768,7 @@ Public Class PrintRecords
                                                             setupPDF(g, doc, dgvr, imageHeight, imageWidth, myImage)
                                                             doc.Save(imageName)
                                                             doc.Close()
+                                                            doc = New PdfDocument()
                                                         End If
                                                     End If
                                                 End If
@@ -847,6 +856,17 @@ Public Class PrintRecords
                                                         ElseIf testStatus3 = "Cancel" Then
                                                             Exit Sub
                                                         End If
+                                                    Else
+                                                        Dim testStatus3 As String
+                                                        testStatus3 = testImageExists(fldDlg.SelectedPath, dgvr, "Standard", extType, imageName)
+                                                        If testStatus3 = "Yes" Then
+                                                            g.Clear(Color.White)
+                                                            hiProcessType = 0
+                                                            doPrint(dgvr, Nothing, g, imageWidth, imageHeight, Nothing, 0, 0, False, False, "")
+                                                            myImage.Save(imageName, fileType)
+                                                        ElseIf testStatus3 = "Cancel" Then
+                                                            Exit Sub
+                                                        End If
                                                     End If
                                                 End If
                                             End If
@@ -897,19 +917,19 @@ Public Class PrintRecords
     ''' </summary>
     Private Function testImageExists(ByVal selectedPath As String, ByVal row As DataGridViewRow, ByVal process As String, ByVal selectedType As String, ByRef imageName As String) As String
         'test if filename already exists in the output folder, ask the user if file should be replaced if it exists
-        imageName = selectedPath & "\" & System.IO.Path.ChangeExtension(My.Computer.FileSystem.GetName(CStr(row.Cells("Record").Value)), selectedType)
+        imageName = System.IO.Path.Combine(selectedPath, System.IO.Path.ChangeExtension(My.Computer.FileSystem.GetName(CStr(row.Cells("Record").Value)), selectedType))
         If process = "Standard" Then
-            imageName = selectedPath & "\" & System.IO.Path.ChangeExtension(My.Computer.FileSystem.GetName(CStr(row.Cells("Record").Value)), selectedType)
+            imageName = System.IO.Path.Combine(selectedPath, System.IO.Path.ChangeExtension(My.Computer.FileSystem.GetName(CStr(row.Cells("Record").Value)), selectedType))
         ElseIf process = "FFT" Then
             ' The other page types add a suffix before the extension, so "A1.evt" gives
             ' "A1FFT.png" and no page overwrites another.
-            imageName = selectedPath & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(row.Cells("Record").Value)) & "FFT." & selectedType
+            imageName = System.IO.Path.Combine(selectedPath, System.IO.Path.GetFileNameWithoutExtension(CStr(row.Cells("Record").Value)) & "FFT." & selectedType)
         ElseIf process = "Curves" Then
-            imageName = selectedPath & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(row.Cells("Record").Value)) & "Curves." & selectedType
+            imageName = System.IO.Path.Combine(selectedPath, System.IO.Path.GetFileNameWithoutExtension(CStr(row.Cells("Record").Value)) & "Curves." & selectedType)
         ElseIf process = "Acceleration" Then
-            imageName = selectedPath & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(row.Cells("Record").Value)) & "Acceleration." & selectedType
+            imageName = System.IO.Path.Combine(selectedPath, System.IO.Path.GetFileNameWithoutExtension(CStr(row.Cells("Record").Value)) & "Acceleration." & selectedType)
         ElseIf process = "Displacement" Then
-            imageName = selectedPath & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(row.Cells("Record").Value)) & "Displacement." & selectedType
+            imageName = System.IO.Path.Combine(selectedPath, System.IO.Path.GetFileNameWithoutExtension(CStr(row.Cells("Record").Value)) & "Displacement." & selectedType)
         End If
 
         If My.Computer.FileSystem.FileExists(imageName) Then   'test if file exists

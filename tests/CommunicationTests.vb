@@ -146,7 +146,7 @@ Public Class CommunicationTests
             Prepare(unit.Port)
             Contact(unit, 1234)
             If model = "Mini-Seis" Then ChooseMode("Waveform")
-            Dim folder As String = NewFolder()
+            Dim folder As String = NewTestFolder() & "/"
             Dim expected As List(Of RecordSpec) = Records(model).Where(Function(r) r.RecordDate >= Today.AddDays(-15)).ToList
             If model = "Mini-Seis" Then expected = expected.Where(Function(r) r.Kind = RecordKind.Dtb).ToList
             ' A different file already has the first record's name: the user keeps it.
@@ -202,7 +202,7 @@ Public Class CommunicationTests
             If model = "Mini-Seis" Then ChooseMode("Bargraph")
             Dim expected As List(Of RecordSpec) = Records(model).Where(Function(r) r.EventNumber >= 2 And r.EventNumber <= 3).ToList
             If model = "Mini-Seis" Then expected = Records(model).Where(Function(r) r.Kind = RecordKind.Bar).ToList
-            Dim folder As String = NewFolder()
+            Dim folder As String = NewTestFolder() & "/"
             Dim events As New List(Of Integer)
             Dim columns As String = ""
             Using driver As New FormDriver, success As New CommunicationSuccessful
@@ -248,7 +248,7 @@ Public Class CommunicationTests
             Prepare(unit.Port)
             Contact(unit, 1234)
             If model = "Mini-Seis" Then ChooseMode("Waveform")
-            Dim folder As String = NewFolder()
+            Dim folder As String = NewTestFolder() & "/"
             Using success As New CommunicationSuccessful
                 success.Show()
                 success.rbDownloadByDate.Checked = True
@@ -283,7 +283,7 @@ Public Class CommunicationTests
             Prepare(unit.Port)
             Contact(unit, 1234)
             If model = "Mini-Seis" Then ChooseMode("Waveform")
-            Dim folder As String = NewFolder()
+            Dim folder As String = NewTestFolder() & "/"
             Using success As New CommunicationSuccessful
                 success.Show()
                 success.rbDownloadByEvent.Checked = True
@@ -330,7 +330,7 @@ Public Class CommunicationTests
 
     <Fact>
     Public Sub SaveDataAddsTheHeadingAndAsksBeforeReplacingAnotherFile()
-        Dim folder As String = NewFolder()
+        Dim folder As String = NewTestFolder() & "/"
         Dim evt As String = folder & "1234202403051430000001.evt"
         ' A new file is written, the heading in front of a Mini-Seis III record.
         Dim data() As Byte = {1, 2, 3}
@@ -428,19 +428,6 @@ Public Class CommunicationTests
         Return File.ReadAllText(path, Text.Encoding.GetEncoding(28591))
     End Function
 
-    Private Shared Function NewFolder() As String
-        Dim folder As String = Path.Combine(Path.GetTempPath, "comm-tests-" & Guid.NewGuid.ToString("N"))
-        Directory.CreateDirectory(folder)
-        Return folder & "/"
-    End Function
-
-    Private Shared Function FreePort() As Integer
-        Dim listener As New TcpListener(IPAddress.Loopback, 0)
-        listener.Start()
-        FreePort = CType(listener.LocalEndpoint, IPEndPoint).Port
-        listener.Stop()
-    End Function
-
     ''' <summary>The progress states a module call reports to its worker.</summary>
     Private Shared Function ProgressOf(work As Action(Of ComponentModel.BackgroundWorker)) As String
         Dim states As New List(Of String)
@@ -455,14 +442,6 @@ Public Class CommunicationTests
         Return String.Join(",", states)
     End Function
 
-    Friend Shared Sub PumpUntil(condition As Func(Of Boolean), Optional seconds As Integer = 30)
-        Dim limit As Date = Now.AddSeconds(seconds)
-        While Not condition() And Now < limit
-            Application.DoEvents()
-            Thread.Sleep(10)
-        End While
-        Assert.True(condition(), "timed out")
-    End Sub
 #End Region
 End Class
 
@@ -478,10 +457,7 @@ Public NotInheritable Class StandIn
     Private ReadOnly process As Process
 
     Public Sub New(ParamArray units() As String)
-        Dim listener As New TcpListener(IPAddress.Loopback, 0)
-        listener.Start()
-        Port = CType(listener.LocalEndpoint, IPEndPoint).Port
-        listener.Stop()
+        Port = FreePort()
         ComPort = Enumerable.Range(90, 10).Select(Function(n) "/dev/ttyUSB" & n).First(Function(p) Not File.Exists(p))
         Unit = New Seismograph.Unit(units(0), CInt(units(1)), units(2))
         Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Seismograph.exe")

@@ -131,7 +131,7 @@ Public Class FirmwareTests
         Using closer As New ModalCloser, main As New MainForm
             Try
                 ' Relative to the working directory: elsewhere they are missing.
-                Environment.CurrentDirectory = NewFolder()
+                Environment.CurrentDirectory = NewTestFolder() & "/"
                 main.tsmiUSB64Bit.PerformClick()
                 main.tsmiUSBx86.PerformClick()
                 main.tsmiIIIUSBDriver.PerformClick()

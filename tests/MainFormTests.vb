@@ -14,8 +14,8 @@ Public Class MainFormTests
             form.Show()
             Assert.True(IsOpen("SplashScreen"))
             Assert.False(form.tsmiPreferences.Enabled)
-            Assert.True(PumpUntil(Function() Not IsOpen("SplashScreen"), 8000))
-            Assert.True(PumpUntil(Function() closer.Messages.Count > 0))
+            PumpUntil(Function() Not IsOpen("SplashScreen"), 8)
+            PumpUntil(Function() closer.Messages.Count > 0)
             Assert.Contains("A new preferences database must be created", closer.AllText)
             Assert.EndsWith("/SDAV13/InnoSetup/Version.txt 200", site.NextRequest())
             Assert.True(form.tsmiComunication.Enabled And form.tsmiDataProcessing.Enabled And form.tsmiPreferences.Enabled And form.tsmiDocumentation.Enabled)
@@ -112,7 +112,7 @@ Public Class MainFormTests
                     item.PerformClick()
                 Next
                 Assert.Equal("", closer.AllText)
-                Assert.True(PumpUntil(Function() File.Exists(log) AndAlso File.ReadAllLines(log).Length = 24))
+                PumpUntil(Function() File.Exists(log) AndAlso File.ReadAllLines(log).Length = 24)
                 Dim opened = File.ReadAllLines(log)
                 Assert.Equal(24, opened.Distinct.Count)
                 Assert.All(opened, Sub(p) Assert.True(File.Exists(p) And p.Contains("/Documentation/") And p.EndsWith(".pdf"), p))
@@ -136,38 +136,6 @@ End Class
 ''' <summary>
 ''' Helpers of the main window, preferences and Client Data Center tests.
 ''' </summary>
-Public Module PrefTestSupport
-    ''' <summary>Runs a form's own private method or handler, as its events would.</summary>
-    Public Function CallOwn(target As Object, name As String, ParamArray args() As Object) As Object
-        Return target.GetType.GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(target, args)
-    End Function
-
-    ''' <summary>Pumps the message loop until the condition holds (True) or the time is up (False).</summary>
-    Public Function PumpUntil(condition As Func(Of Boolean), Optional milliseconds As Integer = 10000) As Boolean
-        Dim until = Now.AddMilliseconds(milliseconds)
-        Do Until condition()
-            If Now > until Then Return False
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-        Return True
-    End Function
-
-    Public Function NewTestFolder() As String
-        Dim folder = Path.Combine(Path.GetTempPath(), "pref-tests", Guid.NewGuid.ToString("N"))
-        Directory.CreateDirectory(folder)
-        Return folder
-    End Function
-
-    ''' <summary>Answers Mono's open or save file dialog with a path.</summary>
-    Public Sub AnswerFileDialog(dialogForm As Form, fileName As String)
-        Dim owner = dialogForm.GetType.GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialogForm)
-        Dim field = Function(name As String) GetType(FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner)
-        CType(field("fileNameComboBox"), ComboBox).Text = fileName
-        CType(field("openSaveButton"), Button).PerformClick()
-    End Sub
-End Module
-
 ''' <summary>
 ''' Hands each modal form (other than a message box) that a job under test opens after this is made to
 ''' the next of the given steps, from a timer, as a person at the dialog would.
@@ -228,10 +196,7 @@ Public NotInheritable Class WebSiteStandIn
     Private site As Process
 
     Public Sub New()
-        Dim probe As New TcpListener(IPAddress.Loopback, 0)
-        probe.Start()
-        port = CType(probe.LocalEndpoint, IPEndPoint).Port
-        probe.Stop()
+        port = FreePort()
         Environment.SetEnvironmentVariable("http_proxy", "http://127.0.0.1:" & port)
         ' The program leaves each Version.txt response open (it checks once a start); a test run checks
         ' several times in one process.

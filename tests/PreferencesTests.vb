@@ -448,9 +448,9 @@ Public Class PreferencesTests
             review.tbDataPath.Text = folder
             review.rbStandardRecords.Checked = True
             review.btnLoadRecords.PerformClick()
-            Assert.True(PumpUntil(Function() review.dgvRecords.Rows.Count = 2 And review.btnLoadRecords.Enabled))
+            PumpUntil(Function() review.dgvRecords.Rows.Count = 2 And review.btnLoadRecords.Enabled)
             review.tsbSelectAll.PerformClick()
-            Assert.True(PumpUntil(Function() review.recordsSelected = 1))
+            PumpUntil(Function() review.recordsSelected = 1)
             review.tsmiCDC.PerformClick()
             Assert.Contains("There CDC credentials are invalid.", closer.AllText)
 

@@ -93,9 +93,9 @@ Public Class TerminalTests
     Public Sub DownloadFilterSavePrintAndPDFTheSystemLog(model As String, saveTitle As String, extension As String)
         Using unit As New StandIn(model, "1234", "1.0.0"), closer As New ModalCloser, driver As New FormDriver
             Dim terminal As MSIIITerminal = Open(unit)
-            Dim folder As String = NewFolder()
+            Dim folder As String = NewTestFolder() & "/"
             Dim shown As String = "", filtered As String = ""
-            Dim printed As Integer = PrintedPages()
+            Dim printed As Integer = PrintedFiles()
             Dim log = Function() driver.Shown(Of MSIIIProSystemLog)()
             driver.Add(Function() log() IsNot Nothing,
                        Sub()
@@ -107,11 +107,11 @@ Public Class TerminalTests
                            filtered = log().tbLog.Text
                            Later(log(), Sub() log().tsbSave.PerformClick())
                        End Sub)
-            driver.Add(Function() Dialog(saveTitle) IsNot Nothing, Sub() AnswerFile(Dialog(saveTitle), folder & "log" & extension))
+            driver.Add(Function() Dialog(saveTitle) IsNot Nothing, Sub() AnswerFileDialog(Dialog(saveTitle), folder & "log" & extension))
             driver.Add(Function() log() IsNot Nothing AndAlso File.Exists(folder & "log" & extension), Sub() Later(log(), Sub() log().tsbPrint.PerformClick()))
             driver.Add(Function() Dialog("Print") IsNot Nothing, Sub() ClickButton(Dialog("Print"), "OK"))
-            driver.Add(Function() PrintedPages() > printed, Sub() Later(log(), Sub() log().tsbPDF.PerformClick()))
-            driver.Add(Function() Dialog("Save " & model & " System Log as PDF.") IsNot Nothing, Sub() AnswerFile(Dialog("Save " & model & " System Log as PDF."), folder & "log.pdf"))
+            driver.Add(Function() PrintedFiles() > printed, Sub() Later(log(), Sub() log().tsbPDF.PerformClick()))
+            driver.Add(Function() Dialog("Save " & model & " System Log as PDF.") IsNot Nothing, Sub() AnswerFileDialog(Dialog("Save " & model & " System Log as PDF."), folder & "log.pdf"))
             driver.Add(Function() File.Exists(folder & "log.pdf"), Sub() log().Close())
             terminal.tsmiGetSystemLog.PerformClick()
             PumpUntil(Function() driver.Done And terminal.btnLoadSetup.Enabled)
@@ -357,11 +357,11 @@ Public Class TerminalTests
     Public Sub CommandPromptSendsLinesAndCaptures()
         Using unit As New StandIn("Mini-Seis III Pro", "1234", "2.1.3"), closer As New ModalCloser, driver As New FormDriver
             Dim terminal As MSIIITerminal = Open(unit)
-            Dim capture As String = NewFolder() & "1234Capture.bcf"
+            Dim capture As String = NewTestFolder() & "/" & "1234Capture.bcf"
             Dim screen As String = ""
             Dim prompt = Function() driver.Shown(Of CommandPrompt)()
             driver.Add(Function() prompt() IsNot Nothing, Sub() Later(prompt(), Sub() prompt().tsmiCapture.PerformClick()))
-            driver.Add(Function() Dialog("File Name for Capture File") IsNot Nothing, Sub() AnswerFile(Dialog("File Name for Capture File"), capture))
+            driver.Add(Function() Dialog("File Name for Capture File") IsNot Nothing, Sub() AnswerFileDialog(Dialog("File Name for Capture File"), capture))
             driver.Add(Function() prompt() IsNot Nothing AndAlso File.Exists(capture), Sub() Type(prompt(), "v#" & vbCr))
             driver.Add(Function() prompt() IsNot Nothing AndAlso prompt().TextBox1.Text.Contains("2.1.3"),
                        Sub()
@@ -385,8 +385,8 @@ Public Class TerminalTests
     Public Sub MSTerminalKeystrokesCaptureAndClear()
         Using unit As New StandIn("Mini-Seis", "1234", "10.2"), closer As New ModalCloser, driver As New FormDriver
             Dim terminal As MSTerminal = OpenMS(unit)
-            Dim capture As String = NewFolder() & "1234Capture.bcf"
-            driver.Add(Function() Dialog("File Name for Capture File") IsNot Nothing, Sub() AnswerFile(Dialog("File Name for Capture File"), capture))
+            Dim capture As String = NewTestFolder() & "/" & "1234Capture.bcf"
+            driver.Add(Function() Dialog("File Name for Capture File") IsNot Nothing, Sub() AnswerFileDialog(Dialog("File Name for Capture File"), capture))
             terminal.tsmiCaptureKeystrokes.PerformClick()
             ' ^ enters programming mode: the unit prints three numbers.
             Type(terminal, "^")
@@ -523,7 +523,7 @@ Public Class TerminalTests
         AppMy.Settings.Latency = 1
         Using terminal As New MSIIITerminal
             MainForm.stream = New ReplyStream(reply)
-            Assert.Equal(expected, CStr(Run(terminal, "sendCommand", command & vbCr)))
+            Assert.Equal(expected, CStr(CallOwn(terminal, "sendCommand", command & vbCr)))
         End Using
     End Sub
 
@@ -538,7 +538,7 @@ Public Class TerminalTests
             Dim line As New ReplyStream("2048" & vbCrLf)
             MainForm.stream = line
             terminal.dgvReview.Rows.Add("Sample Rate (sps)", "1024", "2048")
-            Assert.True(CBool(Run(terminal, "setSamplerate", terminal.dgvReview.Rows(0))))
+            Assert.True(CBool(CallOwn(terminal, "setSamplerate", terminal.dgvReview.Rows(0))))
             Assert.Equal(sent, line.Sent)
         End Using
     End Sub
@@ -572,7 +572,7 @@ Public Class TerminalTests
     ''' <summary>Types into a prompt window, key by key, as its KeyPress handler takes them.</summary>
     Private Shared Sub Type(form As Form, keys As String)
         For Each c As Char In keys
-            Run(form, "TextBox1_KeyPress", Nothing, New KeyPressEventArgs(c))
+            CallOwn(form, "TextBox1_KeyPress", Nothing, New KeyPressEventArgs(c))
         Next
     End Sub
 
@@ -612,23 +612,6 @@ Friend Module TerminalTestSupport
         End Using
     End Sub
 
-    Sub PumpUntil(condition As Func(Of Boolean), Optional seconds As Integer = 30)
-        CommunicationTests.PumpUntil(condition, seconds)
-    End Sub
-
-    ''' <summary>Runs a form's own private method or handler, as its event would.</summary>
-    Function Run(target As Object, name As String, ParamArray args() As Object) As Object
-        Return target.GetType.GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(target, args)
-    End Function
-
-    ''' <summary>Answers Mono's save file dialog with a path.</summary>
-    Sub AnswerFile(dialog As Form, fileName As String)
-        Dim owner = dialog.GetType.GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
-        Dim field = Function(name As String) GetType(FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner)
-        CType(field("fileNameComboBox"), ComboBox).Text = fileName
-        CType(field("openSaveButton"), Button).PerformClick()
-    End Sub
-
     ''' <summary>The visible dialog of Mono's own (file or print dialog) with the title given.</summary>
     Function Dialog(title As String) As Form
         Return Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.GetType.Name = "DialogForm" AndAlso f.Text = title)
@@ -653,7 +636,7 @@ Friend Module TerminalTestSupport
     End Sub
 
     ''' <summary>The PDF files that the CUPS-PDF queue has written (README, "Printing").</summary>
-    Function PrintedPages() As Integer
+    Function PrintedFiles() As Integer
         Dim folder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Return If(Directory.Exists(folder), Directory.GetFiles(folder, "*.pdf").Length, 0)
     End Function
@@ -670,11 +653,6 @@ Friend Module TerminalTestSupport
         Return text
     End Function
 
-    Function NewFolder() As String
-        Dim folder As String = Path.Combine(Path.GetTempPath, "term-tests-" & Guid.NewGuid.ToString("N"))
-        Directory.CreateDirectory(folder)
-        Return folder & "/"
-    End Function
 End Module
 
 ''' <summary>

@@ -1,3 +1,5 @@
+Imports System.Net
+Imports System.Net.Sockets
 Imports System.Reflection
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -50,3 +52,43 @@ Public NotInheritable Class ModalCloser
         timer.Dispose()
     End Sub
 End Class
+
+''' <summary>Helpers that the tests of several areas share.</summary>
+Public Module TestSupport
+    ''' <summary>Pumps the message loop until the condition holds; fails after the time given.</summary>
+    Public Sub PumpUntil(condition As Func(Of Boolean), Optional seconds As Integer = 30)
+        Dim limit As Date = Now.AddSeconds(seconds)
+        While Not condition() And Now < limit
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+        Assert.True(condition(), "timed out")
+    End Sub
+
+    ''' <summary>Runs a form's own private method or handler, as its event would.</summary>
+    Public Function CallOwn(target As Object, name As String, ParamArray args() As Object) As Object
+        Return target.GetType.GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(target, args)
+    End Function
+
+    ''' <summary>Answers Mono's open or save file dialog with a path.</summary>
+    Public Sub AnswerFileDialog(dialogForm As Form, fileName As String)
+        Dim owner = dialogForm.GetType.GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialogForm)
+        Dim field = Function(name As String) GetType(FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner)
+        CType(field("fileNameComboBox"), ComboBox).Text = fileName
+        CType(field("openSaveButton"), Button).PerformClick()
+    End Sub
+
+    ''' <summary>A new empty folder (the program lowercases record paths, so its name is lowercase).</summary>
+    Public Function NewTestFolder() As String
+        Dim folder As String = Path.Combine(Path.GetTempPath, "tests-" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(folder)
+        Return folder
+    End Function
+
+    Public Function FreePort() As Integer
+        Dim listener As New TcpListener(IPAddress.Loopback, 0)
+        listener.Start()
+        FreePort = CType(listener.LocalEndpoint, IPEndPoint).Port
+        listener.Stop()
+    End Function
+End Module
