@@ -463,6 +463,9 @@ Partial Public Class Preferences
         ' and saved before the preview opens. A failed check shows no preview.
         If saveSettings() Then
 
+            ' Mono's preview leaves a print controller of its own on the document, which then
+            ' fails to draw the next preview; the document's own controller is put back after it.
+            Dim controller As System.Drawing.Printing.PrintController = docToPrint.PrintController
             Using PrintPreviewDialog1 As New PrintPreviewDialog()
 
                 PrintPreviewDialog1.Document = docToPrint
@@ -470,6 +473,7 @@ Partial Public Class Preferences
                 PrintPreviewDialog1.ShowDialog()
 
             End Using
+            docToPrint.PrintController = controller
 
         End If
 

@@ -124,6 +124,23 @@ Public Class MainFormTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub WhatAFirstStartSavesIsReadBackWithTheDefaults()
+        ' A first start has no user.config; the next start reads what it saved, defaults included.
+        Dim folder = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
+        If Directory.Exists(folder) Then
+            For Each config In Directory.GetFiles(folder, "user.config", SearchOption.AllDirectories).Where(Function(f) f.Contains("SeismographDataAnalysisV13.Tests"))
+                File.Delete(config)
+            Next
+        End If
+        AppMy.Settings.Reload()
+        AppMy.Settings.TimeFormat = "24 Hour"
+        AppMy.Settings.Save()
+        AppMy.Settings.Reload()
+        Assert.Equal("24 Hour", AppMy.Settings.TimeFormat)
+        Assert.Equal("in/s", AppMy.Settings.SeismicUnits)
+    End Sub
+
     Private Shared Function AllItems(parent As ToolStripMenuItem) As IEnumerable(Of ToolStripMenuItem)
         Return parent.DropDownItems.OfType(Of ToolStripMenuItem).SelectMany(Function(i) {i}.Concat(AllItems(i)))
     End Function

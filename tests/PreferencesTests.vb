@@ -184,23 +184,31 @@ Public Class PreferencesTests
                      p.ntbLogoCustomY.Text = "3"
                      p.btnLogoSizeApply.PerformClick()
                      Assert.Equal(CInt(1.5 * p.CreateGraphics.DpiX), p.pbLogo.Image.Width)
-                     Using New DialogDriver(Sub(f)
-                                                ' The previewed page, printed again into a picture, shows the red logo.
-                                                Dim preview = CType(f, PrintPreviewDialog)
-                                                Dim pages As New Printing.PreviewPrintController
-                                                preview.Document.PrintController = pages
-                                                preview.Document.Print()
-                                                Using page As New Bitmap(pages.GetPreviewPageInfo()(0).Image)
-                                                    previewed = Enumerable.Range(0, page.Width \ 4).Any(Function(x) Enumerable.Range(0, page.Height \ 4).Any(Function(y) page.GetPixel(x * 4, y * 4).ToArgb = Color.Red.ToArgb))
-                                                End Using
-                                                preview.Close()
-                                            End Sub)
-                         p.btnLogoPreview.PerformClick()
-                     End Using
+                     ' The page that the preview shows (Mono's PrintPreviewControl keeps it in page_infos) has
+                     ' the red logo, also when it is previewed a second time.
+                     Dim showsLogo = Sub(f As Form)
+                                         Dim control = CType(f, PrintPreviewDialog).PrintPreviewControl
+                                         Dim pages As Printing.PreviewPageInfo() = Nothing
+                                         PumpUntil(Function()
+                                                       pages = GetType(PrintPreviewControl).GetField("page_infos", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(control)
+                                                       Return pages IsNot Nothing
+                                                   End Function, 5)
+                                         Assert.NotEmpty(pages)
+                                         Using page As New Bitmap(pages(0).Image)
+                                             previewed = Enumerable.Range(0, page.Width \ 4).Any(Function(x) Enumerable.Range(0, page.Height \ 4).Any(Function(y) page.GetPixel(x * 4, y * 4).ToArgb = Color.Red.ToArgb))
+                                         End Using
+                                         f.Close()
+                                     End Sub
+                     For Each time In {1, 2}
+                         previewed = False
+                         Using New DialogDriver(showsLogo)
+                             p.btnLogoPreview.PerformClick()
+                         End Using
+                         Assert.True(previewed)
+                     Next
                  End Sub)
             Assert.Equal("", closer.AllText)
         End Using
-        Assert.True(previewed)
         Assert.Equal(logo, AppMy.Settings.LogoPath)
         Reopen(Function(m) m.tsmiLogoPreferences, Sub(p)
                    Assert.True(p.cbUseLogo.Checked And p.rbLogoCustom.Checked)
