@@ -364,10 +364,12 @@ Partial Public Class Analyze
 
     ''' <summary>
     ''' The graph is drawn at the picture box size, so it is drawn again at the new size. Nothing is
-    ''' drawn before the first record has been shown.
+    ''' drawn before the first record has been shown, nor while a graph is being drawn or when the
+    ''' graph already has this size (the progress text changes the layout under Mono).
     ''' </summary>
     Private Sub pbAnalysis_Resize(sender As Object, e As EventArgs) Handles pbAnalysis.Resize
         If bw Is Nothing Or startView Is Nothing Or pbAnalysis.Width = 0 Or pbAnalysis.Height = 0 Then Return
+        If bw.IsBusy OrElse (pbAnalysis.BackgroundImage IsNot Nothing AndAlso pbAnalysis.BackgroundImage.Size = pbAnalysis.Size) Then Return
         runAnalysis()
     End Sub
 

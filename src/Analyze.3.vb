@@ -176,7 +176,13 @@ Partial Public Class Analyze
          End If
 
          'Get additional advanced data if required
-         If ReviewAnalyze.useAdvanced Then Call getAdvancedData(summary)
+         If ReviewAnalyze.useAdvanced Then
+            Call getAdvancedData(summary)
+         Else
+            ' The locator names a standard record's channels as locatorOrder does.
+            channel1Label = "V" : channel2Label = "R" : channel3Label = "T" : channel4Label = "A"
+            channel5Label = "V #2" : channel6Label = "R #2" : channel7Label = "T #2" : channel8Label = "A #2"
+         End If
 
          ' Despite its name, noData is True when the record has data to draw; getRecord starts it
          ' at True and only showNoData sets it to False.

@@ -26,11 +26,15 @@ Public Class CombineCurves
     End Sub
     Private Sub doWork()
         ' This must run before the loop because the tables in analysisDT collect the curves of
-        ' every record.
+        ' every record. It makes a table per channel of the current record; a selected record
+        ' may have a second unit, so there is a table for each of the eight rows.
         initializeAnalysis()
+        For i As Integer = analysisDT.Count To 7
+            analysisDT.Add(New DataTable)
+        Next
         For Each row As DataGridViewRow In ReviewAnalyze.dgvRecords.Rows
             ' Only rows that are ticked and have a status containing "Okay" are combined.
-            If row.Cells("Selected").Value = 1 And row.Cells("Status").Value.ToString().Contains("Okay") Then
+            If row.Cells("Selected").Value = 1 AndAlso row.Cells("Status").Value.ToString().Contains("Okay") Then
                 Dim b() As Byte = My.Computer.FileSystem.ReadAllBytes(row.Cells("Path").Value)
                 ' The path is lower-cased so the extension tests ignore case.
                 If getSummary(LCase(row.Cells("Path").Value), b) Then
@@ -126,7 +130,10 @@ Public Class CombineCurves
                 g.DrawString("Velocity vs. Frequency", New Font("MS Sans Serif", 11, FontStyle.Bold), New SolidBrush(Color.Black), (leftMargin + pageWidth) / 2, topOfSection, sf)
             End If
             topOfSection += g.MeasureString("I", New Font("MS Sans Serif", 11, FontStyle.Bold)).Height
-            If My.Settings.CurvesOnOneChart Then
+            If rows.Length = 0 Then
+                ' The curves are drawn against a criterion: none is drawn until one is chosen
+                ' under Selected Curve.
+            ElseIf My.Settings.CurvesOnOneChart Then
                 drawCurvesTogether(e, g, topOfSection, pageWidth + rightMargin, pageHeight + bottomMargin, leftMargin, topMargin, My.Settings.WFCurvesSelectedItem, My.Settings.CurvesStart, My.Settings.CurvesEnd, rightMargin, bottomMargin, resolution)
             Else
                 ' The chart count is 3, or 6 when a second radial channel is present.

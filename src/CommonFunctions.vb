@@ -466,6 +466,9 @@ Public Module CommonFunctions
         text &= "Duration: " & (CDbl(summary("Samples")) / CDbl(summary("Samplerate"))).ToString("F2") & " Seconds" & vbCrLf
         text &= "Sample Rate: " & summary("Samplerate") & vbCrLf
         text &= "Pre-Trigger: " & CDbl(summary("PreTrigger")) / CDbl(summary("Samplerate")) & " Seconds" & vbCrLf
+        ' An advanced record keeps its triggers and gains as counts and has no PPV: its channels
+        ' are listed with their labels and units.
+        If ReviewAnalyze.useAdvanced Then Return text & "Voltage: " & summary("Voltage") & vbCrLf & advancedPeakProperties() & recordText()
         text &= "Seismic Trigger: " & summary("SeisTrig") & " " & My.Settings.SeismicUnits & vbCrLf
         text &= "Seismic Gain: " & summary("SeismicGain") & vbCrLf
         If Not Convert.ToBoolean(summary("AirOff")) Then
@@ -496,6 +499,7 @@ Public Module CommonFunctions
         text &= "Samples: " & summary("Samples") & vbCrLf
         text &= "Sample Period: " & summary("Interval") & " Seconds" & vbCrLf
         text &= "Voltage: " & summary("Voltage") & " to " & summary("VoltageEnd") & vbCrLf
+        If ReviewAnalyze.useAdvanced Then Return text & advancedPeakProperties() & recordText()
         text &= "PPV: " & summary("PPV") & " " & My.Settings.SeismicUnits & vbCrLf
         If summary("Type") = "Bargraph" Then
             text &= "Acoustic: " & summary("MaxA") & " " & summary("AirUnits") & vbCrLf
@@ -543,6 +547,25 @@ Public Module CommonFunctions
                 text &= "A" & suffix & ": " & summary("MaxA" & suffix) & " " & summary("AirUnits") & " @ " & summary("AHz" & suffix) & " Hz" & vbCrLf
             End If
         End If
+        Return text
+    End Function
+
+    ''' <summary>
+    ''' Peak lines of the named channels of an advanced record: channels 1 to 4 are V, R, T and A,
+    ''' channels 5 to 8 the same of the second unit; the air channels only when air is on.
+    ''' </summary>
+    Private Function advancedPeakProperties() As String
+        Dim names() As String = {channel1Name, channel2Name, channel3Name, channel4Name, channel5Name, channel6Name, channel7Name, channel8Name}
+        Dim labels() As String = {channel1Label, channel2Label, channel3Label, channel4Label, channel5Label, channel6Label, channel7Label, channel8Label}
+        Dim units() As String = {channel1Units, channel2Units, channel3Units, channel4Units, channel5Units, channel6Units, channel7Units, channel8Units}
+        Dim text As String = ""
+        For n As Integer = 0 To If(CDbl(summary("Channels")) > 4, 7, 3)
+            Dim channel As String = "VRTA".Substring(n Mod 4, 1)
+            Dim suffix As String = If(n > 3, "2", "")
+            If names(n).Length > 0 And Not (channel = "A" And Convert.ToBoolean(summary("AirOff"))) Then
+                text &= labels(n) & ": " & summary("Max" & channel & suffix) & " " & units(n) & " @ " & summary(channel & "Hz" & suffix) & " Hz" & vbCrLf
+            End If
+        Next
         Return text
     End Function
 

@@ -1047,9 +1047,9 @@ Public Class Mini_Seis
 
         getHeadings = ""
         If recordText.Contains("<UH") Then
-            ' InStr is 1-based but Substring is 0-based. The +2 and -1 compensate, so only the
-            ' text between "<UH" and "UH>" is returned.
-            Dim headingStart As Integer = InStr(recordText, "<UH") + 2
+            ' InStr is 1-based but Substring is 0-based. The +3 and -1 compensate, so only the
+            ' text between "<UH" and its CR and "UH>" is returned.
+            Dim headingStart As Integer = InStr(recordText, "<UH") + 3
             Dim headingEnd As Integer = InStr(recordText, "UH>") - 1
             getHeadings = recordText.Substring(headingStart, headingEnd - headingStart)
         ElseIf InStr(recordText, "#Comments") > 0 Then

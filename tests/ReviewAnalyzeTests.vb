@@ -522,8 +522,7 @@ Public Class ReviewAnalyzeTests
         End Using
         For Each record As String In records
             Assert.True(CommonFunctions.getSummary(record, File.ReadAllBytes(record)))
-            ' The Mini-Seis reader keeps the CR that follows "<UH".
-            Assert.Equal("North Pit Blast 7", sharedVariables.summary("RecordHeadings").TrimStart(ChrW(13)))
+            Assert.Equal("North Pit Blast 7", sharedVariables.summary("RecordHeadings"))
         Next
     End Sub
 
