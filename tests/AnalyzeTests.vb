@@ -60,7 +60,7 @@ Public Class AnalyzeTests
     <Fact>
     Public Sub DrawsWaveformHistogramAndBargraphAndMovesBetweenThem()
         open(spec(RecordKind.Evt), spec(RecordKind.Hst), spec(RecordKind.Bar))
-        Dim locator() As String = {"Time: ", "@ 8.0 Hz", "Acoustic: "}
+        Dim locator() As String = {"Time: ", "R:  0", "Acoustic: "}
         For i As Integer = 0 To 2
             Assert.Equal(ReviewAnalyze.dgvRows(i).Cells("Record").Value, analyze.tstbRecord.Text)
             Assert.Contains(locator(i), analyze.tbLocatorData.Text)
@@ -106,6 +106,40 @@ Public Class AnalyzeTests
         Assert.True(Ink(analyze.pbAnalysis.BackgroundImage) < before)
         drawn(Sub() analyze.Height -= 100)
         Assert.Equal(analyze.pbAnalysis.Height, analyze.pbAnalysis.BackgroundImage.Height)
+    End Sub
+
+    ''' <summary>
+    ''' Displacement of a record with a second unit: the locator lists each channel by its name, in
+    ''' inches.
+    ''' </summary>
+    <Fact>
+    Public Sub DisplacementLocatorNamesEachChannelInInches()
+        open(New RecordSpec With {.Kind = RecordKind.ProEvt, .SecondUnit = True})
+        drawn(Sub() analyze.tsmiDisplacement.PerformClick())
+        Dim lines() As String = analyze.tbLocatorData.Text.Split({vbCrLf}, StringSplitOptions.None)
+        Dim displacement() As String = lines.SkipWhile(Function(l) l <> "Displacement").Skip(1).Take(6).ToArray
+        Assert.Equal({"R", "V", "T", "R #2", "V #2", "T #2"}, displacement.Select(Function(l) l.Split(":"c)(0)))
+        Assert.All(displacement, Sub(l) Assert.Contains(" in @ ", l))
+    End Sub
+
+    ''' <summary>
+    ''' Response Spectra on a wide window (where the progress text changes the layout, and with it
+    ''' the graph's size) is drawn, and the window is then idle.
+    ''' </summary>
+    <Fact>
+    Public Sub ResponseSpectraIsDrawnAndTheWindowIsThenIdle()
+        open(spec(RecordKind.Evt))
+        drawn(Sub() analyze.Bounds = New Rectangle(0, 0, 1280, 1000))
+        drawn(Sub() analyze.tsmiResponseSpectra.PerformClick())
+        Assert.Equal(50, sharedVariables.analysisDT(1).Rows.Count)
+        Dim worker As ComponentModel.BackgroundWorker = GetType(Analyze).GetField("_bw", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(analyze)
+        Dim drawings As Integer = 0
+        AddHandler worker.DoWork, Sub() drawings += 1
+        Dim limit As Date = Now.AddSeconds(2)
+        While Now < limit
+            Application.DoEvents()
+        End While
+        Assert.Equal(0, drawings)
     End Sub
 
     ''' <summary>

@@ -303,6 +303,19 @@ Public Class ReviewAnalyzeTests
             Assert.True(CSng(vertical(0)) > 0)
             Assert.Equal("in/s", vertical(1))
             Assert.False(review.tsbGraphPeaks.Enabled)
+            ' Record Properties lists the channels by their labels and units.
+            review.dgvRecords.CurrentCell = review.dgvRecords.Rows(0).Cells(1)
+            Dim shown As String = Nothing
+            Using driver As New ReviewDialogs(Function(f)
+                                                 If TypeOf f IsNot RecordProperties Then Return False
+                                                 shown = CType(f, RecordProperties).tbProperties.Text
+                                                 f.Close()
+                                                 Return True
+                                             End Function)
+                review.tsbRecordProperties.PerformClick()
+            End Using
+            Assert.Contains("V: " & vertical(0) & " in/s @ 16.0 Hz", shown)
+            Assert.Matches("A: [0-9.]+ mb @ 4.0 Hz", shown)
         End Using
     End Sub
 
@@ -564,16 +577,24 @@ Public Class ReviewAnalyzeTests
     ''' </summary>
     <Fact>
     Public Sub CombineCurvesDrawsTheSelectedRecordsCurvesAndSavesThemAsPdf()
-        AppMy.Settings.WFCurvesSelectedItem = "USBM RI 8507"
+        ' No curve has been chosen yet; a heartbeat is listed; the current record has one unit and
+        ' another has two.
+        AppMy.Settings.WFCurvesSelectedItem = ""
         write(RecordKind.Evt, 1)
         write(RecordKind.Hst, 2)
+        write(RecordKind.Hbt, 3)
+        RecordMaker.WriteFile(New RecordSpec With {.Kind = RecordKind.ProEvt, .EventNumber = 4, .SecondUnit = True}, folder)
         Dim review As ReviewAnalyze = OpenReview(folder)
         SelectAll(review)
+        review.dgvRecords.CurrentCell = review.dgvRecords.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Record").Value).EndsWith(".evt")).Cells(1)
         Dim pdf As String = Path.Combine(folder, "Combined Curves.pdf")
         Dim curves As Integer = 0
+        Dim title As Integer = 0
         Using closer As New ModalCloser, driver As New ReviewDialogs(Function(f)
                                                                       If TypeOf f IsNot CombineCurves Then Return ReviewDialogs.Accept(f, pdf)
                                                                       Dim combine As CombineCurves = f
+                                                                      title = Ink(combine.pbCurves.Image)
+                                                                      combine.tsbCurves.DropDownItems(0).PerformClick()
                                                                       curves = Ink(combine.pbCurves.Image)
                                                                       combine.tsbPDF.PerformClick()
                                                                       combine.btnClose.PerformClick()
@@ -582,7 +603,10 @@ Public Class ReviewAnalyzeTests
             review.tsbCombineCurves.PerformClick()
             Assert.Equal("", closer.AllText)
         End Using
-        Assert.True(curves > 2000)
+        Assert.Equal("USBM RI 8507", AppMy.Settings.WFCurvesSelectedItem)
+        Assert.True(title > 0 And curves > 2000 + title)
+        ' The second unit's curves are combined with the others.
+        Assert.True(sharedVariables.analysisDT(5).Rows.Count > 0)
         Assert.True(New FileInfo(pdf).Length > 1000)
     End Sub
 
