@@ -26,8 +26,8 @@ Partial Public Class Analyze
                 windowPeaksOrder(My.Settings.Channel10, wave)
 
                 If processType = 5 Then
-                    tbLocatorData.Text &= vbNewLine
-                    tbLocatorData.Text &= "Second Waveform" & vbNewLine
+                    tbWindowData.Text &= vbNewLine
+                    tbWindowData.Text &= "Second Waveform" & vbNewLine
                     ' Second-waveform peaks are listed only while the locator position shifted by
                     ' CompareOffset lies within 0 to Samples of the comparison record, both ends
                     ' inclusive. For example, locator 100 with offset -150 gives -50, so nothing

@@ -312,7 +312,7 @@ Partial Public Class ReviewAnalyze
         If e.ColumnIndex = 0 And dgvRecords.Rows(e.RowIndex).Cells("Type").Value.ToString.Contains("Heartbeat") Then
             MessageBox.Show("Cannot select a heartbeat.", "Heartbeat", MessageBoxButtons.OK, MessageBoxIcon.Information)
             dgvRecords.Rows(e.RowIndex).Cells("Selected").Value = 0
-        ElseIf e.ColumnIndex = 0 And dgvRecords.Rows(e.RowIndex).Cells("Status").Value.ToString.Contains("Bad") Then
+        ElseIf e.ColumnIndex = 0 AndAlso dgvRecords.Rows(e.RowIndex).Cells("Status").Value.ToString.Contains("Bad") Then
             MessageBox.Show("Cannot select a bad record.", "Bad Record", MessageBoxButtons.OK, MessageBoxIcon.Information)
             dgvRecords.Rows(e.RowIndex).Cells("Selected").Value = 0
         ElseIf e.ColumnIndex = 0 Then

@@ -233,7 +233,8 @@ Partial Public Class ReviewAnalyze
     ''' </summary>
     Private Sub pbReview_Resize(sender As Object, e As EventArgs) Handles pbReview.Resize
         If (dgvRecords.CurrentRow IsNot Nothing) Then
-            If (dgvRecords.CurrentRow.Cells("Status").Value.ToString.Contains("Okay")) Then
+            ' A heartbeat row has no status.
+            If (Convert.ToString(dgvRecords.CurrentRow.Cells("Status").Value).Contains("Okay")) Then
                 Dim myData As Byte() = My.Computer.FileSystem.ReadAllBytes(dgvRecords.CurrentRow.Cells("Path").Value)
                 Dim temp As Image = Nothing
 

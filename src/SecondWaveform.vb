@@ -9,7 +9,7 @@ Public Class SecondWaveform
         ' Every waveform in the review grid that reads as Okay can be compared, except the record
         ' being analysed.
         For Each row As DataGridViewRow In ReviewAnalyze.dgvRecords.Rows
-            If row.Cells("Type").Value = "Waveform" And row.Cells("Status").Value.ToString.Contains("Okay") And
+            If row.Cells("Type").Value = "Waveform" AndAlso row.Cells("Status").Value.ToString.Contains("Okay") And
                     row.Cells("Record").Value <> Analyze.tstbRecord.Text Then
                 dgvRecords.Rows.Add(row.Cells("Record").Value, row.Cells("Date").FormattedValue, row.Cells("PPV").Value, row.Cells("Path").Value)
             End If

@@ -197,7 +197,7 @@ Public Class AnalyzeTests
     ''' </summary>
     <Fact>
     Public Sub CompareAndCompareFFTDrawTheSecondWaveform()
-        open(spec(RecordKind.Evt), New RecordSpec With {.Kind = RecordKind.Evt, .SerialNumber = 5678, .RadialPeak = 1.5})
+        open(spec(RecordKind.Evt), New RecordSpec With {.Kind = RecordKind.Evt, .SerialNumber = 5678, .RadialPeak = 1.5}, spec(RecordKind.Hbt))
         Dim record As String = analyze.tstbRecord.Text
         For Each item As ToolStripMenuItem In {analyze.tsmiCompare, analyze.tsmiCompareFFT}
             Using driver As New ReviewDialogs(Function(f)
@@ -210,6 +210,11 @@ Public Class AnalyzeTests
                 drawn(Sub() item.PerformClick())
             End Using
             Assert.True(item.Checked)
+            If item Is analyze.tsmiCompare Then
+                ' The second record's peaks in the window are listed under their own title.
+                Assert.Matches("Second Waveform" & vbCrLf & "A: ", analyze.tbWindowData.Text)
+                Assert.Single(Text.RegularExpressions.Regex.Matches(analyze.tbLocatorData.Text, "Second Waveform"))
+            End If
             Assert.Equal("5678", sharedVariables.compareSummary("SN"))
             Assert.Equal(1.5, CDbl(sharedVariables.compareSummary("PPV")), 2)
             Assert.Equal(1.5F, sharedVariables.analysis(1, CInt(sharedVariables.compareSummary("RPointer"))), 2)
@@ -289,6 +294,7 @@ Public Class AnalyzeTests
         open(spec(RecordKind.Evt), spec(RecordKind.Hst))
         Dim start As Date = Now
         Dim dialogs As Integer = 0
+        Dim radialList As Boolean = False
         Dim answer As Func(Of Form, Boolean) =
             Function(f)
                 If TypeOf f Is SaveAs Then
@@ -296,6 +302,12 @@ Public Class AnalyzeTests
                     CType(f, SaveAs).OK_Button.PerformClick()
                     Return True
                 ElseIf TypeOf f Is ListCurvesData Or TypeOf f Is ListHstData Then
+                    ' The radial list stands under its title.
+                    If TypeOf f Is ListCurvesData Then
+                        Dim list As ListCurvesData = f
+                        Dim title As Integer = (list.Label1.Left + list.Label1.Right) \ 2
+                        radialList = list.dgv1.Left < title And title < list.dgv1.Right
+                    End If
                     For Each item As String In {"tsbPrint", "tsbPDF", "tsbSaveAs"}
                         CType(f.GetType.GetField("_" & item, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), ToolStripItem).PerformClick()
                     Next
@@ -321,6 +333,7 @@ Public Class AnalyzeTests
         Assert.Contains("SDA V13 Curves Data Text File", texts)
         Assert.Contains("SDA V13 Histogram Data Text File", texts)
         Assert.Contains("8.0" & vbTab, texts)
+        Assert.True(radialList)
     End Sub
 
     ''' <summary>

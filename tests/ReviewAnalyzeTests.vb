@@ -339,6 +339,27 @@ Public Class ReviewAnalyzeTests
     End Sub
 
     ''' <summary>
+    ''' A heartbeat cannot be selected, and has no preview when its row is current.
+    ''' </summary>
+    <Fact>
+    Public Sub HeartbeatsCannotBeSelectedAndHaveNoPreview()
+        write(RecordKind.Evt, 1)
+        write(RecordKind.Hbt, 2)
+        Dim review As ReviewAnalyze = OpenReview(folder)
+        Dim heartbeat As Integer = review.dgvRecords.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("Type").Value = "Heartbeat").Index
+        review.dgvRecords.CurrentCell = review.dgvRecords.Rows(heartbeat).Cells(1)
+        Dim click As MethodInfo = GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Using closer As New ModalCloser
+            click.Invoke(review.dgvRecords, {New DataGridViewCellEventArgs(0, heartbeat)})
+            click.Invoke(review.dgvRecords, {New DataGridViewCellEventArgs(1, heartbeat)})
+            Assert.Equal("Heartbeat: Cannot select a heartbeat.", closer.AllText)
+        End Using
+        Assert.Equal(0, review.dgvRecords.Rows(heartbeat).Cells("Selected").Value)
+        GetType(Control).GetMethod("OnResize", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(review.pbReview, {EventArgs.Empty})
+        Assert.Null(review.pbReview.BackgroundImage)
+    End Sub
+
+    ''' <summary>
     ''' The selected records are copied, then moved (keeping the one already at the destination when
     ''' asked), then deleted.
     ''' </summary>
