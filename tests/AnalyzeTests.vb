@@ -60,7 +60,7 @@ Public Class AnalyzeTests
     <Fact>
     Public Sub DrawsWaveformHistogramAndBargraphAndMovesBetweenThem()
         open(spec(RecordKind.Evt), spec(RecordKind.Hst), spec(RecordKind.Bar))
-        Dim locator() As String = {"Time: ", "@ 8.0 Hz", "Acoustic: "}
+        Dim locator() As String = {"Time: ", "R:  0", "Acoustic: "}
         For i As Integer = 0 To 2
             Assert.Equal(ReviewAnalyze.dgvRows(i).Cells("Record").Value, analyze.tstbRecord.Text)
             Assert.Contains(locator(i), analyze.tbLocatorData.Text)
@@ -106,6 +106,40 @@ Public Class AnalyzeTests
         Assert.True(Ink(analyze.pbAnalysis.BackgroundImage) < before)
         drawn(Sub() analyze.Height -= 100)
         Assert.Equal(analyze.pbAnalysis.Height, analyze.pbAnalysis.BackgroundImage.Height)
+    End Sub
+
+    ''' <summary>
+    ''' Displacement of a record with a second unit: the locator lists each channel by its name, in
+    ''' inches.
+    ''' </summary>
+    <Fact>
+    Public Sub DisplacementLocatorNamesEachChannelInInches()
+        open(New RecordSpec With {.Kind = RecordKind.ProEvt, .SecondUnit = True})
+        drawn(Sub() analyze.tsmiDisplacement.PerformClick())
+        Dim lines() As String = analyze.tbLocatorData.Text.Split({vbCrLf}, StringSplitOptions.None)
+        Dim displacement() As String = lines.SkipWhile(Function(l) l <> "Displacement").Skip(1).Take(6).ToArray
+        Assert.Equal({"R", "V", "T", "R #2", "V #2", "T #2"}, displacement.Select(Function(l) l.Split(":"c)(0)))
+        Assert.All(displacement, Sub(l) Assert.Contains(" in @ ", l))
+    End Sub
+
+    ''' <summary>
+    ''' Response Spectra on a wide window (where the progress text changes the layout, and with it
+    ''' the graph's size) is drawn, and the window is then idle.
+    ''' </summary>
+    <Fact>
+    Public Sub ResponseSpectraIsDrawnAndTheWindowIsThenIdle()
+        open(spec(RecordKind.Evt))
+        drawn(Sub() analyze.Bounds = New Rectangle(0, 0, 1280, 1000))
+        drawn(Sub() analyze.tsmiResponseSpectra.PerformClick())
+        Assert.Equal(50, sharedVariables.analysisDT(1).Rows.Count)
+        Dim worker As ComponentModel.BackgroundWorker = GetType(Analyze).GetField("_bw", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(analyze)
+        Dim drawings As Integer = 0
+        AddHandler worker.DoWork, Sub() drawings += 1
+        Dim limit As Date = Now.AddSeconds(2)
+        While Now < limit
+            Application.DoEvents()
+        End While
+        Assert.Equal(0, drawings)
     End Sub
 
     ''' <summary>
@@ -163,7 +197,7 @@ Public Class AnalyzeTests
     ''' </summary>
     <Fact>
     Public Sub CompareAndCompareFFTDrawTheSecondWaveform()
-        open(spec(RecordKind.Evt), New RecordSpec With {.Kind = RecordKind.Evt, .SerialNumber = 5678, .RadialPeak = 1.5})
+        open(spec(RecordKind.Evt), New RecordSpec With {.Kind = RecordKind.Evt, .SerialNumber = 5678, .RadialPeak = 1.5}, spec(RecordKind.Hbt))
         Dim record As String = analyze.tstbRecord.Text
         For Each item As ToolStripMenuItem In {analyze.tsmiCompare, analyze.tsmiCompareFFT}
             Using driver As New ReviewDialogs(Function(f)
@@ -176,6 +210,11 @@ Public Class AnalyzeTests
                 drawn(Sub() item.PerformClick())
             End Using
             Assert.True(item.Checked)
+            If item Is analyze.tsmiCompare Then
+                ' The second record's peaks in the window are listed under their own title.
+                Assert.Matches("Second Waveform" & vbCrLf & "A: ", analyze.tbWindowData.Text)
+                Assert.Single(Text.RegularExpressions.Regex.Matches(analyze.tbLocatorData.Text, "Second Waveform"))
+            End If
             Assert.Equal("5678", sharedVariables.compareSummary("SN"))
             Assert.Equal(1.5, CDbl(sharedVariables.compareSummary("PPV")), 2)
             Assert.Equal(1.5F, sharedVariables.analysis(1, CInt(sharedVariables.compareSummary("RPointer"))), 2)
@@ -255,6 +294,7 @@ Public Class AnalyzeTests
         open(spec(RecordKind.Evt), spec(RecordKind.Hst))
         Dim start As Date = Now
         Dim dialogs As Integer = 0
+        Dim radialList As Boolean = False
         Dim answer As Func(Of Form, Boolean) =
             Function(f)
                 If TypeOf f Is SaveAs Then
@@ -262,6 +302,12 @@ Public Class AnalyzeTests
                     CType(f, SaveAs).OK_Button.PerformClick()
                     Return True
                 ElseIf TypeOf f Is ListCurvesData Or TypeOf f Is ListHstData Then
+                    ' The radial list stands under its title.
+                    If TypeOf f Is ListCurvesData Then
+                        Dim list As ListCurvesData = f
+                        Dim title As Integer = (list.Label1.Left + list.Label1.Right) \ 2
+                        radialList = list.dgv1.Left < title And title < list.dgv1.Right
+                    End If
                     For Each item As String In {"tsbPrint", "tsbPDF", "tsbSaveAs"}
                         CType(f.GetType.GetField("_" & item, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), ToolStripItem).PerformClick()
                     Next
@@ -287,6 +333,7 @@ Public Class AnalyzeTests
         Assert.Contains("SDA V13 Curves Data Text File", texts)
         Assert.Contains("SDA V13 Histogram Data Text File", texts)
         Assert.Contains("8.0" & vbTab, texts)
+        Assert.True(radialList)
     End Sub
 
     ''' <summary>

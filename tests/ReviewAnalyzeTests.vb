@@ -303,6 +303,19 @@ Public Class ReviewAnalyzeTests
             Assert.True(CSng(vertical(0)) > 0)
             Assert.Equal("in/s", vertical(1))
             Assert.False(review.tsbGraphPeaks.Enabled)
+            ' Record Properties lists the channels by their labels and units.
+            review.dgvRecords.CurrentCell = review.dgvRecords.Rows(0).Cells(1)
+            Dim shown As String = Nothing
+            Using driver As New ReviewDialogs(Function(f)
+                                                 If TypeOf f IsNot RecordProperties Then Return False
+                                                 shown = CType(f, RecordProperties).tbProperties.Text
+                                                 f.Close()
+                                                 Return True
+                                             End Function)
+                review.tsbRecordProperties.PerformClick()
+            End Using
+            Assert.Contains("V: " & vertical(0) & " in/s @ 16.0 Hz", shown)
+            Assert.Matches("A: [0-9.]+ mb @ 4.0 Hz", shown)
         End Using
     End Sub
 
@@ -323,6 +336,27 @@ Public Class ReviewAnalyzeTests
         End Using
         Assert.Contains("2468", shown)
         Assert.Contains("PPV: 0.5", shown)
+    End Sub
+
+    ''' <summary>
+    ''' A heartbeat cannot be selected, and has no preview when its row is current.
+    ''' </summary>
+    <Fact>
+    Public Sub HeartbeatsCannotBeSelectedAndHaveNoPreview()
+        write(RecordKind.Evt, 1)
+        write(RecordKind.Hbt, 2)
+        Dim review As ReviewAnalyze = OpenReview(folder)
+        Dim heartbeat As Integer = review.dgvRecords.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("Type").Value = "Heartbeat").Index
+        review.dgvRecords.CurrentCell = review.dgvRecords.Rows(heartbeat).Cells(1)
+        Dim click As MethodInfo = GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Using closer As New ModalCloser
+            click.Invoke(review.dgvRecords, {New DataGridViewCellEventArgs(0, heartbeat)})
+            click.Invoke(review.dgvRecords, {New DataGridViewCellEventArgs(1, heartbeat)})
+            Assert.Equal("Heartbeat: Cannot select a heartbeat.", closer.AllText)
+        End Using
+        Assert.Equal(0, review.dgvRecords.Rows(heartbeat).Cells("Selected").Value)
+        GetType(Control).GetMethod("OnResize", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(review.pbReview, {EventArgs.Empty})
+        Assert.Null(review.pbReview.BackgroundImage)
     End Sub
 
     ''' <summary>
@@ -522,8 +556,7 @@ Public Class ReviewAnalyzeTests
         End Using
         For Each record As String In records
             Assert.True(CommonFunctions.getSummary(record, File.ReadAllBytes(record)))
-            ' The Mini-Seis reader keeps the CR that follows "<UH".
-            Assert.Equal("North Pit Blast 7", sharedVariables.summary("RecordHeadings").TrimStart(ChrW(13)))
+            Assert.Equal("North Pit Blast 7", sharedVariables.summary("RecordHeadings"))
         Next
     End Sub
 
@@ -565,16 +598,24 @@ Public Class ReviewAnalyzeTests
     ''' </summary>
     <Fact>
     Public Sub CombineCurvesDrawsTheSelectedRecordsCurvesAndSavesThemAsPdf()
-        AppMy.Settings.WFCurvesSelectedItem = "USBM RI 8507"
+        ' No curve has been chosen yet; a heartbeat is listed; the current record has one unit and
+        ' another has two.
+        AppMy.Settings.WFCurvesSelectedItem = ""
         write(RecordKind.Evt, 1)
         write(RecordKind.Hst, 2)
+        write(RecordKind.Hbt, 3)
+        RecordMaker.WriteFile(New RecordSpec With {.Kind = RecordKind.ProEvt, .EventNumber = 4, .SecondUnit = True}, folder)
         Dim review As ReviewAnalyze = OpenReview(folder)
         SelectAll(review)
+        review.dgvRecords.CurrentCell = review.dgvRecords.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Record").Value).EndsWith(".evt")).Cells(1)
         Dim pdf As String = Path.Combine(folder, "Combined Curves.pdf")
         Dim curves As Integer = 0
+        Dim title As Integer = 0
         Using closer As New ModalCloser, driver As New ReviewDialogs(Function(f)
                                                                       If TypeOf f IsNot CombineCurves Then Return ReviewDialogs.Accept(f, pdf)
                                                                       Dim combine As CombineCurves = f
+                                                                      title = Ink(combine.pbCurves.Image)
+                                                                      combine.tsbCurves.DropDownItems(0).PerformClick()
                                                                       curves = Ink(combine.pbCurves.Image)
                                                                       combine.tsbPDF.PerformClick()
                                                                       combine.btnClose.PerformClick()
@@ -583,7 +624,10 @@ Public Class ReviewAnalyzeTests
             review.tsbCombineCurves.PerformClick()
             Assert.Equal("", closer.AllText)
         End Using
-        Assert.True(curves > 2000)
+        Assert.Equal("USBM RI 8507", AppMy.Settings.WFCurvesSelectedItem)
+        Assert.True(title > 0 And curves > 2000 + title)
+        ' The second unit's curves are combined with the others.
+        Assert.True(sharedVariables.analysisDT(5).Rows.Count > 0)
         Assert.True(New FileInfo(pdf).Length > 1000)
     End Sub
 
