@@ -140,6 +140,9 @@ Public Class MSIIIProSystemLog
         entryIndex = 0
 
         Dim dlg As New PrintPreviewDialog
+        ' Mono's preview leaves a print controller of its own on the document, which then fails to
+        ' print; the document's own controller is put back after it.
+        Dim controller As PrintController = docToPrint.PrintController
         Try
             dlg.Document = docToPrint
             dlg.WindowState = FormWindowState.Maximized
@@ -147,6 +150,7 @@ Public Class MSIIIProSystemLog
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Preview Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
+        docToPrint.PrintController = controller
     End Sub
 
     ''' <summary>

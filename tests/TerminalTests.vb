@@ -108,13 +108,21 @@ Public Class TerminalTests
                            Later(log(), Sub() log().tsbSave.PerformClick())
                        End Sub)
             driver.Add(Function() Dialog(saveTitle) IsNot Nothing, Sub() AnswerFileDialog(Dialog(saveTitle), folder & "log" & extension))
-            driver.Add(Function() log() IsNot Nothing AndAlso File.Exists(folder & "log" & extension), Sub() Later(log(), Sub() log().tsbPrint.PerformClick()))
-            driver.Add(Function() Dialog("Print") IsNot Nothing, Sub() ClickButton(Dialog("Print"), "OK"))
-            driver.Add(Function() PrintedFiles() > printed, Sub() Later(log(), Sub() log().tsbPDF.PerformClick()))
+            ' Printed after a preview, as Mono's preview leaves its own print controller on the document.
+            driver.Add(Function() log() IsNot Nothing AndAlso File.Exists(folder & "log" & extension), Sub() Later(log(), Sub() log().tsbPreview.PerformClick()))
+            driver.Add(Function() driver.Shown(Of PrintPreviewDialog) IsNot Nothing, Sub() driver.Shown(Of PrintPreviewDialog).Close())
+            driver.Add(Function() log() IsNot Nothing AndAlso driver.Shown(Of PrintPreviewDialog) Is Nothing, Sub() Later(log(), Sub() log().tsbPrint.PerformClick()))
+            Dim printedBy As Date = Date.MaxValue
+            driver.Add(Function() Dialog("Print") IsNot Nothing,
+                       Sub()
+                           printedBy = Now.AddSeconds(20)
+                           ClickButton(Dialog("Print"), "OK")
+                       End Sub)
+            driver.Add(Function() PrintedFiles() > printed Or Now > printedBy, Sub() Later(log(), Sub() log().tsbPDF.PerformClick()))
             driver.Add(Function() Dialog("Save " & model & " System Log as PDF.") IsNot Nothing, Sub() AnswerFileDialog(Dialog("Save " & model & " System Log as PDF."), folder & "log.pdf"))
             driver.Add(Function() File.Exists(folder & "log.pdf"), Sub() log().Close())
             terminal.tsmiGetSystemLog.PerformClick()
-            PumpUntil(Function() driver.Done And terminal.btnLoadSetup.Enabled)
+            PumpUntil(Function() driver.Done And terminal.btnLoadSetup.Enabled, 60)
 
             Assert.Contains("Power on", shown)
             Assert.Contains("Event 4 recorded", shown)
@@ -123,6 +131,7 @@ Public Class TerminalTests
             Dim saved As String = File.ReadAllText(folder & "log" & extension)
             Assert.StartsWith(model & " SN 1234 System Log", saved)
             Assert.Contains("Event 4 recorded", saved)
+            Assert.True(PrintedFiles() > printed, "nothing was printed")
             Assert.Contains("System Log", PdfText(LastPrinted()))
             Assert.Contains("Event 4 recorded", PdfText(LastPrinted()))
             ' The PDF holds the page as an image.
