@@ -140,7 +140,7 @@ Partial Class MSIIIProSystemLog
         '
         'tbLog
         '
-        Me.tbLog.BackColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.tbLog.BackColor = System.Drawing.Color.Black
         Me.tbLog.Dock = System.Windows.Forms.DockStyle.Fill
         Me.tbLog.ForeColor = System.Drawing.Color.White
         Me.tbLog.Location = New System.Drawing.Point(0, 54)

@@ -95,11 +95,13 @@ Public Class TerminalTests
             Dim terminal As MSIIITerminal = Open(unit)
             Dim folder As String = NewTestFolder() & "/"
             Dim shown As String = "", filtered As String = ""
+            Dim background As Color
             Dim printed As Integer = PrintedFiles()
             Dim log = Function() driver.Shown(Of MSIIIProSystemLog)()
             driver.Add(Function() log() IsNot Nothing,
                        Sub()
                            shown = log().tbLog.Text
+                           background = log().tbLog.BackColor
                            ' The last week only.
                            log().dtp1.Value = Today.AddDays(-7)
                            log().dtp2.Value = Today
@@ -126,6 +128,8 @@ Public Class TerminalTests
 
             Assert.Contains("Power on", shown)
             Assert.Contains("Event 4 recorded", shown)
+            ' White on black, as the terminals show their text (Mono's ActiveCaptionText is white).
+            Assert.Equal(Color.Black.ToArgb, background.ToArgb)
             Assert.DoesNotContain("Power on", filtered)
             Assert.Contains("Event 4 recorded", filtered)
             Dim saved As String = File.ReadAllText(folder & "log" & extension)
