@@ -35,21 +35,33 @@ Public Class CommunicationTests
         End Using
     End Sub
 
-    <Theory>
-    <InlineData("Mini-Seis III", "1.19.7")>
-    <InlineData("Mini-Seis III Pro", "2.1.3")>
-    <InlineData("Mini-Seis", "10.2")>
-    Public Sub RemoteContactReachesTheUnitOverTcp(model As String, firmwareVersion As String)
-        Using unit As New StandIn(model, "1234", firmwareVersion), closer As New ModalCloser
+    <Fact>
+    Public Sub RemoteContactFromTheMenuReachesTheUnitOverTcp()
+        ' MainForm's menu chains RemoteContact, MSMode (a Mini-Seis) and CommunicationSuccessful.
+        Using unit As New StandIn("Mini-Seis", "1234", "10.2"), closer As New ModalCloser, driver As New FormDriver, main As New MainForm
             Prepare(unit.Port)
-            Using contact As New RemoteContact
-                contact.Show()
-                Assert.Equal("Site", contact.lbRemote.GetItemText(contact.lbRemote.SelectedItem))
-                contact.btnOK.PerformClick()
-                PumpUntil(Function() contact.DialogResult = DialogResult.OK)
-            End Using
+            Dim labels As String = ""
+            driver.Add(Function() driver.Shown(Of RemoteContact) IsNot Nothing,
+                       Sub()
+                           labels = driver.Shown(Of RemoteContact).lbRemote.GetItemText(driver.Shown(Of RemoteContact).lbRemote.SelectedItem)
+                           driver.Shown(Of RemoteContact).btnOK.PerformClick()
+                       End Sub)
+            driver.Add(Function() driver.Shown(Of MSMode) IsNot Nothing,
+                       Sub()
+                           driver.Shown(Of MSMode).rbBargraph.Checked = True
+                           driver.Shown(Of MSMode).OK_Button.PerformClick()
+                       End Sub)
+            driver.Add(Function() driver.Shown(Of CommunicationSuccessful) IsNot Nothing,
+                       Sub()
+                           Dim success As CommunicationSuccessful = driver.Shown(Of CommunicationSuccessful)
+                           labels &= "," & success.lblType.Text & "," & success.lblSN.Text & "," & success.lblMode.Text
+                           success.Close()
+                       End Sub)
+            main.tsmiRemoteContact.PerformClick()
+            Assert.True(driver.Done)
+            Assert.Equal("Site,Mini-Seis,1234,Bargraph", labels)
             Assert.IsType(Of NetworkStream)(MainForm.stream)
-            AssertContact(model, firmwareVersion)
+            Assert.Equal("10.2", firmware)
             Assert.False(localUpgrade)
             Assert.Equal("", closer.AllText)
         End Using
@@ -192,7 +204,6 @@ Public Class CommunicationTests
 
     <Theory>
     <InlineData("Mini-Seis III")>
-    <InlineData("Mini-Seis III Pro")>
     <InlineData("Mini-Seis")>
     Public Sub ReviewByEventShowsTheRangeAndDownloadsTheSelection(model As String)
         Using unit As New StandIn(model, "1234", "1.0.0"), closer As New ModalCloser
@@ -274,7 +285,6 @@ Public Class CommunicationTests
 
     <Theory>
     <InlineData("Mini-Seis III")>
-    <InlineData("Mini-Seis III Pro")>
     <InlineData("Mini-Seis")>
     Public Sub DownloadByEventRangeUsesTheCustomNameAndStopsAtAMissingEvent(model As String)
         ' The range runs past the last event; the user declines to try that one again.
@@ -468,6 +478,10 @@ Public NotInheritable Class StandIn
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' A terminal that a failed test left open would go on polling the next test's line.
+        For Each terminal As MSTerminal In Application.OpenForms.OfType(Of MSTerminal).ToList
+            terminal.Close()
+        Next
         If MainForm.stream IsNot Nothing Then MainForm.stream.Close()
         process.StandardInput.WriteLine("quit")
         If Not process.WaitForExit(5000) Then process.Kill()

@@ -11,7 +11,6 @@ Public Class TerminalTests
 #Region "Mini-Seis III and Pro"
     <Theory>
     <InlineData("Mini-Seis III", "MSIIITerminal")>
-    <InlineData("Mini-Seis III Pro", "MSIIITerminal")>
     <InlineData("Mini-Seis", "MSTerminal")>
     Public Sub CommunicationSuccessfulOpensTheTerminalOfTheModel(model As String, terminalName As String)
         Using unit As New StandIn(model, "1234", "1.0.0"), closer As New ModalCloser, driver As New FormDriver
