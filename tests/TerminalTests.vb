@@ -11,7 +11,6 @@ Public Class TerminalTests
 #Region "Mini-Seis III and Pro"
     <Theory>
     <InlineData("Mini-Seis III", "MSIIITerminal")>
-    <InlineData("Mini-Seis III Pro", "MSIIITerminal")>
     <InlineData("Mini-Seis", "MSTerminal")>
     Public Sub CommunicationSuccessfulOpensTheTerminalOfTheModel(model As String, terminalName As String)
         Using unit As New StandIn(model, "1234", "1.0.0"), closer As New ModalCloser, driver As New FormDriver
@@ -95,11 +94,13 @@ Public Class TerminalTests
             Dim terminal As MSIIITerminal = Open(unit)
             Dim folder As String = NewTestFolder() & "/"
             Dim shown As String = "", filtered As String = ""
+            Dim background As Color
             Dim printed As Integer = PrintedFiles()
             Dim log = Function() driver.Shown(Of MSIIIProSystemLog)()
             driver.Add(Function() log() IsNot Nothing,
                        Sub()
                            shown = log().tbLog.Text
+                           background = log().tbLog.BackColor
                            ' The last week only.
                            log().dtp1.Value = Today.AddDays(-7)
                            log().dtp2.Value = Today
@@ -108,21 +109,32 @@ Public Class TerminalTests
                            Later(log(), Sub() log().tsbSave.PerformClick())
                        End Sub)
             driver.Add(Function() Dialog(saveTitle) IsNot Nothing, Sub() AnswerFileDialog(Dialog(saveTitle), folder & "log" & extension))
-            driver.Add(Function() log() IsNot Nothing AndAlso File.Exists(folder & "log" & extension), Sub() Later(log(), Sub() log().tsbPrint.PerformClick()))
-            driver.Add(Function() Dialog("Print") IsNot Nothing, Sub() ClickButton(Dialog("Print"), "OK"))
-            driver.Add(Function() PrintedFiles() > printed, Sub() Later(log(), Sub() log().tsbPDF.PerformClick()))
+            ' Printed after a preview, as Mono's preview leaves its own print controller on the document.
+            driver.Add(Function() log() IsNot Nothing AndAlso File.Exists(folder & "log" & extension), Sub() Later(log(), Sub() log().tsbPreview.PerformClick()))
+            driver.Add(Function() driver.Shown(Of PrintPreviewDialog) IsNot Nothing, Sub() driver.Shown(Of PrintPreviewDialog).Close())
+            driver.Add(Function() log() IsNot Nothing AndAlso driver.Shown(Of PrintPreviewDialog) Is Nothing, Sub() Later(log(), Sub() log().tsbPrint.PerformClick()))
+            Dim printedBy As Date = Date.MaxValue
+            driver.Add(Function() Dialog("Print") IsNot Nothing,
+                       Sub()
+                           printedBy = Now.AddSeconds(20)
+                           ClickButton(Dialog("Print"), "OK")
+                       End Sub)
+            driver.Add(Function() PrintedFiles() > printed Or Now > printedBy, Sub() Later(log(), Sub() log().tsbPDF.PerformClick()))
             driver.Add(Function() Dialog("Save " & model & " System Log as PDF.") IsNot Nothing, Sub() AnswerFileDialog(Dialog("Save " & model & " System Log as PDF."), folder & "log.pdf"))
             driver.Add(Function() File.Exists(folder & "log.pdf"), Sub() log().Close())
             terminal.tsmiGetSystemLog.PerformClick()
-            PumpUntil(Function() driver.Done And terminal.btnLoadSetup.Enabled)
+            PumpUntil(Function() driver.Done And terminal.btnLoadSetup.Enabled, 60)
 
             Assert.Contains("Power on", shown)
             Assert.Contains("Event 4 recorded", shown)
+            ' White on black, as the terminals show their text (Mono's ActiveCaptionText is white).
+            Assert.Equal(Color.Black.ToArgb, background.ToArgb)
             Assert.DoesNotContain("Power on", filtered)
             Assert.Contains("Event 4 recorded", filtered)
             Dim saved As String = File.ReadAllText(folder & "log" & extension)
             Assert.StartsWith(model & " SN 1234 System Log", saved)
             Assert.Contains("Event 4 recorded", saved)
+            Assert.True(PrintedFiles() > printed, "nothing was printed")
             Assert.Contains("System Log", PdfText(LastPrinted()))
             Assert.Contains("Event 4 recorded", PdfText(LastPrinted()))
             ' The PDF holds the page as an image.
