@@ -224,8 +224,8 @@ Public Class AmplitudeDistribution
                 For i = windowLeft To windowRight
                     ' Samples are compared with their sign, so only values at or above the minimum
                     ' are counted. The sample at windowRight is included here.
-                    If wave(channel, i) >= ntbMinValue.Text Then
-                        ampData.Add(wave(channel, i))
+                    If histogram(channel, i) >= ntbMinValue.Text Then
+                        ampData.Add(histogram(channel, i))
                     End If
                 Next
             End If

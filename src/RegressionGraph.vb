@@ -295,11 +295,15 @@ Public Class RegressionGraph
         drawGraph()
     End Sub
     Private Sub tsbPreview_Click(sender As System.Object, e As System.EventArgs) Handles tsbPreview.Click
+        ' Mono's preview leaves a print controller of its own on the document, which then
+        ' fails to print; the document's own controller is put back after it.
+        Dim controller As System.Drawing.Printing.PrintController = docToPrint.PrintController
         Using pvw As New PrintPreviewDialog
             pvw.Document = docToPrint
             pvw.WindowState = FormWindowState.Maximized
             pvw.ShowDialog()
         End Using
+        docToPrint.PrintController = controller
     End Sub
 
     Private Sub tsbPrint_Click(sender As System.Object, e As System.EventArgs) Handles tsbPrint.Click
@@ -312,7 +316,7 @@ Public Class RegressionGraph
     End Sub
 
     Private Sub docToPrint_PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles docToPrint.PrintPage
-        printChart(e, e.Graphics, e.MarginBounds.Width, e.MarginBounds.Height, My.Settings.RegressionGraphMarginLeft, My.Settings.RegressionGraphMarginTop, My.Settings.RegressionGraphMarginRight, My.Settings.RegressionGraphMarginBottom, docToPrint)
+        printChart(e, e.Graphics, e.MarginBounds.Width, e.MarginBounds.Height, My.Settings.RegressionMarginLeft, My.Settings.RegressionMarginTop, My.Settings.RegressionMarginRight, My.Settings.RegressionMarginBottom, docToPrint)
     End Sub
     Private Sub printChart(e As System.Drawing.Printing.PrintPageEventArgs, g As System.Drawing.Graphics, width As Integer, height As Integer, leftMargin As Integer, topMargin As Integer, rightMargin As Integer, bottomMargin As Integer, docToPrint As System.Drawing.Printing.PrintDocument)
         ' The footer uses the page size before the margins change it.
@@ -383,12 +387,12 @@ Public Class RegressionGraph
                         g.Clear(Color.White)
                         Dim pdfPageTop As New PdfSharp.Pdf.PdfPage
                         pdf.Pages.Add(pdfPageTop)
-                        If My.Settings.DistributionLandscape Then
+                        If My.Settings.RegressionGraphLandscape Then
                             pdfPageTop.Orientation = PdfSharp.PageOrientation.Landscape
                         Else
                             pdfPageTop.Orientation = PdfSharp.PageOrientation.Portrait
                         End If
-                        printChart(Nothing, g, width, height, My.Settings.DistributionMarginLeft, My.Settings.DistributionMarginTop, My.Settings.DistributionMarginRight, My.Settings.DistributionMarginBottom, Nothing)
+                        printChart(Nothing, g, width, height, My.Settings.RegressionMarginLeft, My.Settings.RegressionMarginTop, My.Settings.RegressionMarginRight, My.Settings.RegressionMarginBottom, Nothing)
                         Dim xgr As PdfSharp.Drawing.XGraphics = PdfSharp.Drawing.XGraphics.FromPdfPage(pdfPageTop)
                         Dim imgStream As New System.IO.MemoryStream
                         img.Save(imgStream, System.Drawing.Imaging.ImageFormat.Bmp)

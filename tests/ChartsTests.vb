@@ -104,6 +104,58 @@ Public Class ChartsTests
         End Using
     End Sub
 
+    ''' <summary>Page size of a PDF file, width and height in points (pdfinfo).</summary>
+    Private Shared Function PdfPageSize(pdf As String) As Double()
+        Using pdfinfo As Process = Process.Start(New ProcessStartInfo("pdfinfo", """" & pdf & """") With {.RedirectStandardOutput = True, .UseShellExecute = False})
+            Dim size = Text.RegularExpressions.Regex.Match(pdfinfo.StandardOutput.ReadToEnd, "Page size:\s+([\d.]+) x ([\d.]+)")
+            Return {Val(size.Groups(1).Value), Val(size.Groups(2).Value)}
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' The regression graph's page setup (landscape, a wider left margin) holds for its preview, its
+    ''' print, which still prints after a preview, and its PDF.
+    ''' </summary>
+    <Fact>
+    Public Sub RegressionGraphPrintsAfterPreviewAndSavesAsPdfAsThePageIsSetUp()
+        SetRegression()
+        AppMy.Settings.RegressionGraphLandscape = False
+        AppMy.Settings.DistributionLandscape = False
+        Dim pdf As String = Path.Combine(NewTestFolder(), "Regression.pdf")
+        Dim page As Bitmap = Nothing
+        Using form As New RegressionGraph, closer As New ModalCloser, driver As New ReviewDialogs(Function(f)
+                                                                                                     If TypeOf f Is PageSetup Then
+                                                                                                         CType(f, PageSetup).rbLandscape.Checked = True
+                                                                                                         CType(f, PageSetup).ntbLeftMargin.Text = "4"
+                                                                                                         CType(f, PageSetup).OK_Button.PerformClick()
+                                                                                                         Return True
+                                                                                                     ElseIf TypeOf f Is PrintPreviewDialog Then
+                                                                                                         Dim pages = GetType(PrintPreviewControl).GetField("page_infos", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                                                                                         Dim control = CType(f, PrintPreviewDialog).PrintPreviewControl
+                                                                                                         WaitFor(Function() pages.GetValue(control) IsNot Nothing)
+                                                                                                         page = New Bitmap(CType(pages.GetValue(control), Printing.PreviewPageInfo())(0).Image)
+                                                                                                         f.Close()
+                                                                                                         Return True
+                                                                                                     End If
+                                                                                                     Return ReviewDialogs.Accept(f, pdf)
+                                                                                                 End Function)
+            form.Show()
+            form.tsbPageSetup.PerformClick()
+            form.tsbPreview.PerformClick()
+            Dim start As Date = Now
+            form.tsbPrint.PerformClick()
+            Assert.Equal(1, PrintedPages(start))
+            form.tsbPDF.PerformClick()
+            Assert.Equal("", closer.AllText)
+        End Using
+        ' The chart begins at the left margin set, 4 cm or 4 inches in from the edge.
+        Dim firstInk As Integer = Enumerable.Range(0, page.Width).First(Function(x) Enumerable.Range(0, page.Height).Any(Function(y) page.GetPixel(x, y).R < 128))
+        Assert.True(firstInk > page.Width / 10, "first ink at " & firstInk & " of " & page.Width & " x " & page.Height)
+        Dim size() As Double = PdfPageSize(pdf)
+        Assert.True(size(0) > size(1), "PDF page " & size(0) & " x " & size(1))
+        Directory.Delete(Path.GetDirectoryName(pdf), True)
+    End Sub
+
     ' A waveform whose radial channel has one half-cycle a cycle counted, peaking at 0.5, 1.5, 2.5, 2.6, 3.5 and 9;
     ' the half-cycles between peak at 0.2.
     Private Shared Sub SetRecord()
@@ -181,5 +233,55 @@ Public Class ChartsTests
             Assert.Equal(4, AppMy.Settings.AnalysisDistributions)
         End Using
         AppMy.MyProject.Forms.Analyze = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' A histogram's distribution counts the peaks of its intervals, not the samples of a waveform
+    ''' shown before it.
+    ''' </summary>
+    <Fact>
+    Public Sub DistributionOfAHistogramCountsItsIntervals()
+        SetRecord()
+        AppMy.Settings.HIShowRadial = True : AppMy.Settings.HIShowVertical = False : AppMy.Settings.HIShowTransverse = False
+        sharedVariables.summary("Type") = "Histogram"
+        Dim intervals(7, 4) As Single
+        For Each peak In {(0, 0.5F), (1, 1.5F), (2, 2.5F), (3, 3.5F), (4, 3.9F)}
+            intervals(1, peak.Item1) = peak.Item2
+        Next
+        sharedVariables.histogram = intervals
+        sharedVariables.windowLeft = 0
+        sharedVariables.windowRight = 4
+        Using form As New AmplitudeDistribution With {.ppv = 4}
+            form.Show()
+            ' Minimum 0.8 and four ranges up to 4: 0.5 falls outside.
+            Assert.Equal({0.0, 1.0, 1.0, 2.0}, form.Chart1.Series("Radial").Points.Select(Function(p) p.YValues(0)))
+        End Using
+        AppMy.MyProject.Forms.Analyze = Nothing
+    End Sub
+
+    ''' <summary>The distribution chart prints, still prints after a preview, and saves as PDF.</summary>
+    <Fact>
+    Public Sub DistributionPrintsAfterPreviewAndSavesAsPdf()
+        SetRecord()
+        AppMy.Settings.DistributionLandscape = False
+        Dim folder As String = NewTestFolder()
+        Dim previews As Integer = 0
+        Using form As New AmplitudeDistribution With {.ppv = 4}, closer As New ModalCloser, driver As New ReviewDialogs(Function(f)
+                                                                                                                          If TypeOf f IsNot PrintPreviewDialog Then Return ReviewDialogs.Accept(f, folder)
+                                                                                                                          previews = ReviewDialogs.ClosePreview(f)
+                                                                                                                          Return True
+                                                                                                                      End Function)
+            form.Show()
+            form.tsbPreview.PerformClick()
+            Dim start As Date = Now
+            form.tsbPrint.PerformClick()
+            Assert.Equal(1, PrintedPages(start))
+            form.tsbPDF.PerformClick()
+            Assert.Equal("", closer.AllText)
+        End Using
+        AppMy.MyProject.Forms.Analyze = Nothing
+        Assert.Equal(1, previews)
+        Assert.Equal(1, PdfPages(Path.Combine(folder, "UM1234_0007 Distribution.pdf")))
+        Directory.Delete(folder, True)
     End Sub
 End Class

@@ -83,4 +83,32 @@ Public Class FindRecordsTests
             Assert.Equal(expected, String.Join(" ", ReviewAnalyze.fileList.Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f)))
         End Using
     End Sub
+
+    ''' <summary>
+    ''' Find Seismograph Records from the main window's menu: the records found open in Review and
+    ''' Analyze.
+    ''' </summary>
+    <Fact>
+    Public Sub FoundRecordsOpenInReviewAndAnalyze()
+        ResetSettings()
+        Using closer As New ModalCloser, main As New MainForm, driver As New ReviewDialogs(Function(f)
+                                                                                              If TypeOf f IsNot FindRecords Then Return False
+                                                                                              Dim find As FindRecords = f
+                                                                                              find.tbFolder.Text = folder
+                                                                                              find.cbIncludeSubdirectories.Checked = False
+                                                                                              find.cbWaveform.Checked = True
+                                                                                              find.cbBargraph.Checked = True
+                                                                                              find.cbHistogram.Checked = True
+                                                                                              find.tbSN.Text = "2222"
+                                                                                              find.btnStart.PerformClick()
+                                                                                              Return True
+                                                                                          End Function)
+            CallOwn(main, "tsmiSearch_Click", Nothing, EventArgs.Empty)
+            Dim review As ReviewAnalyze = AppMy.MyProject.Forms.ReviewAnalyze
+            WaitFor(Function() review.lblStatus.Text.EndsWith("Records Loaded"))
+            Assert.Equal({"south2.dtb", "south5.bar"}, review.dgvRecords.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Record").Value)).OrderBy(Function(r) r))
+            Assert.Equal("", closer.AllText)
+        End Using
+        CloseAll()
+    End Sub
 End Class
