@@ -634,28 +634,36 @@ Public Module CommonFunctions
             Using wr As New StreamWriter(fileName)
                 wr.WriteLine(fileDescription)
                 If headings IsNot Nothing Then wr.WriteLine(headings)
-                Dim line As String = ""
-                For Each col As DataGridViewColumn In dgv.Columns
-                    If col.Visible Then
-                        If line.Length > 0 Then line &= delimiter
-                        line &= col.HeaderText.Replace(vbNewLine, " ")
-                    End If
-                Next
-                wr.WriteLine(line)
-                For Each row As DataGridViewRow In dgv.Rows
-                    line = ""
-                    For Each col As DataGridViewColumn In dgv.Columns
-                        If col.Visible Then
-                            If line.Length > 0 Then line &= delimiter
-                            line &= row.Cells(col.Index).Value
-                        End If
-                    Next
-                    wr.WriteLine(line)
-                Next
+                writeGrid(wr, dgv, delimiter)
             End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Program Error - CommonFunctions.saveAsText", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Writes the visible columns of a grid, in grid column order, headers first. Values are
+    ''' joined without quoting.
+    ''' </summary>
+    Public Sub writeGrid(wr As StreamWriter, drv As DataGridView, delimiter As String)
+        Dim row As String = ""
+        For Each col As DataGridViewColumn In drv.Columns
+            If col.Visible Then
+                If row.Length > 0 Then row &= delimiter
+                row &= col.HeaderText.Replace(vbNewLine, " ")
+            End If
+        Next
+        wr.WriteLine(row)
+        For Each rw As DataGridViewRow In drv.Rows
+            row = ""
+            For Each col As DataGridViewColumn In drv.Columns
+                If col.Visible Then
+                    If row.Length > 0 Then row &= delimiter
+                    row &= rw.Cells(col.Index).Value
+                End If
+            Next
+            wr.WriteLine(row)
+        Next
     End Sub
 
 #End Region

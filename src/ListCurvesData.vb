@@ -522,27 +522,10 @@ Public Class ListCurvesData
     End Sub
 
     Private Sub writeData(wr As StreamWriter, drv As DataGridView, delimiter As String, channel As String)
-        Dim row As String = ""
         wr.WriteLine(channel)
         ' Only visible columns are written, in grid column order, headers first. Values are joined
         ' without quoting.
-        For Each col As DataGridViewColumn In drv.Columns
-            If col.Visible Then
-                If row.Length > 0 Then row &= delimiter
-                row &= col.HeaderText.Replace(vbNewLine, " ")
-            End If
-        Next
-        wr.WriteLine(row)
-        For Each rw As DataGridViewRow In drv.Rows
-            row = ""
-            For Each col As DataGridViewColumn In drv.Columns
-                If col.Visible Then
-                    If row.Length > 0 Then row &= delimiter
-                    row &= rw.Cells(col.Index).Value
-                End If
-            Next
-            wr.WriteLine(row)
-        Next
+        writeGrid(wr, drv, delimiter)
     End Sub
 
     Private Sub tsbPDF_Click(sender As Object, e As EventArgs) Handles tsbPDF.Click
