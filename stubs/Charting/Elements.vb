@@ -25,17 +25,14 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     End Enum
 
     ''' <summary>A list of named chart parts that can be found by name and that redraws its chart when it changes.</summary>
-    Public MustInherit Class NamedCollection(Of T As {Class, New})
+    Public MustInherit Class NamedCollection(Of T As {NamedElement, New})
         Inherits Collection(Of T)
         Friend Chart As Chart
-
-        Protected MustOverride Function ItemName(item As T) As String
-        Protected MustOverride Sub SetName(item As T, name As String)
 
         Default Public Overloads ReadOnly Property Item(name As String) As T
             Get
                 For Each entry In Me
-                    If ItemName(entry) = name Then Return entry
+                    If entry.Name = name Then Return entry
                 Next
                 Throw New ArgumentException("The chart has no element named '" & name & "'.")
             End Get
@@ -43,8 +40,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
 
         ''' <summary>Adds a new part with this name and returns it.</summary>
         Public Overloads Function Add(name As String) As T
-            Dim entry As New T
-            SetName(entry, name)
+            Dim entry As New T With {.Name = name}
             Add(entry)
             Return entry
         End Function
@@ -52,7 +48,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Protected Overrides Sub InsertItem(index As Integer, entry As T)
             ' Names identify the parts, so a second part of the same name is refused.
             For Each other In Me
-                If ItemName(other) = ItemName(entry) Then Throw New ArgumentException("A chart element named '" & ItemName(entry) & "' already exists.")
+                If other.Name = entry.Name Then Throw New ArgumentException("A chart element named '" & entry.Name & "' already exists.")
             Next
             MyBase.InsertItem(index, entry)
             Changed()
@@ -68,42 +64,18 @@ Namespace System.Windows.Forms.DataVisualization.Charting
 
     Public Class ChartAreaCollection
         Inherits NamedCollection(Of ChartArea)
-        Protected Overrides Function ItemName(item As ChartArea) As String
-            Return item.Name
-        End Function
-        Protected Overrides Sub SetName(item As ChartArea, name As String)
-            item.Name = name
-        End Sub
     End Class
 
     Public Class SeriesCollection
         Inherits NamedCollection(Of Series)
-        Protected Overrides Function ItemName(item As Series) As String
-            Return item.Name
-        End Function
-        Protected Overrides Sub SetName(item As Series, name As String)
-            item.Name = name
-        End Sub
     End Class
 
     Public Class LegendCollection
         Inherits NamedCollection(Of Legend)
-        Protected Overrides Function ItemName(item As Legend) As String
-            Return item.Name
-        End Function
-        Protected Overrides Sub SetName(item As Legend, name As String)
-            item.Name = name
-        End Sub
     End Class
 
     Public Class TitleCollection
         Inherits NamedCollection(Of Title)
-        Protected Overrides Function ItemName(item As Title) As String
-            Return item.Name
-        End Function
-        Protected Overrides Sub SetName(item As Title, name As String)
-            item.Name = name
-        End Sub
     End Class
 
     Public Class AnnotationCollection
@@ -119,8 +91,13 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         End Sub
     End Class
 
-    Public Class ChartArea
+    ''' <summary>A chart part that its collection finds by name.</summary>
+    Public MustInherit Class NamedElement
         Public Property Name As String = ""
+    End Class
+
+    Public Class ChartArea
+        Inherits NamedElement
         Public ReadOnly Property AxisX As New Axis(True)
         Public ReadOnly Property AxisY As New Axis(False)
         ' The columns are drawn flat even when 3-D is asked for.
@@ -221,8 +198,8 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     End Class
 
     Public Class Series
+        Inherits NamedElement
         Private ReadOnly properties As New Dictionary(Of String, String)
-        Public Property Name As String = ""
         ' Every series is drawn in the chart's first area.
         Public Property ChartArea As String = ""
         ' A series goes into the legend of this name, or into the chart's first legend when no legend has it.
@@ -254,12 +231,12 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     End Class
 
     Public Class Legend
-        Public Property Name As String = ""
+        Inherits NamedElement
         Public Property Font As New Font("Microsoft Sans Serif", 8)
     End Class
 
     Public Class Title
-        Public Property Name As String = ""
+        Inherits NamedElement
         Public Property Text As String = ""
         Public Property Font As New Font("Microsoft Sans Serif", 8)
     End Class
