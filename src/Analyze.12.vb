@@ -286,9 +286,11 @@ Partial Public Class Analyze
         ' Keeps the current record position so it can be restored and reloaded once the preview
         ' closes.
         Dim counter As Integer = recordCounter
-        ' Mono's preview leaves a print controller of its own on the document, which then
-        ' fails to print; the document's own controller is put back after it.
+        ' Mono's preview leaves a print controller of its own on the document, which then fails to print, and
+        ' after a print it would preview through the print's controller; the preview gets a standard one and
+        ' the document's own is put back after it.
         Dim controller As System.Drawing.Printing.PrintController = docToPrint.PrintController
+        docToPrint.PrintController = New System.Drawing.Printing.StandardPrintController()
         Using ppv = New PrintPreviewDialog()
             ppv.Document = docToPrint
             ppv.WindowState = FormWindowState.Maximized

@@ -403,9 +403,11 @@ Public Class ListCurvesData
         ' Paging state lives in fields and carries across PrintPage calls, so it is reset before
         ' each preview. dgv = Nothing makes doPrint start at the first visible grid.
         pageNumber = 0 : rowIndex = 0 : dgv = Nothing
-        ' Mono's preview leaves a print controller of its own on the document, which then
-        ' fails to print; the document's own controller is put back after it.
+        ' Mono's preview leaves a print controller of its own on the document, which then fails to print, and
+        ' after a print it would preview through the print's controller; the preview gets a standard one and
+        ' the document's own is put back after it.
         Dim controller As System.Drawing.Printing.PrintController = docToPrint.PrintController
+        docToPrint.PrintController = New System.Drawing.Printing.StandardPrintController()
         Using printPreview As New PrintPreviewDialog
             printPreview.Document = docToPrint
             DirectCast(printPreview, Form).WindowState = FormWindowState.Maximized

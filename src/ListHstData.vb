@@ -353,9 +353,11 @@ Public Class ListHstData
         pageNumber = 0
         rowIndex = 0
         colIndex = 0
-        ' Mono's preview leaves a print controller of its own on the document, which then
-        ' fails to print; the document's own controller is put back after it.
+        ' Mono's preview leaves a print controller of its own on the document, which then fails to print, and
+        ' after a print it would preview through the print's controller; the preview gets a standard one and
+        ' the document's own is put back after it.
         Dim controller As System.Drawing.Printing.PrintController = docToPrint.PrintController
+        docToPrint.PrintController = New System.Drawing.Printing.StandardPrintController()
         Using dialogPreview As New PrintPreviewDialog
             dialogPreview.Document = docToPrint
             CType(dialogPreview, Form).WindowState = FormWindowState.Maximized

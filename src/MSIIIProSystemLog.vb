@@ -140,9 +140,11 @@ Public Class MSIIIProSystemLog
         entryIndex = 0
 
         Dim dlg As New PrintPreviewDialog
-        ' Mono's preview leaves a print controller of its own on the document, which then fails to
-        ' print; the document's own controller is put back after it.
+        ' Mono's preview leaves a print controller of its own on the document, which then fails to print, and
+        ' after a print it would preview through the print's controller; the preview gets a standard one and
+        ' the document's own is put back after it.
         Dim controller As PrintController = docToPrint.PrintController
+        docToPrint.PrintController = New StandardPrintController()
         Try
             dlg.Document = docToPrint
             dlg.WindowState = FormWindowState.Maximized

@@ -463,9 +463,11 @@ Partial Public Class Preferences
         ' and saved before the preview opens. A failed check shows no preview.
         If saveSettings() Then
 
-            ' Mono's preview leaves a print controller of its own on the document, which then
-            ' fails to draw the next preview; the document's own controller is put back after it.
+            ' Mono's preview leaves a print controller of its own on the document, which then fails to draw
+            ' the next preview, and after a print it would preview through the print's controller; the preview
+            ' gets a standard one and the document's own is put back after it.
             Dim controller As System.Drawing.Printing.PrintController = docToPrint.PrintController
+            docToPrint.PrintController = New System.Drawing.Printing.StandardPrintController()
             Using PrintPreviewDialog1 As New PrintPreviewDialog()
 
                 PrintPreviewDialog1.Document = docToPrint

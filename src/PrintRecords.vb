@@ -233,9 +233,11 @@ Public Class PrintRecords
             ' PrintPage resumes from printCounter, so without this reset a second preview would
             ' start after the last record.
             printCounter = 0
-            ' Mono's preview leaves a print controller of its own on the document, which then
-            ' fails to print; the document's own controller is put back after it.
+            ' Mono's preview leaves a print controller of its own on the document, which then fails to print,
+            ' and after a print it would preview through the print's controller; the preview gets a standard
+            ' one and the document's own is put back after it.
             Dim controller As System.Drawing.Printing.PrintController = docToPrint.PrintController
+            docToPrint.PrintController = New System.Drawing.Printing.StandardPrintController()
             Using printPreview As New PrintPreviewDialog()
                 printPreview.Document = docToPrint
                 ' PrintPreviewDialog inherits from Form, and the cast reaches its WindowState.

@@ -114,7 +114,7 @@ Public Class ChartsTests
 
     ''' <summary>
     ''' The regression graph's page setup (landscape, a wider left margin) holds for its preview, its
-    ''' print, which still prints after a preview, and its PDF.
+    ''' print, which still prints after a preview, a preview after the print, and its PDF.
     ''' </summary>
     <Fact>
     Public Sub RegressionGraphPrintsAfterPreviewAndSavesAsPdfAsThePageIsSetUp()
@@ -145,6 +145,11 @@ Public Class ChartsTests
             Dim start As Date = Now
             form.tsbPrint.PerformClick()
             Assert.Equal(1, PrintedPages(start))
+            ' A preview after the print draws the page, and prints nothing.
+            page = Nothing
+            form.tsbPreview.PerformClick()
+            Threading.Thread.Sleep(3000)
+            Assert.Single(PrintedSince(start))
             form.tsbPDF.PerformClick()
             Assert.Equal("", closer.AllText)
         End Using

@@ -176,7 +176,7 @@ Friend Module ReviewSupport
                 fileName.Text = pathName
                 f.Controls.OfType(Of Button).First(Function(b) b.Text = "Save" Or b.Text = "Open").PerformClick()
             ElseIf TypeOf dialog Is PrintDialog Then
-                f.DialogResult = DialogResult.OK
+                f.AcceptButton.PerformClick()
             Else
                 Return False
             End If
