@@ -1476,6 +1476,7 @@ Partial Class Preferences
         'dgvHeadings
         '
         Me.dgvHeadings.AllowUserToAddRows = False
+        Me.dgvHeadings.AllowUserToDeleteRows = False
         Me.dgvHeadings.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.dgvHeadings.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
         DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
@@ -1807,6 +1808,7 @@ Partial Class Preferences
         'dgvRemote
         '
         Me.dgvRemote.AllowUserToAddRows = False
+        Me.dgvRemote.AllowUserToDeleteRows = False
         Me.dgvRemote.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.dgvRemote.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
         Me.dgvRemote.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize

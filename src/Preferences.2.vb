@@ -187,10 +187,25 @@ Partial Public Class Preferences
     End Sub
 
     Private Sub dgvHeadings_UserDeletingRow(sender As Object, e As System.Windows.Forms.DataGridViewRowCancelEventArgs) Handles dgvHeadings.UserDeletingRow
-        ' Answering No keeps the row. Answering Yes removes it from the grid only. The database
-        ' loses it at the next Update.
+        ' Answering No keeps the row. Answering Yes lets it go, and dgvHeadings_UserDeletedRow
+        ' deletes it from the database.
         If MessageBox.Show("Are you sure you want to delete this record? Code: " & e.Row.Cells.Item("Code").Value, "Delete Record", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
             e.Cancel = True
+        End If
+    End Sub
+
+    Private Sub dgvHeadings_KeyDown(sender As Object, e As KeyEventArgs) Handles dgvHeadings.KeyDown
+        ' The grid deletes no row itself (AllowUserToDeleteRows is off): Mono's would, raising neither
+        ' UserDeletingRow nor UserDeletedRow. Delete runs those two handlers here instead.
+        If e.KeyCode = Keys.Delete Then
+            For Each row As DataGridViewRow In dgvHeadings.SelectedRows
+                Dim args As New DataGridViewRowCancelEventArgs(row)
+                dgvHeadings_UserDeletingRow(dgvHeadings, args)
+                If Not args.Cancel Then
+                    bsHeadings.Remove(row.DataBoundItem)
+                    dgvHeadings_UserDeletedRow(dgvHeadings, New DataGridViewRowEventArgs(row))
+                End If
+            Next
         End If
     End Sub
 

@@ -244,6 +244,26 @@ Public Class PreferencesTests
     End Sub
 
     <Fact>
+    Public Sub AHeadingDeletedWithTheDeleteKeyIsAskedAboutAndLeavesTheDatabaseOnlyOnYes()
+        Dim db = NewDatabase()
+        Using con As New SQLiteConnection("Data Source=" & db & ";Version=3;")
+            con.Open()
+            Call New SQLiteCommand("INSERT INTO Headings VALUES ('Q1','North quarry')", con).ExecuteNonQuery()
+        End Using
+        Using closer As New ModalCloser(DialogResult.OK, DialogResult.No, DialogResult.Yes)
+            Edit(closer, Function(m) m.tsmiHeadingsPreferences, Sub(p)
+                     p.dgvHeadings.CurrentCell = p.dgvHeadings.Rows(0).Cells(0)
+                     CallOwn(p.dgvHeadings, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+                     Assert.Contains("Are you sure you want to delete this record? Code: Q1", closer.AllText)
+                     Assert.Equal(1, p.dgvHeadings.Rows.Count)
+                     Assert.Equal(1L, Query(db, "SELECT COUNT(*) FROM Headings"))
+                     CallOwn(p.dgvHeadings, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+                     Assert.Equal(0L, Query(db, "SELECT COUNT(*) FROM Headings"))
+                 End Sub)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub RemoteEntriesAreCheckedAddedAndImportedFromAV12Database()
         Dim db = NewDatabase()
         Dim v12 = Path.Combine(NewTestFolder(), "V12.db3")
