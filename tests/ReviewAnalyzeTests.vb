@@ -507,6 +507,36 @@ Public Class ReviewAnalyzeTests
     End Sub
 
     ''' <summary>
+    ''' A waveform saved as text or XML after a histogram's preview holds all its samples, not as
+    ''' many as the histogram had intervals.
+    ''' </summary>
+    <Fact>
+    Public Sub SavedWaveformHoldsAllItsSamplesAfterAHistogramPreview()
+        Dim waveform As String = write(RecordKind.Evt, 1)
+        write(RecordKind.Hst, 2)
+        Dim review As ReviewAnalyze = OpenReview(folder)
+        SelectAll(review)
+        review.dgvRecords.CurrentCell = review.dgvRecords.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("Type").Value = "Histogram").Cells(1)
+        For Each text As Boolean In {True, False}
+            Dim saved As String = NewTestFolder()
+            Using closer As New ModalCloser, driver As New ReviewDialogs(Function(f) answerSaveAs(f, text, False) OrElse ReviewDialogs.Accept(f, saved))
+                review.tsbSaveAsText.PerformClick()
+                Assert.Equal("", closer.AllText)
+            End Using
+            Dim rows As Integer
+            If text Then
+                Dim lines() As String = File.ReadAllLines(Path.Combine(saved, Path.GetFileNameWithoutExtension(waveform) & ".txt"))
+                rows = lines.Length - 1 - Array.FindIndex(lines, Function(l) l.StartsWith("Time" & vbTab))
+            Else
+                rows = Xml.Linq.XDocument.Load(Path.Combine(saved, Path.GetFileNameWithoutExtension(waveform) & ".xml")).Descendants("Data").Count
+            End If
+            ' 1024 samples before the trigger and 2048 after it.
+            Assert.Equal(3072, rows)
+            Directory.Delete(saved, True)
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Saving over files that exist asks what to do: leave them all, or replace them all.
     ''' </summary>
     <Fact>
