@@ -311,7 +311,16 @@ Partial Public Class ReviewAnalyze
         If e.ProgressPercentage = -1 Then
             ' A percentage of -1 means UserState is a prepared DataGridViewRow. It is added here
             ' because this handler runs on the UI thread.
-            dgvRecords.Rows.Add(CType(e.UserState, DataGridViewRow))
+            Dim newRow As DataGridViewRow = dgvRecords.Rows(dgvRecords.Rows.Add(CType(e.UserState, DataGridViewRow)))
+            ' The row's text takes the Review Records colour of its status: overwritten or bad
+            ' records, self-tests (calibration records), or normal events.
+            If Convert.ToString(newRow.Cells("Status").Value).Contains("Overwritten") Or Convert.ToString(newRow.Cells("Status").Value).Contains("Bad") Then
+                newRow.DefaultCellStyle.ForeColor = My.Settings.RRColorBad
+            ElseIf newRow.Cells("Type").Value = "Cal" Then
+                newRow.DefaultCellStyle.ForeColor = My.Settings.RRColorTests
+            Else
+                newRow.DefaultCellStyle.ForeColor = My.Settings.RRColorNormal
+            End If
         ElseIf e.UserState = "progress" Then
             ' The progress value is a file count, not a percent. The guard stops it going past the
             ' maximum set from fileCount, which would throw.

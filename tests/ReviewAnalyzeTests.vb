@@ -537,6 +537,27 @@ Public Class ReviewAnalyzeTests
     End Sub
 
     ''' <summary>
+    ''' Each row's text takes the Review Records colour of Preferences for its status: normal events,
+    ''' self-tests, and overwritten or bad records.
+    ''' </summary>
+    <Fact>
+    Public Sub RowsTakeTheReviewRecordsColourOfTheirStatus()
+        AppMy.Settings.RRColorNormal = Color.Blue
+        AppMy.Settings.RRColorTests = Color.Green
+        AppMy.Settings.RRColorBad = Color.Red
+        write(RecordKind.Evt, 1)
+        write(RecordKind.Cal, 2)
+        RecordMaker.WriteFile(New RecordSpec With {.Kind = RecordKind.Dtb, .EventNumber = 3, .Status = "OVERWRITTEN"}, folder)
+        RecordMaker.WriteFile(New RecordSpec With {.Kind = RecordKind.Bar, .EventNumber = 4, .Status = "BAD EVENT"}, folder)
+        Dim review As ReviewAnalyze = OpenReview(folder)
+        Dim colour = Function(extension As String) review.dgvRecords.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Record").Value).EndsWith(extension)).InheritedStyle.ForeColor
+        Assert.Equal(Color.Blue, colour(".evt"))
+        Assert.Equal(Color.Green, colour(".cal"))
+        Assert.Equal(Color.Red, colour(".dtb"))
+        Assert.Equal(Color.Red, colour(".bar"))
+    End Sub
+
+    ''' <summary>
     ''' Saving over files that exist asks what to do: leave them all, or replace them all.
     ''' </summary>
     <Fact>
