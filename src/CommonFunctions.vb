@@ -29,6 +29,9 @@ Public Module CommonFunctions
                 summary = getDtbSummary(bytes)
             ElseIf file.Contains(".bar") Then
                 Mini_Seis.Decompresssum_Bar(bytes)
+                ' The bargraph dump gives neither; the Mini-Seis waveform summary sets the same.
+                summary("SeisUnits") = "in/s"
+                summary("PreTrigger") = 512
             ElseIf file.Contains(".absf") Then
                 summary = getABSFSummary(path, wave)
             ElseIf file.Contains(".hbt") Then

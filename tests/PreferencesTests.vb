@@ -499,4 +499,63 @@ Public Class PreferencesTests
             remove.ExecuteNonQuery()
         End Using
     End Sub
+
+    ''' <summary>Histograms and bargraphs, ticked in the grid, upload as the other records do.</summary>
+    <Fact>
+    Public Sub AddToCDCUploadsHistogramsAndBargraphs()
+        Dim folder = NewTestFolder()
+        Records.RecordMaker.WriteFile(New Records.RecordSpec With {.Kind = Records.RecordKind.Hst, .EventNumber = 3}, folder)
+        Records.RecordMaker.WriteFile(New Records.RecordSpec With {.Kind = Records.RecordKind.Bar, .EventNumber = 8}, folder)
+        AppMy.Settings.CDCServer = cdcServer
+        AppMy.Settings.CDCDatabase = cdcDatabase
+        AppMy.Settings.CDCUserName = cdcUser
+        AppMy.Settings.CDCPassword = cdcPassword
+        AppMy.Settings.ShowThumbnails = False
+        Dim station As Integer
+        Dim connection = $"Server={cdcServer};Database={cdcDatabase};Uid={cdcUser};Password={cdcPassword}"
+        Using con As New MySql.Data.MySqlClient.MySqlConnection(connection)
+            con.Open()
+            Dim insert As New MySql.Data.MySqlClient.MySqlCommand("INSERT INTO stations (stationname) VALUES (@name)", con)
+            insert.Parameters.AddWithValue("@name", "Test " & Guid.NewGuid.ToString("N"))
+            insert.ExecuteNonQuery()
+            station = CInt(insert.LastInsertedId)
+        End Using
+        Using closer As New ModalCloser
+            Dim review = AppMy.Forms.ReviewAnalyze
+            review.Show()
+            review.tbDataPath.Text = folder
+            review.rbStandardRecords.Checked = True
+            review.btnLoadRecords.PerformClick()
+            PumpUntil(Function() review.dgvRecords.Rows.Count = 2 And review.btnLoadRecords.Enabled)
+            review.tsbSelectAll.PerformClick()
+            PumpUntil(Function() review.recordsSelected = 2)
+            Using New DialogDriver(Sub(f)
+                                       Dim pick = CType(f, SelectCDCStation)
+                                       pick.lbStations.SelectedValue = station
+                                       pick.OK_Button.PerformClick()
+                                   End Sub)
+                review.tsmiCDC.PerformClick()
+            End Using
+            Assert.Equal("Upload to CDC: Upload Complete!", closer.AllText)
+            review.Close()
+            AppMy.Forms.SelectCDCStation = Nothing
+        End Using
+        Using con As New MySql.Data.MySqlClient.MySqlConnection(connection)
+            con.Open()
+            Dim query As New MySql.Data.MySqlClient.MySqlCommand("SELECT eventtype, seismicunits, airtrig FROM records WHERE stationid=@station ORDER BY event", con)
+            query.Parameters.AddWithValue("@station", station)
+            Using reader = query.ExecuteReader()
+                For Each type As String In {"Histogram", "Bargraph"}
+                    Assert.True(reader.Read())
+                    Assert.Equal(type, reader("eventtype"))
+                    Assert.Equal("in/s", reader("seismicunits"))
+                    Assert.Equal("N/A", reader("airtrig"))
+                Next
+                Assert.False(reader.Read())
+            End Using
+            Dim remove As New MySql.Data.MySqlClient.MySqlCommand("DELETE FROM records WHERE stationid=@station; DELETE FROM stations WHERE stationid=@station", con)
+            remove.Parameters.AddWithValue("@station", station)
+            remove.ExecuteNonQuery()
+        End Using
+    End Sub
 End Class
