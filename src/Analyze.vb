@@ -46,9 +46,9 @@ Partial Public Class Analyze
     Private tPolarity As Integer ' transverse polarity
     Private isCorrected As Boolean ' true when offset corrected
     ''' <summary>
-    ''' ReadOnly means this can be set only here or in a constructor. With no initializer, it stays
-    ''' 0 unless a constructor assigns it.
+    ''' The 50 units (at resolution 1, as Analyze draws) that drawWaveform leaves right of the
+    ''' waveform and drawHistogram on each side of the histogram; the mouse and locator skip them.
     ''' </summary>
-    Private ReadOnly calWidth As Integer ' width of extended calibration pulse
+    Private ReadOnly calWidth As Integer = 50 ' width of extended calibration pulse
 
 End Class

@@ -109,6 +109,23 @@ Public Class AnalyzeTests
     End Sub
 
     ''' <summary>
+    ''' A click on the radial peak at 0.125 s, where drawWaveform draws it (from the label margin to
+    ''' 50 px short of the right edge), puts the locator and its line on that sample.
+    ''' </summary>
+    <Fact>
+    Public Sub ClickPutsTheLocatorOnTheSampleUnderThePointer()
+        open(New RecordSpec With {.Kind = RecordKind.Evt, .RadialHz = 10})
+        Dim margin As Integer = AppMy.Settings.labelMargin
+        Dim x As Integer = CInt(margin + (1152 - sharedVariables.windowLeft) / (sharedVariables.windowRight - sharedVariables.windowLeft) * (analyze.pbAnalysis.Width - 50 - margin))
+        Dim y As Integer = analyze.pbAnalysis.Height \ 2
+        raise(analyze.pbAnalysis, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, x, y, 0))
+        Assert.InRange(CInt(analyze.nudLocator.Value), 1150, 1154)
+        Assert.Equal(0.5F, sharedVariables.wave(1, CInt(analyze.nudLocator.Value)), 2)
+        Dim line As Bitmap = analyze.pbAnalysis.Image
+        Assert.InRange(Enumerable.Range(0, line.Width).First(Function(c) line.GetPixel(c, y).A > 0), x - 1, x + 1)
+    End Sub
+
+    ''' <summary>
     ''' Displacement of a record with a second unit: the locator lists each channel by its name, in
     ''' inches.
     ''' </summary>
