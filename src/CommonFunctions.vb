@@ -53,6 +53,12 @@ Public Module CommonFunctions
         Return summary IsNot Nothing
     End Function
 
+    ''' <summary>Sets the window to the whole record whose summary getSummary read last.</summary>
+    Public Sub setWholeRecordWindow()
+        windowLeft = 1
+        If summary("Type") = "Cal" Then windowRight = CInt(summary("CalSamples")) Else windowRight = CInt(summary("Samples"))
+    End Sub
+
     ''' <summary>
     ''' Mini-Seis III waveform (.evt) and calibration (.cal) records: the binary summary, its Type
     ''' from the record name, then the parsed values. Nothing when the summary cannot be read.
@@ -721,8 +727,7 @@ Public Module CommonFunctions
         Dim isBargraph As Boolean = file.Contains(".bar")
 
         If sScale = 0 And (isWaveform Or isHistogram Or isBargraph) Then
-            windowLeft = 1
-            If summary("Type") = "Cal" Then windowRight = CInt(summary("CalSamples")) Else windowRight = CInt(summary("Samples"))
+            setWholeRecordWindow()
             If My.Settings.AutoSeismicScale Then
                 sScale = CSng(summary("PPV"))
                 If CDbl(summary("Channels")) > 4 AndAlso CSng(summary("PPV2")) > sScale Then sScale = CSng(summary("PPV2"))

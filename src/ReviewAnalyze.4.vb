@@ -240,8 +240,7 @@ Partial Public Class ReviewAnalyze
             g.Clear(Color.White)
             Try
                 ' The thumbnail and the preview show the whole record.
-                windowLeft = 1
-                If summary("Type") = "Cal" Then windowRight = CInt(summary("CalSamples")) Else windowRight = CInt(summary("Samples"))
+                setWholeRecordWindow()
                 If LCase(file).Contains(".evt") Or LCase(file).Contains(".proevt") Then
                     getWaveformData(LCase(file), bytes)
                     If wave IsNot Nothing Then

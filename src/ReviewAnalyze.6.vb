@@ -313,8 +313,7 @@ Partial Public Class ReviewAnalyze
                             Dim binPrint As Byte() = My.Computer.FileSystem.ReadAllBytes(drwVisible.Cells("Path").Value)
                             If getSummary(drwVisible.Cells("Path").Value, binPrint) Then
                                 ' Each record is written whole, as the preview shows it.
-                                windowLeft = 1
-                                If summary("Type") = "Cal" Then windowRight = CInt(summary("CalSamples")) Else windowRight = CInt(summary("Samples"))
+                                setWholeRecordWindow()
                                 ' The summary type read by getSummary chooses the parser for the
                                 ' record data.
                                 If summary("Type") = "Waveform" Then
@@ -376,8 +375,7 @@ Partial Public Class ReviewAnalyze
 
                             Dim binPrint As Byte() = My.Computer.FileSystem.ReadAllBytes(drwVisible.Cells("Path").Value)
                             If getSummary(drwVisible.Cells("Path").Value, binPrint) Then
-                                windowLeft = 1
-                                If summary("Type") = "Cal" Then windowRight = CInt(summary("CalSamples")) Else windowRight = CInt(summary("Samples"))
+                                setWholeRecordWindow()
                                 If summary("Type") = "Waveform" Then
                                     getWaveformData(LCase(drwVisible.Cells("Path").Value), binPrint)
                                 Else
