@@ -194,16 +194,17 @@ Partial Public Class Preferences
         End If
     End Sub
 
-    Private Sub dgvHeadings_KeyDown(sender As Object, e As KeyEventArgs) Handles dgvHeadings.KeyDown
-        ' The grid deletes no row itself (AllowUserToDeleteRows is off): Mono's would, raising neither
-        ' UserDeletingRow nor UserDeletedRow. Delete runs those two handlers here instead.
+    Private Sub dgv_KeyDown(sender As Object, e As KeyEventArgs) Handles dgvHeadings.KeyDown, dgvRemote.KeyDown
+        ' Neither grid deletes a row itself (AllowUserToDeleteRows is off): Mono's would, raising
+        ' neither UserDeletingRow nor UserDeletedRow. Delete runs the grid's two handlers here instead.
         If e.KeyCode = Keys.Delete Then
-            For Each row As DataGridViewRow In dgvHeadings.SelectedRows
+            Dim grid As DataGridView = sender
+            For Each row As DataGridViewRow In grid.SelectedRows
                 Dim args As New DataGridViewRowCancelEventArgs(row)
-                dgvHeadings_UserDeletingRow(dgvHeadings, args)
+                If grid Is dgvHeadings Then dgvHeadings_UserDeletingRow(grid, args) Else dgvRemote_UserDeletingRow(grid, args)
                 If Not args.Cancel Then
-                    bsHeadings.Remove(row.DataBoundItem)
-                    dgvHeadings_UserDeletedRow(dgvHeadings, New DataGridViewRowEventArgs(row))
+                    CType(grid.DataSource, BindingSource).Remove(row.DataBoundItem)
+                    If grid Is dgvHeadings Then dgvHeadings_UserDeletedRow(grid, New DataGridViewRowEventArgs(row)) Else dgvRemote_UserDeletedRow(grid, New DataGridViewRowEventArgs(row))
                 End If
             Next
         End If

@@ -153,20 +153,6 @@ Partial Public Class Preferences
         End If
     End Sub
 
-    Private Sub dgvRemote_KeyDown(sender As Object, e As KeyEventArgs) Handles dgvRemote.KeyDown
-        ' As for headings: the grid deletes no row itself, and Delete runs the two handlers here.
-        If e.KeyCode = Keys.Delete Then
-            For Each row As DataGridViewRow In dgvRemote.SelectedRows
-                Dim args As New DataGridViewRowCancelEventArgs(row)
-                dgvRemote_UserDeletingRow(dgvRemote, args)
-                If Not args.Cancel Then
-                    bsRemote.Remove(row.DataBoundItem)
-                    dgvRemote_UserDeletedRow(dgvRemote, New DataGridViewRowEventArgs(row))
-                End If
-            Next
-        End If
-    End Sub
-
 #End Region
 
 #End Region
