@@ -451,10 +451,16 @@ Public Class PreferencesTests
         Assert.Equal(cdcPassword, AppMy.Settings.CDCPassword)
     End Sub
 
+    ''' <summary>
+    ''' The ticked records, histograms and bargraphs among them, and a heartbeat upload to the chosen
+    ''' station.
+    ''' </summary>
     <Fact>
     Public Sub AddToCDCUploadsTheSelectedRecordsToTheChosenStation()
         Dim folder = NewTestFolder()
         Dim evt = Records.RecordMaker.WriteFile(New Records.RecordSpec With {.Kind = Records.RecordKind.Evt, .SerialNumber = 4321, .EventNumber = 7}, folder)
+        Records.RecordMaker.WriteFile(New Records.RecordSpec With {.Kind = Records.RecordKind.Hst, .EventNumber = 3}, folder)
+        Records.RecordMaker.WriteFile(New Records.RecordSpec With {.Kind = Records.RecordKind.Bar, .EventNumber = 8}, folder)
         Records.RecordMaker.WriteFile(New Records.RecordSpec With {.Kind = Records.RecordKind.Hbt, .RecordDate = New Date(2024, 5, 6, 7, 8, 9)}, folder)
         AppMy.Settings.CDCServer = cdcServer
         AppMy.Settings.CDCDatabase = cdcDatabase
@@ -476,9 +482,9 @@ Public Class PreferencesTests
             review.tbDataPath.Text = folder
             review.rbStandardRecords.Checked = True
             review.btnLoadRecords.PerformClick()
-            PumpUntil(Function() review.dgvRecords.Rows.Count = 2 And review.btnLoadRecords.Enabled)
+            PumpUntil(Function() review.dgvRecords.Rows.Count = 4 And review.btnLoadRecords.Enabled)
             review.tsbSelectAll.PerformClick()
-            PumpUntil(Function() review.recordsSelected = 1)
+            PumpUntil(Function() review.recordsSelected = 3)
             review.tsmiCDC.PerformClick()
             Assert.Contains("There CDC credentials are invalid.", closer.AllText)
 
@@ -501,76 +507,24 @@ Public Class PreferencesTests
         End Using
         Using con As New MySql.Data.MySqlClient.MySqlConnection(connection)
             con.Open()
-            Dim query As New MySql.Data.MySqlClient.MySqlCommand("SELECT sn, event, eventtype, recorddata, status, eventdatetime FROM records WHERE stationid=@station ORDER BY recordid", con)
+            Dim query As New MySql.Data.MySqlClient.MySqlCommand("SELECT sn, event, eventtype, recorddata, status, eventdatetime, seismicunits, airtrig FROM records WHERE stationid=@station ORDER BY eventtype", con)
             query.Parameters.AddWithValue("@station", station)
+            ' The heartbeat's event type is NULL, which sorts first.
             Using reader = query.ExecuteReader()
-                Assert.True(reader.Read())
-                Assert.Equal("4321", reader("sn"))
-                Assert.Equal(7, reader("event"))
-                Assert.Equal("Waveform", reader("eventtype"))
-                Assert.Equal(File.ReadAllBytes(evt), CType(reader("recorddata"), Byte()))
                 Assert.True(reader.Read())
                 Assert.Equal("Heartbeat", reader("status"))
                 Assert.Equal(New DateTime(2024, 5, 6, 7, 8, 9), reader("eventdatetime"))
-                Assert.False(reader.Read())
-            End Using
-            Dim remove As New MySql.Data.MySqlClient.MySqlCommand("DELETE FROM records WHERE stationid=@station; DELETE FROM stations WHERE stationid=@station", con)
-            remove.Parameters.AddWithValue("@station", station)
-            remove.ExecuteNonQuery()
-        End Using
-    End Sub
-
-    ''' <summary>Histograms and bargraphs, ticked in the grid, upload as the other records do.</summary>
-    <Fact>
-    Public Sub AddToCDCUploadsHistogramsAndBargraphs()
-        Dim folder = NewTestFolder()
-        Records.RecordMaker.WriteFile(New Records.RecordSpec With {.Kind = Records.RecordKind.Hst, .EventNumber = 3}, folder)
-        Records.RecordMaker.WriteFile(New Records.RecordSpec With {.Kind = Records.RecordKind.Bar, .EventNumber = 8}, folder)
-        AppMy.Settings.CDCServer = cdcServer
-        AppMy.Settings.CDCDatabase = cdcDatabase
-        AppMy.Settings.CDCUserName = cdcUser
-        AppMy.Settings.CDCPassword = cdcPassword
-        AppMy.Settings.ShowThumbnails = False
-        Dim station As Integer
-        Dim connection = $"Server={cdcServer};Database={cdcDatabase};Uid={cdcUser};Password={cdcPassword}"
-        Using con As New MySql.Data.MySqlClient.MySqlConnection(connection)
-            con.Open()
-            Dim insert As New MySql.Data.MySqlClient.MySqlCommand("INSERT INTO stations (stationname) VALUES (@name)", con)
-            insert.Parameters.AddWithValue("@name", "Test " & Guid.NewGuid.ToString("N"))
-            insert.ExecuteNonQuery()
-            station = CInt(insert.LastInsertedId)
-        End Using
-        Using closer As New ModalCloser
-            Dim review = AppMy.Forms.ReviewAnalyze
-            review.Show()
-            review.tbDataPath.Text = folder
-            review.rbStandardRecords.Checked = True
-            review.btnLoadRecords.PerformClick()
-            PumpUntil(Function() review.dgvRecords.Rows.Count = 2 And review.btnLoadRecords.Enabled)
-            review.tsbSelectAll.PerformClick()
-            PumpUntil(Function() review.recordsSelected = 2)
-            Using New DialogDriver(Sub(f)
-                                       Dim pick = CType(f, SelectCDCStation)
-                                       pick.lbStations.SelectedValue = station
-                                       pick.OK_Button.PerformClick()
-                                   End Sub)
-                review.tsmiCDC.PerformClick()
-            End Using
-            Assert.Equal("Upload to CDC: Upload Complete!", closer.AllText)
-            review.Close()
-            AppMy.Forms.SelectCDCStation = Nothing
-        End Using
-        Using con As New MySql.Data.MySqlClient.MySqlConnection(connection)
-            con.Open()
-            Dim query As New MySql.Data.MySqlClient.MySqlCommand("SELECT eventtype, seismicunits, airtrig FROM records WHERE stationid=@station ORDER BY event", con)
-            query.Parameters.AddWithValue("@station", station)
-            Using reader = query.ExecuteReader()
-                For Each type As String In {"Histogram", "Bargraph"}
+                For Each type As String In {"Bargraph", "Histogram"}
                     Assert.True(reader.Read())
                     Assert.Equal(type, reader("eventtype"))
                     Assert.Equal("in/s", reader("seismicunits"))
                     Assert.Equal("N/A", reader("airtrig"))
                 Next
+                Assert.True(reader.Read())
+                Assert.Equal("4321", reader("sn"))
+                Assert.Equal(7, reader("event"))
+                Assert.Equal("Waveform", reader("eventtype"))
+                Assert.Equal(File.ReadAllBytes(evt), CType(reader("recorddata"), Byte()))
                 Assert.False(reader.Read())
             End Using
             Dim remove As New MySql.Data.MySqlClient.MySqlCommand("DELETE FROM records WHERE stationid=@station; DELETE FROM stations WHERE stationid=@station", con)

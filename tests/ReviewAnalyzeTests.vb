@@ -304,16 +304,7 @@ Public Class ReviewAnalyzeTests
             Assert.Equal("in/s", vertical(1))
             Assert.False(review.tsbGraphPeaks.Enabled)
             ' Record Properties lists the channels by their labels and units.
-            review.dgvRecords.CurrentCell = review.dgvRecords.Rows(0).Cells(1)
-            Dim shown As String = Nothing
-            Using driver As New ReviewDialogs(Function(f)
-                                                 If TypeOf f IsNot RecordProperties Then Return False
-                                                 shown = CType(f, RecordProperties).tbProperties.Text
-                                                 f.Close()
-                                                 Return True
-                                             End Function)
-                review.tsbRecordProperties.PerformClick()
-            End Using
+            Dim shown As String = propertiesOfFirstRecord(review)
             Assert.Contains("V: " & vertical(0) & " in/s @ 16.0 Hz", shown)
             Assert.Matches("A: [0-9.]+ mb @ 4.0 Hz", shown)
         End Using
@@ -323,7 +314,13 @@ Public Class ReviewAnalyzeTests
     <Fact>
     Public Sub RecordPropertiesShowTheCurrentRecord()
         RecordMaker.WriteFile(New RecordSpec With {.Kind = RecordKind.Evt, .SerialNumber = 2468}, folder)
-        Dim review As ReviewAnalyze = OpenReview(folder)
+        Dim shown As String = propertiesOfFirstRecord(OpenReview(folder))
+        Assert.Contains("2468", shown)
+        Assert.Contains("PPV: 0.5", shown)
+    End Sub
+
+    ''' <summary>The text that Record Properties shows for the grid's first record.</summary>
+    Private Shared Function propertiesOfFirstRecord(review As ReviewAnalyze) As String
         review.dgvRecords.CurrentCell = review.dgvRecords.Rows(0).Cells(1)
         Dim shown As String = Nothing
         Using driver As New ReviewDialogs(Function(f)
@@ -334,9 +331,8 @@ Public Class ReviewAnalyzeTests
                                          End Function)
             review.tsbRecordProperties.PerformClick()
         End Using
-        Assert.Contains("2468", shown)
-        Assert.Contains("PPV: 0.5", shown)
-    End Sub
+        Return shown
+    End Function
 
     ''' <summary>
     ''' A heartbeat cannot be selected, and has no preview when its row is current.
