@@ -457,6 +457,8 @@ Public Class PreferencesTests
     ''' </summary>
     <Fact>
     Public Sub AddToCDCUploadsTheSelectedRecordsToTheChosenStation()
+        ' Review and Analyze's workers report through the forms' context, which ResetSettings sets.
+        ResetSettings()
         Dim folder = NewTestFolder()
         Dim evt = Records.RecordMaker.WriteFile(New Records.RecordSpec With {.Kind = Records.RecordKind.Evt, .SerialNumber = 4321, .EventNumber = 7}, folder)
         Records.RecordMaker.WriteFile(New Records.RecordSpec With {.Kind = Records.RecordKind.Hst, .EventNumber = 3}, folder)
