@@ -234,6 +234,7 @@ Partial Public Class Preferences
                     bsHeadings.EndEdit()
                 End If
             End While
+            bsHeadings.ResetBindings(False)
             ' All imported rows are written in one pass here. Before this they exist only in
             ' dsPreferences.
             daHeadings.Update(dsPreferences, "Headings")
@@ -270,6 +271,9 @@ Partial Public Class Preferences
             bsHeadings.Current("Heading") = tbHeading.Text
             bsHeadings.EndEdit()
         End If
+        ' Mono's grid adds a blank row for each row added through the binding source; the reset
+        ' rebuilds it from the rows that the binding source holds (the import does the same).
+        bsHeadings.ResetBindings(False)
         ' This runs even when the code or heading is empty. In that case nothing is added or
         ' changed and the panel still closes, but any pending grid edits or deletions are still
         ' written.

@@ -60,6 +60,9 @@ Partial Public Class Preferences
             bsRemote.EndEdit()
 
         End If
+        ' Mono's grid adds a blank row for each row added through the binding source; the reset
+        ' rebuilds it from the rows that bsRemote holds (the import does the same).
+        bsRemote.ResetBindings(False)
 
         ' Writes the pending changes of the Remote table to the preferences database.
         daRemote.Update(dsPreferences, "Remote")
@@ -136,6 +139,7 @@ Partial Public Class Preferences
                 End If
 
             Loop
+            bsRemote.ResetBindings(False)
 
             ' One update after the loop writes all the imported rows together.
             daRemote.Update(dsPreferences, "Remote")

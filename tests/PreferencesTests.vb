@@ -233,9 +233,12 @@ Public Class PreferencesTests
                      p.tbHeadingCode.Text = "H1"
                      p.tbHeading.Text = "Main site"
                      p.btnAddUpdateHeading.PerformClick()
+                     ' Only the rows that the binding source holds, no blank row that Delete could select.
+                     Assert.Equal(CType(p.dgvHeadings.DataSource, BindingSource).Count, p.dgvHeadings.Rows.Count)
                      Using New DialogDriver(Sub(f) AnswerFileDialog(f, v12))
                          p.tsbImportHeadings.PerformClick()
                      End Using
+                     Assert.Equal(CType(p.dgvHeadings.DataSource, BindingSource).Count, p.dgvHeadings.Rows.Count)
                  End Sub)
         End Using
         Assert.Equal("Main site", Query(db, "SELECT Heading FROM Headings WHERE Code='H1'"))
@@ -281,9 +284,11 @@ Public Class PreferencesTests
                      p.tbIP_DNS.Text = "127.0.0.1"
                      p.ntbPort.Text = "4001"
                      p.btnAddUpdateRemote.PerformClick()
+                     Assert.Equal(CType(p.dgvRemote.DataSource, BindingSource).Count, p.dgvRemote.Rows.Count)
                      Using New DialogDriver(Sub(f) AnswerFileDialog(f, v12))
                          p.tsbImportRemote.PerformClick()
                      End Using
+                     Assert.Equal(CType(p.dgvRemote.DataSource, BindingSource).Count, p.dgvRemote.Rows.Count)
                  End Sub)
         End Using
         Assert.Equal(4001L, Query(db, "SELECT Port FROM Remote WHERE Code='Site1'"))
