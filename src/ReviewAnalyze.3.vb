@@ -314,7 +314,8 @@ Partial Public Class ReviewAnalyze
             Dim newRow As DataGridViewRow = dgvRecords.Rows(dgvRecords.Rows.Add(CType(e.UserState, DataGridViewRow)))
             ' The row's text takes the Review Records colour of its status: overwritten or bad
             ' records, self-tests (calibration records), or normal events.
-            If Convert.ToString(newRow.Cells("Status").Value).Contains("Overwritten") Or Convert.ToString(newRow.Cells("Status").Value).Contains("Bad") Then
+            Dim status As String = Convert.ToString(newRow.Cells("Status").Value)
+            If status.Contains("Overwritten") Or status.Contains("Bad") Then
                 newRow.DefaultCellStyle.ForeColor = My.Settings.RRColorBad
             ElseIf newRow.Cells("Type").Value = "Cal" Then
                 newRow.DefaultCellStyle.ForeColor = My.Settings.RRColorTests
