@@ -76,7 +76,7 @@ Public Class AddHeadings
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
 
-        If bsHeadings.Current IsNot Nothing Then
+        If bsHeadings IsNot Nothing AndAlso bsHeadings.Current IsNot Nothing Then
             'Save the current selection.
             My.Settings.LastHeading = bsHeadings.Current("Code")
             My.Settings.Save()
@@ -198,6 +198,7 @@ Public Class AddHeadings
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Program Error - AddHeadings.storeHeading", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Throw
 
         End Try
     End Sub
