@@ -50,9 +50,9 @@ Public Class AddToRegression
     Private Function getDatabase(ByVal path As String) As Boolean
         ' Open the database given
 
+        Dim dbConnection As New SQLiteConnection
         Try
             ' Database
-            Dim dbConnection As New SQLiteConnection
             dbConnection.ConnectionString = "Data Source=" & path & ";Version=3;"
 
             ' Create select command which will work through datadapter
@@ -94,6 +94,9 @@ Public Class AddToRegression
         Catch ex As Exception
             MessageBox.Show("Error accessing database: " & ex.Message, "AddToRegression.getDatabase", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
+        Finally
+            ' The adapter opens and closes the connection itself when Update runs.
+            dbConnection.Close()
         End Try
 
         Return True
