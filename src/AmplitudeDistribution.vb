@@ -121,7 +121,7 @@ Public Class AmplitudeDistribution
                 If My.Settings.TimeFormat = "AM/PM" Then
                     Title.Text += vbCrLf & Analyze.tstbRecord.Text & Space(5) & "Event: " & summary("EventNumber") & Space(5) & "Date: " & CDate(summary("RecordDate")).ToString("G")
                 Else
-                    Title.Text += vbCrLf & Analyze.tstbRecord.Text & Space(5) & "Event: " & summary("EventNumber") & Space(5) & "Date: " & Format(CDate(summary("RecordDate")), "d HH:mm:ss")
+                    Title.Text += vbCrLf & Analyze.tstbRecord.Text & Space(5) & "Event: " & summary("EventNumber") & Space(5) & "Date: " & CDate(summary("RecordDate")).ToString("d") & " " & CDate(summary("RecordDate")).ToString("HH:mm:ss")
                 End If
                 Title.Text += vbCrLf & "Particle Velocity Distributions"
                 ' Series follow the order of the Channel1 to Channel10 settings. A single-channel
@@ -234,10 +234,10 @@ Public Class AmplitudeDistribution
 
             For Each sngLcl As Single In ampData
                 For i = 1 To My.Settings.AnalysisDistributions
-                    ' Each value goes into the first range whose upper edge i*scale/N it does not
-                    ' exceed. With scale 10 and 5 ranges the edges are 2, 4, 6, 8 and 10, so 3.5
-                    ' counts in the second range. Values above the scale fall in no range.
-                    If sngLcl <= (i * ntbScale.Text / My.Settings.AnalysisDistributions) Then
+                    ' Each value goes into the first range whose upper edge min+i*(scale-min)/N it
+                    ' does not exceed. With minimum 0, scale 10 and 5 ranges the edges are 2, 4, 6,
+                    ' 8 and 10, so 3.5 counts in the second range. Values above the scale fall in no range.
+                    If sngLcl <= ntbMinValue.Text + (i * (ntbScale.Text - ntbMinValue.Text) / My.Settings.AnalysisDistributions) Then
                         occurrences(i - 1) += 1
                         Exit For        'for ea Value, count only once
                     End If
@@ -345,6 +345,7 @@ Public Class AmplitudeDistribution
                 Dim bmp As Bitmap = Nothing
                 setImageData(Width, Height, bmp, docToPrint)
 
+                Using bmp
                 Using GFX As Graphics = Graphics.FromImage(bmp)
                     Dim PDFDoc As New PdfSharp.Pdf.PdfDocument
                     ' The bitmap is cleared to white so parts the chart does not paint come out
@@ -374,7 +375,7 @@ Public Class AmplitudeDistribution
                            Nothing)
                     Dim XGFX As XGraphics = XGraphics.FromPdfPage(PDFPage)
 
-                    Dim MS As New MemoryStream
+                    Using MS As New MemoryStream
                     bmp.Save(MS, Imaging.ImageFormat.Bmp)
                     Dim xImage As XImage = XImage.FromStream(MS)
                     XGFX.DrawImage(xImage, 0, 0, PDFPage.Width, PDFPage.Height)
@@ -382,6 +383,8 @@ Public Class AmplitudeDistribution
                     ' Save the document...
                     PDFDoc.Save(ofdPdfFile.FileName)
                     PDFDoc.Close()
+                    End Using
+                End Using
                 End Using
             End Using
         Catch ex As Exception

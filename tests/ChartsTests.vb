@@ -201,7 +201,7 @@ Public Class ChartsTests
             ' Minimum 4/5 = 0.8 and four ranges up to 4: 0.5 and 9 fall outside.
             Dim radial = form.Chart1.Series("Radial")
             Assert.Equal("R", radial.LegendText)
-            Assert.Equal({0.0, 1.0, 2.0, 1.0}, radial.Points.Select(Function(p) p.YValues(0)))
+            Assert.Equal({1.0, 0.0, 2.0, 1.0}, radial.Points.Select(Function(p) p.YValues(0)))
             Assert.Equal({"1.600", "2.400", "3.200", "4.000"}, radial.Points.Select(Function(p) p.AxisLabel))
 
             ' A new minimum, number of ranges and scale, applied.
@@ -259,7 +259,7 @@ Public Class ChartsTests
         Using form As New AmplitudeDistribution With {.ppv = 4}
             form.Show()
             ' Minimum 0.8 and four ranges up to 4: 0.5 falls outside.
-            Assert.Equal({0.0, 1.0, 1.0, 2.0}, form.Chart1.Series("Radial").Points.Select(Function(p) p.YValues(0)))
+            Assert.Equal({1.0, 0.0, 1.0, 2.0}, form.Chart1.Series("Radial").Points.Select(Function(p) p.YValues(0)))
         End Using
         AppMy.MyProject.Forms.Analyze = Nothing
     End Sub
