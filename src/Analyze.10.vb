@@ -154,8 +154,8 @@ Partial Public Class Analyze
                     If (Not wave Is Nothing) And e.X <= (pbAnalysis.Width - calWidth) Then
                         If processType = 5 Then
                             ' "/" is floating-point division in VB, so the fraction is not
-                            ' truncated before scaling. For example, labelMargin 50, Width 650,
-                            ' calWidth 100 and a window of 1000..3000 give a plot 500 px wide. A
+                            ' truncated before scaling. The compare view has no calWidth strip, so
+                            ' labelMargin 50, Width 550 and a window of 1000..3000 give a plot 500 px wide. A
                             ' click at x 300 is 250/500 = 0.5 across, which is sample 2000. CInt
                             ' rounds halves to even.
                             nudLocator.Value = CInt(windowLeft + (e.X - My.Settings.labelMargin) / (pbAnalysis.Width - My.Settings.labelMargin) * (windowRight - windowLeft))
@@ -242,7 +242,11 @@ Partial Public Class Analyze
                     g.DrawRectangle(p, topLeft.X, topLeft.Y, e.X - topLeft.X, e.Y - topLeft.Y)
                 End Using
 
+                Dim oldImage As Image = pbAnalysis.Image
                 pbAnalysis.Image = selectionImage
+                If oldImage IsNot Nothing Then
+                    oldImage.Dispose()
+                End If
                 pbAnalysis.Refresh()
             End Using
         End If
