@@ -77,7 +77,7 @@ Partial Public Class Analyze
                     ' The compare FFT splits the area below locatorTop into thirds. With a height
                     ' of 600 and locatorTop 60, each third is 180, and the lower bands start at
                     ' 240 and 420.
-                    CommonAnalyses.startDrawFFT(Nothing, g, summary, wave, locatorTop, pbAnalysis.Width, CInt(locatorTop + (pbAnalysis.Height / 3)), 0, 0, My.Settings.AnalysisFFTPowerSpectrum, bw)
+                    CommonAnalyses.startDrawFFT(Nothing, g, summary, wave, locatorTop, pbAnalysis.Width, CInt(locatorTop + (pbAnalysis.Height - locatorTop) / 3), 0, 0, My.Settings.AnalysisFFTPowerSpectrum, bw)
                     CommonAnalyses.calcFFT(analysis, My.Settings.AnalysisFFTPowerSpectrum, compareFFTDT)
                     CommonAnalyses.startDrawFFT(Nothing, g, compareSummary, analysis, locatorTop + (pbAnalysis.Height - locatorTop) / 3, pbAnalysis.Width, CInt(locatorTop + 2 * (pbAnalysis.Height - locatorTop) / 3 - 10), 0, 0, My.Settings.AnalysisFFTPowerSpectrum, bw, , , , True)
                     CommonAnalyses.startDrawFFT(Nothing, g, summary, wave, locatorTop + 2 * (pbAnalysis.Height - locatorTop) / 3, pbAnalysis.Width, pbAnalysis.Height, 0, 0, My.Settings.AnalysisFFTPowerSpectrum, bw, , , , , True)
@@ -101,15 +101,15 @@ Partial Public Class Analyze
                     barTop = CommonGraphics.drawHistogram(Nothing, g, locatorTop, 1, 1, Me.Width, pbAnalysis.Height, 0, locatorTop, 0, 0, 1)
                 End If
                 If hiProcessType = 2 And Not histogram Is Nothing Then
-                    tsmiListCurves.Enabled = True
-                    Using sf As New StringFormat
+                    Me.Invoke(New MethodInvoker(Sub() tsmiListCurves.Enabled = True))
+                    Using sf As New StringFormat, fnt As New Font(My.Settings.FontGraph.FontFamily, My.Settings.FontGraph.Size, FontStyle.Bold), br As New SolidBrush(My.Settings.FontGraphColor)
                         sf.Alignment = StringAlignment.Center
                         Dim rw() As DataRow
                         rw = dsCurves.Tables("Titles").Select("Criteria='" + My.Settings.WFCurvesSelectedItem + "'")
                         If rw.Length > 0 Then
-                            g.DrawString("Velocity vs. Frequency (" & rw(0)("Title") & ")", New Font(My.Settings.FontGraph.FontFamily, My.Settings.FontGraph.Size, FontStyle.Bold), New SolidBrush(My.Settings.FontGraphColor), Me.Width / 2, barTop, sf)
+                            g.DrawString("Velocity vs. Frequency (" & rw(0)("Title") & ")", fnt, br, Me.Width / 2, barTop, sf)
                         Else
-                            g.DrawString("Velocity vs. Frequency", New Font(My.Settings.FontGraph.FontFamily, My.Settings.FontGraph.Size, FontStyle.Bold), New SolidBrush(My.Settings.FontGraphColor), Me.Width / 2, barTop, sf)
+                            g.DrawString("Velocity vs. Frequency", fnt, br, Me.Width / 2, barTop, sf)
                         End If
                     End Using
                     ' chan counts the histogram channels selected for display. It is passed to
@@ -165,8 +165,12 @@ Partial Public Class Analyze
             End If
             ' The Using block disposes only the Graphics object. The bitmap stays alive as the
             ' picture box background.
-            pbAnalysis.BackgroundImage = bm
-            drawLocator()
+            Me.Invoke(New MethodInvoker(Sub()
+                                            Dim oldImage As Image = pbAnalysis.BackgroundImage
+                                            pbAnalysis.BackgroundImage = bm
+                                            If oldImage IsNot Nothing Then oldImage.Dispose()
+                                            drawLocator()
+                                        End Sub))
         End Using
     End Sub
 
