@@ -214,7 +214,9 @@ Partial Public Class Analyze
                Using drawFormat As New StringFormat
                   drawFormat.Alignment = StringAlignment.Center
                   drawFormat.LineAlignment = StringAlignment.Center
-                  g.DrawString("No Data Available", New Font("MS Sans Serif", 48, FontStyle.Bold), Brushes.Black, pbAnalysis.Width / 2, pbAnalysis.Height / 2, drawFormat)
+                  Using noDataFont As New Font("MS Sans Serif", 48, FontStyle.Bold)
+                     g.DrawString("No Data Available", noDataFont, Brushes.Black, pbAnalysis.Width / 2, pbAnalysis.Height / 2, drawFormat)
+                  End Using
                End Using
                pbAnalysis.BackgroundImage = objBitmap
             End Using
@@ -510,11 +512,15 @@ Partial Public Class Analyze
          heading = summary("RecordHeadings")
          Using drawFormat As New StringFormat
             drawFormat.Alignment = StringAlignment.Center
-            g.DrawString(summary("RecordHeadings"), New Font("MS Sans Serif", 10, FontStyle.Bold), Brushes.Black, pbAnalysis.Width / 2, 0, drawFormat)
+            Using headingFont As New Font("MS Sans Serif", 10, FontStyle.Bold)
+               g.DrawString(summary("RecordHeadings"), headingFont, Brushes.Black, pbAnalysis.Width / 2, 0, drawFormat)
+            End Using
          End Using
          ' locatorTop becomes the heading's height, or 0 when there is no heading;
          ' initializeNewRecord also resets it to 0.
-         locatorTop = g.MeasureString(summary("RecordHeadings"), New Font("MS Sans Serif", 10, FontStyle.Bold)).Height
+         Using headingFont As New Font("MS Sans Serif", 10, FontStyle.Bold)
+            locatorTop = g.MeasureString(summary("RecordHeadings"), headingFont).Height
+         End Using
       Else
          heading = ""
          locatorTop = 0
