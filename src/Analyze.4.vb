@@ -34,7 +34,7 @@ Partial Public Class Analyze
             'Draw locator line
             Dim locatorBitmap As New Bitmap(pbAnalysis.Width, pbAnalysis.Height)
             Dim locatorPosition As Single
-            Using locatorGraphics As Graphics = Graphics.FromImage(locatorBitmap)
+            Using locatorGraphics As Graphics = Graphics.FromImage(locatorBitmap), locatorFont As New Font("MS Sans Serif", 6)
                 If summary("Type") = "Waveform" Or summary("Type") = "Simulation" Or summary("Type") = "Cal" Then
                     If processType = 5 Then 'Comparison waveform
                         ' Maps the sample index onto the plot right of the label margin. For
@@ -42,17 +42,17 @@ Partial Public Class Analyze
                         ' sample 500 at x = 40 + 800 * 0.5 = 440.
                         locatorPosition = My.Settings.labelMargin + (pbAnalysis.Width - My.Settings.labelMargin) * (nudLocator.Value - windowLeft) / (windowRight - windowLeft)
                         ' The line stops one small-font text height above the bottom edge.
-                        locatorGraphics.DrawLine(Pens.Black, locatorPosition, locatorTop, locatorPosition, pbAnalysis.Height - locatorGraphics.MeasureString("A", New Font("MS Sans Serif", 6)).Height)
+                        locatorGraphics.DrawLine(Pens.Black, locatorPosition, locatorTop, locatorPosition, pbAnalysis.Height - locatorGraphics.MeasureString("A", locatorFont).Height)
                     ElseIf processType = 6 Then 'Density
                     Else
                         'Scale locator from bottom calibration  to top, All channels menu option ignored (because all channels are shown on one screen
                         locatorPosition = My.Settings.labelMargin + (pbAnalysis.Width - (My.Settings.labelMargin + calWidth)) * (nudLocator.Value - windowLeft) / (windowRight - windowLeft)
                         If processType = 0 Or processType = 3 Or processType = 4 Or processType = 8 Then
-                            locatorGraphics.DrawLine(Pens.Black, locatorPosition, locatorTop, locatorPosition, pbAnalysis.Height - locatorGraphics.MeasureString("A", New Font("MS Sans Serif", 6)).Height)
+                            locatorGraphics.DrawLine(Pens.Black, locatorPosition, locatorTop, locatorPosition, pbAnalysis.Height - locatorGraphics.MeasureString("A", locatorFont).Height)
                         Else
                             ' Other process types end the line halfway between locatorTop and the
                             ' bottom, less one text height.
-                            locatorGraphics.DrawLine(Pens.Black, locatorPosition, locatorTop, locatorPosition, (locatorTop + pbAnalysis.Height) / 2 - locatorGraphics.MeasureString("A", New Font("MS Sans Serif", 6)).Height)
+                            locatorGraphics.DrawLine(Pens.Black, locatorPosition, locatorTop, locatorPosition, (locatorTop + pbAnalysis.Height) / 2 - locatorGraphics.MeasureString("A", locatorFont).Height)
                         End If
                     End If
                 ElseIf summary("Type") = "Histogram" Then
