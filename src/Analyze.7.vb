@@ -440,8 +440,8 @@ Partial Public Class Analyze
             If Not ReviewAnalyze.useAdvanced Then
                 If AnalysisParameters.ShowDialog = DialogResult.OK Then
                     runAnalysis()
-                    AnalysisParameters.Dispose()
                 End If
+                AnalysisParameters.Dispose()
             Else
                 If ReviewAnalyze.useAdvanced Then
                     If AdvancedAnalysisParameters.ShowDialog = DialogResult.OK Then
