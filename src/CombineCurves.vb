@@ -50,8 +50,8 @@ Public Class CombineCurves
                                 analysisDT(i).Merge(curvesAnalysis(i))
                             Next
                         End If
-                    ElseIf row.Cells("Path").Value.Contains(".hst") Or row.Cells("Path").Value.Contains(".prohst") Then
-                        getHistogramData(row.Cells("Path").Value, b)
+                    ElseIf LCase(row.Cells("Path").Value).Contains(".hst") Or LCase(row.Cells("Path").Value).Contains(".prohst") Then
+                        getHistogramData(LCase(row.Cells("Path").Value), b)
                         For i As Integer = 1 To 3
                             analysisDT(i).Merge(curvesHstAnalysis(i))
                         Next
@@ -72,7 +72,9 @@ Public Class CombineCurves
             ' The on-screen view has no margins and no footer and leaves 20 pixels spare at the
             ' bottom. With a null print document, doPrint takes the image path.
             doPrint(Nothing, g, pbCurves.Width, pbCurves.Height - 20, 0, 0, 0, 0, False, Nothing)
+            Dim oldImage As Image = pbCurves.Image
             pbCurves.Image = img
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End Using
     End Sub
     Private Sub doPrint(e As Printing.PrintPageEventArgs, g As Graphics, pageWidth As Integer, pageHeight As Integer, leftMargin As Integer, topMargin As Integer, rightMargin As Integer, bottomMargin As Integer, drawFooter As Boolean, printDoc As Printing.PrintDocument)
@@ -110,26 +112,26 @@ Public Class CombineCurves
             drawLogo(g, pageWidth, pageHeight, resolution, printDoc)
         End If
 
-        Using sf As New StringFormat
+        Using sf As New StringFormat, titleFont As New Font("MS Sans Serif", 11, FontStyle.Bold), blackBrush As New SolidBrush(Color.Black)
             sf.Alignment = StringAlignment.Center
             Dim topOfSection As Single = topMargin
-            g.DrawString("Combined Curves", New Font("MS Sans Serif", 11, FontStyle.Bold), New SolidBrush(Color.Black), (leftMargin + pageWidth) / 2, topOfSection, sf)
+            g.DrawString("Combined Curves", titleFont, blackBrush, (leftMargin + pageWidth) / 2, topOfSection, sf)
             ' Moves down one line height of the title font.
-            topOfSection += g.MeasureString("I", New Font("MS Sans Serif", 11, FontStyle.Bold)).Height
+            topOfSection += g.MeasureString("I", titleFont).Height
             If Not heading Is Nothing Then
-                g.DrawString(heading, New Font("MS Sans Serif", 11, FontStyle.Bold), New SolidBrush(Color.Black), (leftMargin + pageWidth) / 2, topOfSection, sf)
-                topOfSection += g.MeasureString(heading, New Font("MS Sans Serif", 11, FontStyle.Bold)).Height
+                g.DrawString(heading, titleFont, blackBrush, (leftMargin + pageWidth) / 2, topOfSection, sf)
+                topOfSection += g.MeasureString(heading, titleFont).Height
             End If
             ' Apostrophes are doubled so a criterion containing a quote does not break the Select
             ' filter expression.
             Dim rows As DataRow() = dsCurves.Tables("Titles").Select("Criteria='" & Replace(My.Settings.WFCurvesSelectedItem, "'", "''") & "'")
             ' With no matching criterion, the title is drawn without a curve name.
             If rows.Length > 0 Then
-                g.DrawString("Velocity vs. Frequency (" & rows(0)("Title") & ")", New Font("MS Sans Serif", 11, FontStyle.Bold), New SolidBrush(Color.Black), (leftMargin + pageWidth) / 2, topOfSection, sf)
+                g.DrawString("Velocity vs. Frequency (" & rows(0)("Title") & ")", titleFont, blackBrush, (leftMargin + pageWidth) / 2, topOfSection, sf)
             Else
-                g.DrawString("Velocity vs. Frequency", New Font("MS Sans Serif", 11, FontStyle.Bold), New SolidBrush(Color.Black), (leftMargin + pageWidth) / 2, topOfSection, sf)
+                g.DrawString("Velocity vs. Frequency", titleFont, blackBrush, (leftMargin + pageWidth) / 2, topOfSection, sf)
             End If
-            topOfSection += g.MeasureString("I", New Font("MS Sans Serif", 11, FontStyle.Bold)).Height
+            topOfSection += g.MeasureString("I", titleFont).Height
             If rows.Length = 0 Then
                 ' The curves are drawn against a criterion: none is drawn until one is chosen
                 ' under Selected Curve.
@@ -279,6 +281,7 @@ Public Class CombineCurves
                     Dim mstream As New System.IO.MemoryStream
                     ' The bitmap goes through a memory stream so PdfSharp can load it as an image.
                     bmp.Save(mstream, Imaging.ImageFormat.Bmp)
+                    mstream.Position = 0
                     Dim pdfImage As PdfSharp.Drawing.XImage = PdfSharp.Drawing.XImage.FromStream(mstream)
                     ' The image is stretched to the whole page, so its shape should match the page
                     ' orientation.
