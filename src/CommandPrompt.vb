@@ -87,6 +87,7 @@ Public Class CommandPrompt
                 .FileName = sharedVariables.instrumentSN & "Capture"
                 .Title = "File Name for Capture File"
                 If .ShowDialog = DialogResult.OK Then
+                    If fs IsNot Nothing Then fs.Close()
                     captureData = True
                     fileName = .FileName
                     ' FileMode.Create overwrites an existing file of the same name.
@@ -109,5 +110,7 @@ Public Class CommandPrompt
 
     Private Sub CommandPrompt_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         readTimer.Stop()
+        captureData = False
+        If fs IsNot Nothing Then fs.Close()
     End Sub
 End Class
