@@ -108,6 +108,7 @@ Partial Public Class CommonGraphics
             g.DrawString(analysisVS(1).ToString("G3") & " " & units, My.Settings.FontGraph, brush, width, channelZero - g.MeasureString("R", My.Settings.FontGraph).Height, sf)
             channelZero += channelOffset 'standard offset
         End If
+        If brush IsNot Nothing Then brush.Dispose()
     End Sub
 
 
@@ -144,27 +145,27 @@ Partial Public Class CommonGraphics
 
             'write channel info for this section
             If channel = 1 Then
-                brush = New SolidBrush(My.Settings.WFColorRadial)
+                brush.Color = My.Settings.WFColorRadial
                 g.DrawString(channel2Label & " - " & analysisAmp(1) & " " & My.Settings.SeismicUnits & " @ " & analysisHz(1) & " Hz", labelFont, brush, _
                              CSng(sectionWidthX + sectionHeightY / 2), startY, sf)
             ElseIf channel = 2 Then
-                brush = New SolidBrush(My.Settings.WFColorVertical)
+                brush.Color = My.Settings.WFColorVertical
                 g.DrawString(channel1Label & " - " & analysisAmp(2) & " " & My.Settings.SeismicUnits & " @ " & analysisHz(2) & " Hz", labelFont, brush, _
                              CSng(sectionWidthX + sectionHeightY / 2), startY, sf)
             ElseIf channel = 3 Then
-                brush = New SolidBrush(My.Settings.WFColorTransverse)
+                brush.Color = My.Settings.WFColorTransverse
                 g.DrawString(channel3Label & " - " & analysisAmp(3) & " " & My.Settings.SeismicUnits & " @ " & analysisHz(3) & " Hz", labelFont, brush, _
                              CSng(sectionWidthX + sectionHeightY / 2), startY, sf)
             ElseIf channel = 5 Then
-                brush = New SolidBrush(My.Settings.WFColorRadial2)
+                brush.Color = My.Settings.WFColorRadial2
                 g.DrawString(channel6Label & " - " & analysisAmp(5) & " " & My.Settings.SeismicUnits & " @ " & analysisHz(5) & " Hz", labelFont, brush, _
                              CSng(sectionWidthX + sectionHeightY / 2), startY, sf)
             ElseIf channel = 6 Then
-                brush = New SolidBrush(My.Settings.WFColorVertical2)
+                brush.Color = My.Settings.WFColorVertical2
                 g.DrawString(channel5Label & " - " & analysisAmp(6) & " " & My.Settings.SeismicUnits & " @ " & analysisHz(6) & " Hz", labelFont, brush, _
                              CSng(sectionWidthX + sectionHeightY / 2), startY, sf)
             ElseIf channel = 7 Then
-                brush = New SolidBrush(My.Settings.WFColorTransverse2)
+                brush.Color = My.Settings.WFColorTransverse2
                 g.DrawString(channel7Label & " - " & analysisAmp(7) & " " & My.Settings.SeismicUnits & " @ " & analysisHz(7) & " Hz", labelFont, brush, _
                              CSng(sectionWidthX + sectionHeightY / 2), startY, sf)
             End If
@@ -181,8 +182,8 @@ Partial Public Class CommonGraphics
             Dim maxFreq = CSng(Math.Log10(PVRSEnd))
             ' The band end values are printed at the two bottom corners of the box, in addition to
             ' any decade labels.
-            g.DrawString(PVRSStart, infoFont, New SolidBrush(Color.Black), sectionWidthX, startY + sectionLengthY, sf)
-            g.DrawString(PVRSEnd, infoFont, New SolidBrush(Color.Black), sectionWidthX + sectionHeightY, startY + sectionLengthY, sf)
+            g.DrawString(PVRSStart, infoFont, Brushes.Black, sectionWidthX, startY + sectionLengthY, sf)
+            g.DrawString(PVRSEnd, infoFont, Brushes.Black, sectionWidthX + sectionHeightY, startY + sectionLengthY, sf)
             Dim tempPoint1, tempPoint2 As Point
             Dim tempLogScalar As Single
             ' Decade ticks are only tried for 1, 10, 100 and 1000 Hz. A decade outside the band is
@@ -196,7 +197,7 @@ Partial Public Class CommonGraphics
                     tempPoint1 = New Point(CInt(sectionWidthX + (i - minFreq) / (maxFreq - minFreq) * sectionHeightY), startY + sectionLengthY)
                     tempPoint2 = New Point(CInt(sectionWidthX + (i - minFreq) / (maxFreq - minFreq) * sectionHeightY), CInt(startY + sectionLengthY - 10 * resolution))
                     g.DrawLine(Pens.Black, tempPoint1, tempPoint2)
-                    g.DrawString(10 ^ i, infoFont, New SolidBrush(Color.Black), CSng(tempPoint1.X), CSng(tempPoint1.Y), sf)
+                    g.DrawString(10 ^ i, infoFont, Brushes.Black, CSng(tempPoint1.X), CSng(tempPoint1.Y), sf)
                 End If
 
                 ' (1 + j) * 10^i gives the minor ticks at 2 to 9 times each decade. For example, i
@@ -213,7 +214,7 @@ Partial Public Class CommonGraphics
                     End If
                 Next
             Next
-            g.DrawString("Frequency (Hz)", infoFont, New SolidBrush(Color.Black), CSng(sectionWidthX + sectionHeightY / 2), startY + sectionLengthY + g.MeasureString("I", infoFont).Height, sf)
+            g.DrawString("Frequency (Hz)", infoFont, Brushes.Black, CSng(sectionWidthX + sectionHeightY / 2), startY + sectionLengthY + g.MeasureString("I", infoFont).Height, sf)
 
             'calculate y values for this section
             Dim minY = CSng(Math.Log10(graphMin))
@@ -235,7 +236,7 @@ Partial Public Class CommonGraphics
                     tempPoint1 = New Point(sectionWidthX, CInt(startY + sectionLengthY - (i - minY) / (maxY - minY) * sectionLengthY))
                     tempPoint2 = New Point(CInt(sectionWidthX + 10 * resolution), CInt(startY + sectionLengthY - (i - minY) / (maxY - minY) * sectionLengthY))
                     g.DrawLine(Pens.Black, tempPoint1, tempPoint2)
-                    g.DrawString(10 ^ i, infoFont, New SolidBrush(Color.Black), CSng(tempPoint1.X), CSng(tempPoint1.Y), sf)
+                    g.DrawString(10 ^ i, infoFont, Brushes.Black, CSng(tempPoint1.X), CSng(tempPoint1.Y), sf)
                 End If
                 For j = 1 To 8 'logarithmic only
                     If 10 ^ i + j * 10 ^ i >= graphMin And 10 ^ i + j * 10 ^ i <= graphMax Then
@@ -253,7 +254,7 @@ Partial Public Class CommonGraphics
             ' DirectionVertical turns the axis title sideways, centred beside the box.
             sf.Alignment = StringAlignment.Center
             sf.FormatFlags = StringFormatFlags.DirectionVertical
-            g.DrawString("Pseudo Response Velocity (" & My.Settings.SeismicUnits & ")", infoFont, New SolidBrush(Color.Black), CSng(sectionWidthX - 2 * g.MeasureString("I", infoFont).Height), CSng(startY + sectionLengthY / 2), sf)
+            g.DrawString("Pseudo Response Velocity (" & My.Settings.SeismicUnits & ")", infoFont, Brushes.Black, CSng(sectionWidthX - 2 * g.MeasureString("I", infoFont).Height), CSng(startY + sectionLengthY / 2), sf)
 
             'graph PVRS data for channel
             If channel = 1 Then
@@ -278,6 +279,9 @@ Partial Public Class CommonGraphics
                              PVRSStart, PVRSEnd, graphMin, graphMax)
             End If
 
+            brush.Dispose()
+            labelFont.Dispose()
+            axisFont.Dispose()
         End Using
 
     End Sub
