@@ -15,7 +15,7 @@ Partial Public Class CommonGraphics
     ''' </summary>
     Private Shared Sub drawHIPeaks(ByVal channelName As String, ByVal g As Graphics, ByVal xPoint As Single, ByRef yPoint As Single, ByVal sf As StringFormat)
         Dim graphFont As Font = My.Settings.FontGraph
-        Dim sBrush As SolidBrush
+        Dim sBrush As SolidBrush = Nothing
 
         ' At most one branch matches per call. The peakHstDateTime index for each channel is
         ' fixed: 0 acoustic, 1 radial, 2 vertical, 3 transverse, and 4 to 7 the same order for the
@@ -69,6 +69,7 @@ Partial Public Class CommonGraphics
             g.DrawString("VS #2: " & summary.Item("MaxVS2") & " (" & vsHstDateTime(1) & ")" & My.Settings.SeismicUnits, graphFont, sBrush, xPoint, yPoint, sf)
             yPoint = yPoint + g.MeasureString("I", graphFont).Height * 1.25
         End If
+        If sBrush IsNot Nothing Then sBrush.Dispose()
 
     End Sub
 
@@ -94,8 +95,13 @@ Partial Public Class CommonGraphics
 
             If histogram Is Nothing Then 'Check if histogram data is good
                 maxY = topMargin + height - g.MeasureString("I", graphFont).Height
-                g.DrawString("Histogram data not available", New Font("Microsoft Sand Serif", 18, FontStyle.Bold), Brushes.Black,
-                             leftMargin + ((width - leftMargin) / 2), topMargin + ((height - topMargin) / 2), sf)
+                Using bigFont As New Font("Microsoft Sand Serif", 18, FontStyle.Bold)
+                    g.DrawString("Histogram data not available", bigFont, Brushes.Black,
+                                 leftMargin + ((width - leftMargin) / 2), topMargin + ((height - topMargin) / 2), sf)
+                End Using
+                smallFont.Dispose()
+                graphFontBold.Dispose()
+                brush.Dispose()
                 Return 0
             End If
 
@@ -146,11 +152,11 @@ Partial Public Class CommonGraphics
 
             Dim titleLeft As Single = 0
             ' channelCount is a Single, so this is floating division. Example: maxY 900,
-            ' maxYLocation 300 and 4 channels give rows 150 high.
-            Dim yInterval As Single = (maxY - maxYLocation) / channelCount
+            ' yPoint 300 and 4 channels give rows 150 high.
+            Dim yInterval As Single = (maxY - yPoint) / channelCount
             ' cy is the bottom of the current row, so the first row ends one interval below
-            ' maxYLocation. Labels are drawn one text height above cy.
-            Dim cy As Single = maxYLocation + yInterval 'Current Y location of the chart
+            ' the title line. Labels are drawn one text height above cy.
+            Dim cy As Single = yPoint + yInterval 'Current Y location of the chart
             Dim pointerWidth As Integer = 0
             If Not ReviewAnalyze.useAdvanced Then
                 ' Reserves a 50-unit gutter, scaled by resolution, on each side. Example:
@@ -175,12 +181,14 @@ Partial Public Class CommonGraphics
                     drawHstTimeScale(CInt(titleLeft), pointerWidth, maxY + g.MeasureString("I", graphFont).Height, g, graphFont,
                                     (windowRight - windowLeft) / 10, width)
                 Else
-                    ' DateDiff counts whole seconds, so any fraction of a second between the
-                    ' window ends is dropped.
-                    Dim sampleDuration As Integer = DateDiff(DateInterval.Second, hstDateTime(windowLeft), hstDateTime(windowRight))
+                    ' The duration keeps fractions of a second; a zero duration falls back to
+                    ' ten equal divisions.
+                    Dim sampleDuration As Double = CDate(hstDateTime(windowRight)).Subtract(CDate(hstDateTime(windowLeft))).TotalSeconds
                     Dim manualTimeMark As Integer = CommonFunctions.getManualTimeMarks()
+                    Dim markInterval As Double = (windowRight - windowLeft) / 10
+                    If sampleDuration > 0 Then markInterval = manualTimeMark / (sampleDuration / (windowRight - windowLeft))
                     drawHstTimeScale(CInt(titleLeft), pointerWidth, maxY + g.MeasureString("I", graphFont).Height, g, graphFont,
-                                    manualTimeMark / (sampleDuration / CInt(summary.Item("Samples"))), width)
+                                    markInterval, width)
                 End If
             Else
                 ' Advanced mode has no gutters, so rows start at the left margin and run to the
@@ -195,7 +203,7 @@ Partial Public Class CommonGraphics
                     ' the axis. The value is stored back into channel1Scale, so later calls reuse
                     ' it.
                     If channel1Scale = 0 Then channel1Scale = 2 * summary.Item("MaxV")
-                    brush = New SolidBrush(channel1Color)
+                    brush.Color = channel1Color
                     g.DrawString(channel1Label, graphFont, brush, titleLeft, cy - g.MeasureString("V", graphFont).Height)
                     ' The last argument is the histogram channel index. It uses the same numbering
                     ' as peakHstDateTime, so vertical is 2 and pairs with MaxV and VPointer.
@@ -206,7 +214,7 @@ Partial Public Class CommonGraphics
 
                 If channel2Name.Length > 0 And My.Settings.ShowChannel2 Then
                     If channel2Scale = 0 Then channel2Scale = 2 * summary.Item("MaxR")
-                    brush = New SolidBrush(channel2Color)
+                    brush.Color = channel2Color
                     g.DrawString(channel2Label, graphFont, brush, titleLeft, cy - g.MeasureString("V", graphFont).Height)
                     drawHstAmplitudeAxis(g, cy, titleLeft, yInterval, channel2Scale, pointerWidth, 1)
                     drawHistogramChannel(g, histogram, 1, channel2Scale, cy, pointerWidth, yInterval, channel2Color, summary.Item("RPointer"), titleLeft)
@@ -215,7 +223,7 @@ Partial Public Class CommonGraphics
 
                 If channel3Name.Length > 0 And My.Settings.ShowChannel3 Then
                     If channel3Scale = 0 Then channel3Scale = 2 * summary.Item("MaxT")
-                    brush = New SolidBrush(channel3Color)
+                    brush.Color = channel3Color
                     g.DrawString(channel3Label, graphFont, brush, titleLeft, cy - g.MeasureString("V", graphFont).Height)
                     drawHstAmplitudeAxis(g, cy, titleLeft, yInterval, channel3Scale, pointerWidth, 3)
                     drawHistogramChannel(g, histogram, 3, channel3Scale, cy, pointerWidth, yInterval, channel3Color, summary.Item("TPointer"), titleLeft)
@@ -225,7 +233,7 @@ Partial Public Class CommonGraphics
                 ' Acoustic rows are skipped when air is off, which matches the count made above.
                 If channel4Name.Length > 0 And My.Settings.ShowChannel4 And Not Convert.ToBoolean(summary.Item("AirOff")) Then
                     If channel4Scale = 0 Then channel4Scale = 2 * summary.Item("MaxA")
-                    brush = New SolidBrush(channel4Color)
+                    brush.Color = channel4Color
                     g.DrawString(channel4Label, graphFont, brush, titleLeft, cy - g.MeasureString("V", graphFont).Height)
                     drawHstAmplitudeAxis(g, cy, titleLeft, yInterval, channel4Scale, pointerWidth, 0)
                     drawHistogramChannel(g, histogram, 0, channel4Scale, cy, pointerWidth, yInterval, channel4Color, summary.Item("APointer"), titleLeft)
@@ -235,7 +243,7 @@ Partial Public Class CommonGraphics
                 If summary.Item("Channels") > 4 Then
                     If channel5Name.Length > 0 And My.Settings.ShowChannel5 Then
                         If channel5Scale = 0 Then channel5Scale = 2 * summary.Item("MaxV2")
-                        brush = New SolidBrush(channel5Color)
+                        brush.Color = channel5Color
                         g.DrawString(channel5Label, graphFont, brush, titleLeft, cy - g.MeasureString("V", graphFont).Height)
                         drawHstAmplitudeAxis(g, cy, titleLeft, yInterval, channel5Scale, pointerWidth, 6)
                         drawHistogramChannel(g, histogram, 6, channel5Scale, cy, pointerWidth, yInterval, channel5Color, summary.Item("VPointer2"), titleLeft)
@@ -244,7 +252,7 @@ Partial Public Class CommonGraphics
 
                     If channel6Name.Length > 0 And My.Settings.ShowChannel6 Then
                         If channel6Scale = 0 Then channel6Scale = 2 * summary.Item("MaxR2")
-                        brush = New SolidBrush(channel6Color)
+                        brush.Color = channel6Color
                         g.DrawString(channel6Label, graphFont, brush, titleLeft, cy - g.MeasureString("V", graphFont).Height)
                         drawHstAmplitudeAxis(g, cy, titleLeft, yInterval, channel6Scale, pointerWidth, 5)
                         drawHistogramChannel(g, histogram, 5, channel6Scale, cy, pointerWidth, yInterval, channel6Color, summary.Item("RPointer2"), titleLeft)
@@ -253,7 +261,7 @@ Partial Public Class CommonGraphics
 
                     If channel7Name.Length > 0 And My.Settings.ShowChannel7 Then
                         If channel7Scale = 0 Then channel7Scale = 2 * summary.Item("MaxT2")
-                        brush = New SolidBrush(channel7Color)
+                        brush.Color = channel7Color
                         g.DrawString(channel7Label, graphFont, brush, titleLeft, cy - g.MeasureString("V", graphFont).Height)
                         drawHstAmplitudeAxis(g, cy, titleLeft, yInterval, channel7Scale, pointerWidth, 7)
                         drawHistogramChannel(g, histogram, 7, channel7Scale, cy, pointerWidth, yInterval, channel7Color, summary.Item("TPointer2"), titleLeft)
@@ -262,7 +270,7 @@ Partial Public Class CommonGraphics
 
                     If channel8Name.Length > 0 And My.Settings.ShowChannel8 And Not Convert.ToBoolean(summary.Item("AirOff")) Then
                         If channel8Scale = 0 Then channel8Scale = 2 * summary.Item("MaxA2")
-                        brush = New SolidBrush(channel8Color)
+                        brush.Color = channel8Color
                         g.DrawString(channel8Label, graphFont, brush, titleLeft, cy - g.MeasureString("V", graphFont).Height)
                         ' The second unit's acoustic channel is index 4, which pairs with MaxA2
                         ' and APointer2.
@@ -280,6 +288,9 @@ Partial Public Class CommonGraphics
             If processType > 0 Then
                 g.DrawLine(Pens.Black, CSng(leftMargin), maxY + 2 * g.MeasureString("I", graphFont).Height, CSng(width), maxY + (2 * g.MeasureString("I", graphFont).Height))
             End If
+            smallFont.Dispose()
+            graphFontBold.Dispose()
+            brush.Dispose()
             ' Two text lines below maxY, which is the space kept for the time scale.
             Return maxY + 2 * g.MeasureString("I", graphFont).Height
         End Using
