@@ -14,7 +14,7 @@ Partial Public Class CommonGraphics
     ''' </summary>
     Private Shared Sub drawHistogramOrder(ByVal channelName As String, ByVal g As Graphics, ByRef channelZero As Single, ByVal channelYOffset As Single, _
                                    ByVal leftMargin As Integer, ByVal channelXOffset As Single, ByVal aScale As Single, ByVal channelWidth As Integer, ByVal width As Integer, ByVal resolution As Single, ByVal sScale As Single)
-        Dim penBrush As SolidBrush
+        Dim penBrush As SolidBrush = Nothing
         Dim printFont As Font = My.Settings.FontGraph
         Using stringFormatA As New StringFormat
             stringFormatA.Alignment = StringAlignment.Far
@@ -67,7 +67,7 @@ Partial Public Class CommonGraphics
             ElseIf channelName = "Acoustic #2" And My.Settings.HIShowAcoustic2 And Not Convert.ToBoolean(summary("AirOff")) And summary.ContainsKey("MaxA2") Then
                 penBrush = New SolidBrush(My.Settings.HIColorAcoustic2)
                 'Draw Acoustic bar and graph
-                drawCalibration(g, startCal, channelZero - channelYOffset / 2, channelYOffset, summary("CalSamples"), 4, leftMargin, channelXOffset, printFont, penBrush)
+                If Not Convert.ToBoolean(summary("AWeighted")) Then drawCalibration(g, startCal, channelZero - channelYOffset / 2, channelYOffset, summary("CalSamples"), 4, leftMargin, channelXOffset, printFont, penBrush)
                 g.DrawString("A #2", printFont, penBrush, channelXOffset, channelZero - 2 * g.MeasureString("A", printFont).Height, stringFormatA)
                 drawHstAmplitudeAxis(g, channelZero, channelXOffset, channelYOffset, aScale, channelWidth, 4)
                 drawHistogramChannel(g, histogram, 4, aScale, channelZero, channelWidth, channelYOffset, My.Settings.HIColorAcoustic2, summary("APointer2"), channelXOffset)
@@ -88,7 +88,7 @@ Partial Public Class CommonGraphics
                 drawCalibration(g, startCal, channelZero - channelYOffset / 2, channelYOffset, summary("CalSamples"), 6, leftMargin, channelXOffset, printFont, penBrush)
                 g.DrawString("V #2", printFont, penBrush, channelXOffset, channelZero - 2 * g.MeasureString("V", printFont).Height, stringFormatA)
                 drawHstAmplitudeAxis(g, channelZero, channelXOffset, channelYOffset, sScale, channelWidth, 6)
-                drawHistogramChannel(g, histogram, 6, sScale, channelZero, channelWidth, channelYOffset, My.Settings.HIColorVertical2, summary("VPointer"), channelXOffset)
+                drawHistogramChannel(g, histogram, 6, sScale, channelZero, channelWidth, channelYOffset, My.Settings.HIColorVertical2, summary("VPointer2"), channelXOffset)
                 drawCalibration(g, endCal, channelZero - channelYOffset / 2, channelYOffset, summary("CalSamples"), 6, CInt(width - 50 * resolution), width, printFont, penBrush)
                 channelZero = channelZero + channelYOffset
             ElseIf channelName = "Transverse #2" And My.Settings.HIShowTransverse2 And summary.ContainsKey("MaxT2") Then
@@ -115,6 +115,7 @@ Partial Public Class CommonGraphics
                 drawHistogramChannel(g, vs, 9, sScale, channelZero, channelWidth, channelYOffset, My.Settings.HIColorVS2, summary("VSPointer2"), channelXOffset)
                 channelZero = channelZero + channelYOffset
             End If
+            If penBrush IsNot Nothing Then penBrush.Dispose()
         End Using
     End Sub
 
@@ -146,7 +147,7 @@ Partial Public Class CommonGraphics
             'label the axis
             If xcoordinate + g.MeasureString(sharedVariables.hstDateTime(i).ToString("HH:mm:ss"), graphFont).Width < width Then
                 g.DrawString(sharedVariables.hstDateTime(i).ToString("HH:mm:ss"), graphFont, _
-                         New SolidBrush(Color.Black), xcoordinate, grapHheight)
+                         Brushes.Black, xcoordinate, grapHheight)
             End If
         Next
     End Sub
@@ -183,6 +184,7 @@ Partial Public Class CommonGraphics
 
             'max ppv
             If My.Settings.BGShowSeismic Then
+                printFontB.Dispose()
                 printFontB = New SolidBrush(My.Settings.BGColorSeismic)
 
                 g.DrawString(("PPV Maximum: " & summary("PPV") & " " & My.Settings.SeismicUnits), printFont, printFontB, xcoordinate, ycoordinate, stringFormatA)
@@ -191,6 +193,7 @@ Partial Public Class CommonGraphics
 
             If My.Settings.BGShowAcoustic Then
                 'max Acoustic
+                printFontB.Dispose()
                 printFontB = New SolidBrush(My.Settings.BGColorAcoustic)
                 ' The dB setting reads MaxdB with a fixed unit. Any other setting reads MaxA and
                 ' prints the configured unit name.
@@ -204,12 +207,14 @@ Partial Public Class CommonGraphics
 
             If My.Settings.BGShowVS Then
                 'max VS
+                printFontB.Dispose()
                 printFontB = New SolidBrush(My.Settings.BGColorVS)
                 g.DrawString(("Vector Sum: " & summary("MaxVS") & " " & My.Settings.SeismicUnits), printFont, printFontB, xcoordinate, ycoordinate, stringFormatA)
                 ycoordinate = CInt(ycoordinate + (1.25 * g.MeasureString("I", printFont).Height))
             End If
 
             'calibration
+            printFontB.Dispose()
             printFontB = New SolidBrush(Color.Black)
 
             If My.Settings.UseLastCalDate Then
@@ -229,11 +234,14 @@ Partial Public Class CommonGraphics
             stringFormatA.Alignment = StringAlignment.Center
 
             'Graph Information Title
+            printFontB.Dispose()
+            printFontB = New SolidBrush(My.Settings.FontGraphColor)
             g.DrawString(("Graph Information"), printFontU, printFontB, xcoordinate, ycoordinate, stringFormatA)
             ycoordinate = CInt(ycoordinate + (1.25 * g.MeasureString("I", printFont).Height))
             stringFormatA.Alignment = StringAlignment.Near
 
             'Time Range
+            printFontB.Dispose()
             printFontB = New SolidBrush(Color.Black)
             xcoordinate = CInt(leftMargin + (width - leftMargin) / 2)
             g.DrawString("Time Range: " & sharedVariables.hstDateTime(sharedVariables.windowLeft).ToString("G") & " to " & sharedVariables.hstDateTime(sharedVariables.windowRight).ToString("G"), printFont, printFontB, _
@@ -282,6 +290,9 @@ Partial Public Class CommonGraphics
             ''draw dividing line
             g.DrawLine(Pens.Black, leftMargin, startY, width, startY)
 
+            printFontB.Dispose()
+            printFontU.Dispose()
+            printFontS.Dispose()
             Return startY
         End Using
     End Function
