@@ -37,7 +37,12 @@ Partial Public Class CommonGraphics
 
             'Check to see if histogram data is available
             If histogram Is Nothing Then
-                g.DrawString("Histogram data not available", New Font("Microsoft Sand Serif", 18, FontStyle.Bold), Brushes.Black, leftMargin + (width - leftMargin) / 2, topMargin + height / 2, sf)
+                Using bigFont As New Font("Microsoft Sand Serif", 18, FontStyle.Bold)
+                    g.DrawString("Histogram data not available", bigFont, Brushes.Black, leftMargin + (width - leftMargin) / 2, topMargin + height / 2, sf)
+                End Using
+                arialFont.Dispose()
+                titleFont.Dispose()
+                fontBrush.Dispose()
                 ' Leaving through the label still ends the Using block, so sf is disposed.
                 GoTo justExit
             End If
@@ -60,12 +65,12 @@ Partial Public Class CommonGraphics
             If My.Settings.BGShowSeismic Then channels += 1
             If My.Settings.BGShowVS Then channels += 1
 
-            ' Each selected channel gets an equal band, e.g. channelTop 900, maxYLocation 300 and
+            ' Each selected channel gets an equal band, e.g. channelTop 900, temp 300 and
             ' three channels give 200 each.
-            maxBarHeight = ((channelTop - maxYLocation) / (channels))
+            maxBarHeight = ((channelTop - temp) / (channels))
             ' labelHeight tracks the bottom of the current band; each label is drawn one text
             ' height above it.
-            labelHeight = maxYLocation + maxBarHeight
+            labelHeight = temp + maxBarHeight
 
             timeWidth = width - leftMargin
 
@@ -75,6 +80,7 @@ Partial Public Class CommonGraphics
             ' The order acoustic, seismic, VS fixes the top-to-bottom stacking, since labelHeight
             ' only moves down.
             If My.Settings.BGShowAcoustic Then
+                fontBrush.Dispose()
                 fontBrush = New SolidBrush(My.Settings.BGColorAcoustic)
                 g.DrawString("A", labelFont, fontBrush, leftMargin, labelHeight - g.MeasureString("A", labelFont).Height, sf)
                 drawHstAmplitudeAxis(g, labelHeight, leftMargin, maxBarHeight, aScale, timeWidth, RotationOption.Vertical)
@@ -83,6 +89,7 @@ Partial Public Class CommonGraphics
             End If
 
             If My.Settings.BGShowSeismic Then
+                fontBrush.Dispose()
                 fontBrush = New SolidBrush(My.Settings.BGColorSeismic)
                 g.DrawString("S", labelFont, fontBrush, leftMargin, labelHeight - g.MeasureString("S", labelFont).Height, sf)
                 drawHstAmplitudeAxis(g, labelHeight, leftMargin, maxBarHeight, sScale, timeWidth, RotationOption.radialTransverse)
@@ -91,6 +98,7 @@ Partial Public Class CommonGraphics
             End If
 
             If My.Settings.BGShowVS Then
+                fontBrush.Dispose()
                 fontBrush = New SolidBrush(My.Settings.BGColorVS)
                 g.DrawString("VS", labelFont, fontBrush, leftMargin, labelHeight - g.MeasureString("VS", labelFont).Height, sf)
                 drawHstAmplitudeAxis(g, labelHeight, leftMargin, maxBarHeight, sScale, timeWidth, RotationOption.Longitudinal)
@@ -108,9 +116,15 @@ Partial Public Class CommonGraphics
 
                 'Get desired manual time.
                 timeMarks = getManualTimeMarks()
-                ' Mark spacing is timeMarks * Samples / tempTime, e.g. 5 * 600 / 60 = 50.
-                drawHstTimeScale(leftMargin, timeWidth, channelTop + g.MeasureString("I", labelFont).Height, g, labelFont, timeMarks / (tempTime / CInt(summary("Samples"))), width)
+                ' Mark spacing is timeMarks * window samples / tempTime, e.g. 5 * 600 / 60 = 50; a
+                ' zero duration falls back to ten equal divisions.
+                Dim markInterval As Double = (windowRight - windowLeft) / 10
+                If tempTime > 0 Then markInterval = timeMarks / (tempTime / (windowRight - windowLeft))
+                drawHstTimeScale(leftMargin, timeWidth, channelTop + g.MeasureString("I", labelFont).Height, g, labelFont, markInterval, width)
             End If
+            arialFont.Dispose()
+            titleFont.Dispose()
+            fontBrush.Dispose()
         End Using
 justExit:
 
