@@ -32,6 +32,8 @@ Partial Public Class CommonGraphics
             ' = 50 + 10 + 200 = 260, and a frame width of 800/4 - 40 = 160.
             Dim startSaWAt As Integer = leftMargin + 10 * resolution + (section - 1) * (width - leftMargin) / channelsToShow
             Dim channelsWidth As Integer = (width - leftMargin) / channelsToShow - (40 * resolution)
+            ' Every title branch below assigns its own brush before drawing with it.
+            windowFFTBrush.Dispose()
 
             'Draw waveform lines
             If ReviewAnalyze.useAdvanced = False Then
@@ -135,7 +137,7 @@ Partial Public Class CommonGraphics
             ' to 500 Hz gives 0.699 and 2.699. The defaults of 1 and 100 remain only when no
             ' branch matches.
             If ReviewAnalyze.useAdvanced = False Then
-                If channel = 0 Then
+                If channel = 0 Or channel = 4 Then
                     ' Each start must be positive for Log10 to be finite, and each end must differ
                     ' from its start, because every x position below divides by endHz - startH.
                     startH = Math.Log10(My.Settings.AnalysisAFFTStart)
@@ -178,8 +180,8 @@ Partial Public Class CommonGraphics
             End If
 
             ' CInt rounds the range bounds, so the edge labels show whole hertz only.
-            g.DrawString(CInt(10 ^ (startH)), windowFFTDrawFont, New SolidBrush(Color.Black), startSaWAt, labelStartH + graphBottom, sf)
-            g.DrawString(CInt(10 ^ (endHz)), windowFFTDrawFont, New SolidBrush(Color.Black), startSaWAt + channelsWidth, labelStartH + graphBottom, sf)
+            g.DrawString(CInt(10 ^ (startH)), windowFFTDrawFont, Brushes.Black, startSaWAt, labelStartH + graphBottom, sf)
+            g.DrawString(CInt(10 ^ (endHz)), windowFFTDrawFont, Brushes.Black, startSaWAt + channelsWidth, labelStartH + graphBottom, sf)
 
             ' Decade ticks only cover 1, 10, 100 and 1000 Hz. A range reaching past 9000 Hz gets
             ' no ticks beyond that point.
@@ -194,7 +196,7 @@ Partial Public Class CommonGraphics
                     g.DrawLine(Pens.Black, top, bottom)
                     ' The decade value is centred on the baseline point, so it sits just below the
                     ' frame.
-                    g.DrawString(10 ^ (i), windowFFTDrawFont, New SolidBrush(Color.Black), top, sf)
+                    g.DrawString(10 ^ (i), windowFFTDrawFont, Brushes.Black, top, sf)
                 End If
 
                 ' With j from 1 to 8 this yields 2 to 9 times the decade. For i = 1 that is 20, 30
@@ -210,7 +212,7 @@ Partial Public Class CommonGraphics
             Next
 
             ' The axis title sits one text line below the tick labels.
-            g.DrawString("Frequency (Hz)", windowFFTDrawFont, New SolidBrush(Color.Black), startSaWAt + channelsWidth / 2, labelStartH + graphBottom + g.MeasureString("I", windowFFTDrawFont).Height, sf)
+            g.DrawString("Frequency (Hz)", windowFFTDrawFont, Brushes.Black, startSaWAt + channelsWidth / 2, labelStartH + graphBottom + g.MeasureString("I", windowFFTDrawFont).Height, sf)
 
             ' The comparison recording only has charts 0 to 3. It always uses the settings ranges
             ' and the aFFTScale or sFFTScale values, even in advanced mode.
@@ -225,7 +227,7 @@ Partial Public Class CommonGraphics
                     ElseIf channel = 3 Then
                         drawFFTData(g, My.Settings.WFColorTransverse, fftDT(3), channelsWidth, graphBottom, startSaWAt, labelStartH, sFFTScale, My.Settings.AnalysisSFFTStart, My.Settings.AnalysisSFFTEnd)
                     ElseIf channel = 4 Then
-                        drawFFTData(g, My.Settings.WFColorAcoustic2, fftDT(4), channelsWidth, graphBottom, startSaWAt, labelStartH, aFFTScale, My.Settings.AnalysisAFFTStart, My.Settings.AnalysisSFFTEnd)
+                        drawFFTData(g, My.Settings.WFColorAcoustic2, fftDT(4), channelsWidth, graphBottom, startSaWAt, labelStartH, aFFTScale, My.Settings.AnalysisAFFTStart, My.Settings.AnalysisAFFTEnd)
                     ElseIf channel = 5 Then
                         drawFFTData(g, My.Settings.WFColorRadial2, fftDT(5), channelsWidth, graphBottom, startSaWAt, labelStartH, sFFTScale, My.Settings.AnalysisSFFTStart, My.Settings.AnalysisSFFTEnd)
                     ElseIf channel = 6 Then
@@ -268,6 +270,9 @@ Partial Public Class CommonGraphics
                     drawFFTData(g, My.Settings.CompareColorTransverse, compareFFTDT(3), channelsWidth, graphBottom, startSaWAt, labelStartH, sFFTScale, My.Settings.AnalysisSFFTStart, My.Settings.AnalysisSFFTEnd)
                 End If
             End If
+            windowFFTFont.Dispose()
+            windowFFTDrawFontBold.Dispose()
+            windowFFTBrush.Dispose()
         End Using
     End Sub
 
@@ -289,19 +294,21 @@ Partial Public Class CommonGraphics
         If scale = 0 Then scale = 1
         ' Points are joined in row order, so the rows must be sorted by Hz to give a left-to-right
         ' trace. Out-of-range rows are skipped without breaking the line.
+        Using channelPen As New Pen(channelColor)
         For Each r As DataRow In dt.Rows
             ' The bounds are strict, so a row exactly at startHz or endHz is not drawn.
             If r("Amp") <= scale And r("Hz") > startHz And r("Hz") < endHz Then
                 ' For example, with height 200, scale 0.5 and an amplitude of 0.25, the point
                 ' lands 100 pixels above the frame bottom.
                 Dim p As Point = New Point(xOffset + (((Math.Log10(r("Hz")) - logStartHz) / (logEndHz - logStartHz)) * width), yOffSet + height - ((r("Amp") / scale) * height))
-                g.DrawLine(New Pen(channelColor), lastPoint, p)
+                g.DrawLine(channelPen, lastPoint, p)
                 lastPoint = p
             ElseIf r("Amp") > scale And r("Hz") > startHz And r("Hz") < endHz Then
                 Dim p As Point = New Point(xOffset + (((Math.Log10(r("Hz")) - logStartHz) / (logEndHz - logStartHz)) * width), yOffSet)
-                g.DrawLine(New Pen(channelColor), lastPoint, p)
+                g.DrawLine(channelPen, lastPoint, p)
                 lastPoint = p
             End If
         Next
+        End Using
     End Sub
 End Class
