@@ -141,6 +141,7 @@ Partial Public Class CommonGraphics
                     ' analysis, analysisPointer and analysisAmp, or the trace and its peak value
                     ' belong to different channels.
                     If channel1Name.Length > 0 And My.Settings.ShowChannel1 Then
+                        Brush.Dispose()
                         Brush = New SolidBrush(channel1Color)
                         ' The label's bottom sits one text line above the zero line, so the label
                         ' does not cover the trace's baseline.
@@ -169,6 +170,7 @@ Partial Public Class CommonGraphics
                         chartBottom += (2 * chartHeight)
                     End If
                     If channel2Name.Length > 0 And My.Settings.ShowChannel2 Then
+                        Brush.Dispose()
                         Brush = New SolidBrush(channel2Color)
                         g.DrawString(channel2Label, My.Settings.FontGraph, Brush, leftMargin + (5 * resolution), chartBottom - g.MeasureString("V", My.Settings.FontGraph).Height, label)
 
@@ -186,6 +188,7 @@ Partial Public Class CommonGraphics
                         chartBottom += (2 * chartHeight)
                     End If
                     If channel3Name.Length > 0 And My.Settings.ShowChannel3 Then
+                        Brush.Dispose()
                         Brush = New SolidBrush(channel3Color)
                         g.DrawString(channel3Label, My.Settings.FontGraph, Brush, leftMargin + (5 * resolution), chartBottom - g.MeasureString("V", My.Settings.FontGraph).Height, label)
                         If processType = 0 Then
@@ -202,6 +205,7 @@ Partial Public Class CommonGraphics
                         chartBottom += (2 * chartHeight)
                     End If
                     If channel4Name.Length > 0 And My.Settings.ShowChannel4 And Not Convert.ToBoolean(summary("AirOff")) Then
+                        Brush.Dispose()
                         Brush = New SolidBrush(channel4Color)
                         g.DrawString(channel4Label, My.Settings.FontGraph, Brush, leftMargin + (5 * resolution), chartBottom - g.MeasureString("V", My.Settings.FontGraph).Height, label)
                         If processType = 0 Then
@@ -220,6 +224,7 @@ Partial Public Class CommonGraphics
                     If summary("Channels") > 4 Then
 
                         If channel5Name.Length > 0 And My.Settings.ShowChannel5 Then
+                            Brush.Dispose()
                             Brush = New SolidBrush(channel5Color)
                             g.DrawString(channel5Label, My.Settings.FontGraph, Brush, leftMargin + (5 * resolution), chartBottom - g.MeasureString("V", My.Settings.FontGraph).Height, label)
                             If processType = 0 Then
@@ -237,6 +242,7 @@ Partial Public Class CommonGraphics
                             chartBottom += (2 * chartHeight)
                         End If
                         If channel6Name.Length > 0 And My.Settings.ShowChannel6 Then
+                            Brush.Dispose()
                             Brush = New SolidBrush(channel6Color)
                             g.DrawString(channel6Label, My.Settings.FontGraph, Brush, leftMargin + (5 * resolution), chartBottom - g.MeasureString("V", My.Settings.FontGraph).Height, label)
                             If processType = 0 Then
@@ -253,6 +259,7 @@ Partial Public Class CommonGraphics
                             chartBottom += (2 * chartHeight)
                         End If
                         If channel7Name.Length > 0 And My.Settings.ShowChannel7 Then
+                            Brush.Dispose()
                             Brush = New SolidBrush(channel7Color)
                             g.DrawString(channel7Label, My.Settings.FontGraph, Brush, leftMargin + (5 * resolution), chartBottom - g.MeasureString("V", My.Settings.FontGraph).Height, label)
                             If processType = 0 Then
@@ -269,6 +276,7 @@ Partial Public Class CommonGraphics
                             chartBottom += (2 * chartHeight)
                         End If
                         If channel8Name.Length > 0 And My.Settings.ShowChannel8 And Not Convert.ToBoolean(summary("AirOff")) Then
+                            Brush.Dispose()
                             Brush = New SolidBrush(channel8Color)
                             g.DrawString(channel8Label, My.Settings.FontGraph, Brush, leftMargin + (5 * resolution), chartBottom - g.MeasureString("V", My.Settings.FontGraph).Height, label)
                             If processType = 0 Then
@@ -289,6 +297,7 @@ Partial Public Class CommonGraphics
                     ' Single-channel record: the channel 4 slot (data index 0) is drawn whatever
                     ' ShowChannel4, its name or AirOff say. chartBottom is not advanced because no
                     ' other chart follows.
+                    Brush.Dispose()
                     Brush = New SolidBrush(channel4Color)
                     g.DrawString(channel4Label, My.Settings.FontGraph, Brush, leftMargin + (5 * resolution), chartBottom - g.MeasureString("V", My.Settings.FontGraph).Height, label)
                     If processType = 0 Then
@@ -308,6 +317,9 @@ Partial Public Class CommonGraphics
             ' The scale starts at the right end of the charts, on the text line reserved below the
             ' charts when chartBottomMargin was computed.
             If My.Settings.ShowTimeMarks Then drawTimeScale(leftMargin + chartWidth, chartTopMargin + chartBottomMargin, g, leftMargin)
+            Brush.Dispose()
+            normalFont.Dispose()
+            smallFont.Dispose()
         End Using
     End Sub
 
