@@ -32,6 +32,7 @@ Partial Public Class CommonGraphics
                 PVRSLast = p
             End If
         Next
+        channelPen.Dispose()
     End Sub
 
     Public Shared Function drawSecondWaveform(ByVal e As Printing.PrintPageEventArgs, ByVal g As Graphics, ByVal maxYLocation As Single, ByVal aScale As Single, ByVal sScale As Single, ByVal width As Integer, ByVal height As Integer, ByVal leftMargin As Integer, ByVal channelOffset As Single, ByVal topMargin As Integer, ByVal isSimulation As Boolean, ByVal bw As BackgroundWorker, ByVal rightMargin As Integer, ByVal bottomMargin As Integer, ByVal resolution As Single) As Single
@@ -64,20 +65,27 @@ Partial Public Class CommonGraphics
             'Determine channels and offset
             Dim channelCount As Single = 0
             ' Acoustic only takes space when it is shown, this is not a simulation and the
-            ' compared event's AirOff is false. Only the #1 channels are counted here.
+            ' compared event's AirOff is false. The #2 channels count when the compared event has more than four.
             If My.Settings.WFShowAcoustic And Not isSimulation And Not Convert.ToBoolean(sharedVariables.compareSummary.Item("AirOff")) Then channelCount += 1
             If My.Settings.WFShowRadial Then channelCount += 1
             If My.Settings.WFShowVertical Then channelCount += 1
             If My.Settings.WFShowTransverse Then channelCount += 1
             If My.Settings.WFShowVS Then channelCount += 0.5
+            If CDbl(sharedVariables.compareSummary.Item("Channels")) > 4 Then
+                If My.Settings.WFShowAcoustic2 And Not Convert.ToBoolean(sharedVariables.compareSummary.Item("AirOff")) Then channelCount += 1
+                If My.Settings.WFShowRadial2 Then channelCount += 1
+                If My.Settings.WFShowVertical2 Then channelCount += 1
+                If My.Settings.WFShowTransverse2 Then channelCount += 1
+                If My.Settings.WFShowVS2 Then channelCount += 0.5
+            End If
 
             ' Each full channel gets two offsets of height, with its zero line in the middle. A VS
             ' trace counts as half a channel and gets one offset. For example, 400 units of space
             ' with three full channels plus VS gives channelCount 3.5 and an offset of 400 / 7,
             ' about 57. The value passed in as channelOffset is replaced here.
-            channelOffset = (timeLineLocation - maxYLocation) / (channelCount * 2)
+            channelOffset = (timeLineLocation - yTop) / (channelCount * 2)
 
-            Dim channelZero As Single = maxYLocation + channelOffset
+            Dim channelZero As Single = yTop + channelOffset
             Dim channelWidth As Integer = width - leftMargin
 
             'Draw waveform channels
@@ -97,6 +105,9 @@ Partial Public Class CommonGraphics
             g.DrawLine(Pens.Black, leftMargin, timeLineLocation + g.MeasureString("I", fontP).Height, width, timeLineLocation + g.MeasureString("I", fontP).Height)
             ' The returned y is just under the dividing line, where the caller can place what
             ' follows.
+            graphFontSmall.Dispose()
+            graphFontTitle.Dispose()
+            fontBrush.Dispose()
             Return timeLineLocation + g.MeasureString("I", fontP).Height
         End Using
     End Function
@@ -108,7 +119,7 @@ Partial Public Class CommonGraphics
     ''' therefore set the top-to-bottom order.
     ''' </summary>
     Private Shared Sub drawSecondWaveformOrder(ByVal channelName As String, ByVal bw As BackgroundWorker, ByVal leftMargin As Integer, ByVal resolution As Single, ByRef channelZero As Single, ByVal channelOffset As Single, ByVal channelWidth As Integer, ByVal aScale As Single, ByVal sScale As Single, ByVal g As Graphics)
-        Dim fontBrush As SolidBrush
+        Dim fontBrush As SolidBrush = Nothing
         Dim fontP As Font = My.Settings.FontGraph
         Using fc As New StringFormat
             fc.Alignment = StringAlignment.Far
@@ -168,7 +179,7 @@ Partial Public Class CommonGraphics
                 drawChannel(g, sharedVariables.vsAnalysis, 0, sScale, channelZero, channelWidth, channelOffset, My.Settings.CompareColorVS, sharedVariables.compareSummary("VSPointer"), leftMargin, False)
                 channelZero = channelZero + channelOffset
 
-            ElseIf channelName = "Acoustic #2" And My.Settings.WFShowAcoustic2 And Not Convert.ToBoolean(sharedVariables.summary.Item("AirOff")) And CDbl(sharedVariables.summary.Item("Channels")) > 4 Then
+            ElseIf channelName = "Acoustic #2" And My.Settings.WFShowAcoustic2 And Not Convert.ToBoolean(sharedVariables.compareSummary.Item("AirOff")) And CDbl(sharedVariables.compareSummary.Item("Channels")) > 4 Then
                 If bw IsNot Nothing Then
                     bw.ReportProgress(1)
                 End If
@@ -177,7 +188,7 @@ Partial Public Class CommonGraphics
                 drawAmplitudeAxis(g, channelZero, leftMargin, channelOffset, leftMargin + channelWidth, aScale, 4)
                 drawChannel(g, sharedVariables.analysis, 4, aScale, channelZero, channelWidth, channelOffset, My.Settings.CompareColorAcoustic, sharedVariables.compareSummary("APointer2"), leftMargin, False)
                 channelZero = channelZero + 2 * channelOffset
-            ElseIf channelName = "Radial #2" And My.Settings.WFShowRadial2 And CDbl(sharedVariables.summary.Item("Channels")) > 4 Then
+            ElseIf channelName = "Radial #2" And My.Settings.WFShowRadial2 And CDbl(sharedVariables.compareSummary.Item("Channels")) > 4 Then
                 If bw IsNot Nothing Then
                     bw.ReportProgress(1)
                 End If
@@ -186,7 +197,7 @@ Partial Public Class CommonGraphics
                 drawAmplitudeAxis(g, channelZero, leftMargin, channelOffset, leftMargin + channelWidth, sScale, 5)
                 drawChannel(g, sharedVariables.analysis, 5, sScale, channelZero, channelWidth, channelOffset, My.Settings.CompareColorRadial, sharedVariables.compareSummary("RPointer2"), leftMargin, False)
                 channelZero = channelZero + 2 * channelOffset
-            ElseIf channelName = "Vertical #2" And My.Settings.WFShowVertical2 And CDbl(sharedVariables.summary.Item("Channels")) > 4 Then
+            ElseIf channelName = "Vertical #2" And My.Settings.WFShowVertical2 And CDbl(sharedVariables.compareSummary.Item("Channels")) > 4 Then
                 If bw IsNot Nothing Then
                     bw.ReportProgress(1)
                 End If
@@ -195,7 +206,7 @@ Partial Public Class CommonGraphics
                 drawAmplitudeAxis(g, channelZero, leftMargin, channelOffset, leftMargin + channelWidth, sScale, 6)
                 drawChannel(g, sharedVariables.analysis, 6, sScale, channelZero, channelWidth, channelOffset, My.Settings.CompareColorVertical, sharedVariables.compareSummary("VPointer2"), leftMargin, False)
                 channelZero = channelZero + 2 * channelOffset
-            ElseIf channelName = "Transverse #2" And My.Settings.WFShowTransverse2 And CDbl(sharedVariables.summary.Item("Channels")) > 4 Then
+            ElseIf channelName = "Transverse #2" And My.Settings.WFShowTransverse2 And CDbl(sharedVariables.compareSummary.Item("Channels")) > 4 Then
                 If bw IsNot Nothing Then
                     bw.ReportProgress(1)
                 End If
@@ -204,7 +215,7 @@ Partial Public Class CommonGraphics
                 drawAmplitudeAxis(g, channelZero, leftMargin, channelOffset, leftMargin + channelWidth, sScale, 7)
                 drawChannel(g, sharedVariables.analysis, 7, sScale, channelZero, channelWidth, channelOffset, My.Settings.CompareColorTransverse, sharedVariables.compareSummary("TPointer2"), leftMargin, False)
                 channelZero = channelZero + 2 * channelOffset
-            ElseIf channelName = "5-7 VS" And My.Settings.WFShowVS2 And CDbl(sharedVariables.summary.Item("Channels")) > 4 Then
+            ElseIf channelName = "5-7 VS" And My.Settings.WFShowVS2 And CDbl(sharedVariables.compareSummary.Item("Channels")) > 4 Then
                 If bw IsNot Nothing Then
                     bw.ReportProgress(1)
                 End If
@@ -213,6 +224,7 @@ Partial Public Class CommonGraphics
                 drawChannel(g, sharedVariables.vsAnalysis, 1, sScale, channelZero, channelWidth, channelOffset, My.Settings.CompareColorVS, sharedVariables.compareSummary("VSPointer2"), leftMargin, False)
                 channelZero = channelZero + channelOffset
             End If
+            If fontBrush IsNot Nothing Then fontBrush.Dispose()
         End Using
     End Sub
 
@@ -245,12 +257,19 @@ Partial Public Class CommonGraphics
             If My.Settings.WFShowVertical Then channelCount += 1
             If My.Settings.WFShowTransverse Then channelCount += 1
             If My.Settings.WFShowVS Then channelCount += 0.5
+            If CDbl(sharedVariables.summary.Item("Channels")) > 4 Then
+                If My.Settings.WFShowAcoustic2 And Not Convert.ToBoolean(sharedVariables.summary.Item("AirOff")) Then channelCount += 1
+                If My.Settings.WFShowRadial2 Then channelCount += 1
+                If My.Settings.WFShowVertical2 Then channelCount += 1
+                If My.Settings.WFShowTransverse2 Then channelCount += 1
+                If My.Settings.WFShowVS2 Then channelCount += 0.5
+            End If
 
             ' Same layout rule as the second waveform: two offsets per full channel, one for VS,
             ' and the passed channelOffset is replaced.
-            channelOffset = (timeLineLocation - maxYLocation) / (channelCount * 2)
+            channelOffset = (timeLineLocation - yTop) / (channelCount * 2)
 
-            Dim channelZero As Single = maxYLocation + channelOffset
+            Dim channelZero As Single = yTop + channelOffset
             Dim channelWidth As Integer = width - leftMargin
             Dim compareLeft As Integer = sharedVariables.windowLeft
             Dim compareRight As Integer = sharedVariables.windowRight
@@ -271,6 +290,9 @@ Partial Public Class CommonGraphics
 
             If My.Settings.ShowTimeMarks Then drawTimeScale(width, timeLineLocation, g, leftMargin)
             g.DrawLine(Pens.Black, leftMargin, timeLineLocation + g.MeasureString("I", fontP).Height, width, timeLineLocation + g.MeasureString("I", fontP).Height)
+            graphFontSmall.Dispose()
+            graphFontTitle.Dispose()
+            fontBrush.Dispose()
         End Using
     End Sub
 
