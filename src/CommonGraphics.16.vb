@@ -15,7 +15,7 @@ Partial Public Class CommonGraphics
         ' channel whose condition fails leaves it unchanged, so hidden channels take no vertical
         ' space.
         Dim f As System.Drawing.Font = My.Settings.FontGraph ' font to use
-        Dim brush As New System.Drawing.SolidBrush(Color.Black) ' drawing brush
+        Dim brush As System.Drawing.Brush = System.Drawing.Brushes.Black ' drawing brush
 
         ' This next bit makes it so that the display is right to left rather than the default left to right
         Using sf As New StringFormat
@@ -282,6 +282,7 @@ Partial Public Class CommonGraphics
                              textFont, Brushes.Black, xpoint, ypoint, sf)
             End Try
         End Using
+        textFont.Dispose()
     End Sub
 #End Region
 
@@ -359,12 +360,13 @@ Partial Public Class CommonGraphics
         ' Routine is based on trying to fit entire printout on a page horizontally
         Dim x As Single
         Dim y As Single ' top left working corners
-        Dim brush As New SolidBrush(Color.Black) ' make sure everyone on B&W printers can see everything
+        Dim brush As Brush = Brushes.Black ' make sure everyone on B&W printers can see everything
         Dim sf As New StringFormat
+        Dim f As System.Drawing.Font = Nothing
 
         Try ' to be sure format is disposed
             sf.Alignment = StringAlignment.Center
-            Dim f As New System.Drawing.Font("Microsoft Sans Serif", 12, FontStyle.Bold) ' font optimised for printing
+            f = New System.Drawing.Font("Microsoft Sans Serif", 12, FontStyle.Bold) ' font optimised for printing
 
             ' Headings are centered between the left margin and the right edge.
             x = (leftMargin + width) / 2 ' center it
@@ -376,6 +378,7 @@ Partial Public Class CommonGraphics
             g.DrawString(title, f, brush, x, y, sf) ' draw title
             ' The title advances y by a single line height.
             y += g.MeasureString("I", f).Height
+            f.Dispose()
 
             x = leftMargin ' start at the left
             sf.Alignment = StringAlignment.Far
@@ -540,8 +543,8 @@ here2:              x = leftMargin ' start at left
                 End If
                 colIndex = lastPrintedCol + 1
                 Return True ' cause to redo this routine for the same row since returned before it was incremented
-            ElseIf lastPrintedCol = 0 Then
-                ' last row printed in first page and nothing else fit
+            Else
+                ' last page: remaining rows and columns all printed
                 pageNumber += 1
                 x = width ' position page number
                 y = height
@@ -553,6 +556,7 @@ here2:              x = leftMargin ' start at left
             ' The format is disposed on every return path, including the early returns inside the
             ' row loop.
             sf.Dispose()
+            If f IsNot Nothing AndAlso f IsNot dgv.Font Then f.Dispose()
         End Try
     End Function
 #End Region
