@@ -23,8 +23,8 @@ Partial Public Class CommonGraphics
         Dim logCurvesEnd As Single = Math.Log10(curvesEnd)
 
         ' draw scale
-        g.DrawString(curvesStart, graphFont, New SolidBrush(Drawing.Color.Black), graphStart, yPoint + graphHeight, sf)
-        g.DrawString(curvesEnd, graphFont, New SolidBrush(Drawing.Color.Black), graphStart + graphWidth, yPoint + graphHeight, sf)
+        g.DrawString(curvesStart, graphFont, Brushes.Black, graphStart, yPoint + graphHeight, sf)
+        g.DrawString(curvesEnd, graphFont, Brushes.Black, graphStart + graphWidth, yPoint + graphHeight, sf)
 
         ' Major ticks only at 1, 10, 100 and 1000 Hz. Frequencies outside 1–1000 Hz get no major
         ' tick or label.
@@ -35,7 +35,7 @@ Partial Public Class CommonGraphics
                 Dim start As New Point(CInt(graphStart + ((i) - logCurvesStart) / (logCurvesEnd - logCurvesStart) * graphWidth), yPoint + graphHeight)
                 Dim endPoint As New Point(CInt(graphStart + ((i) - logCurvesStart) / (logCurvesEnd - logCurvesStart) * graphWidth), yPoint + graphHeight - (10 * resolution))
                 g.DrawLine(Pens.Black, start, endPoint)
-                g.DrawString(10 ^ i, graphFont, New SolidBrush(Drawing.Color.Black), start, sf)
+                g.DrawString(10 ^ i, graphFont, Brushes.Black, start, sf)
             End If
             For j As Integer = 1 To 8
                 ' 10^i + j*10^i is (j+1)*10^i, so the minor ticks fall at 2..9 times each power of
@@ -50,7 +50,7 @@ Partial Public Class CommonGraphics
         Next i
 
         'DRAW AXIS TITLES
-        g.DrawString("Frequency (Hz)", graphFont, New SolidBrush(Drawing.Color.Black), graphStart + graphWidth / 2, yPoint + graphHeight + g.MeasureString("I", graphFont).Height, sf)
+        g.DrawString("Frequency (Hz)", graphFont, Brushes.Black, graphStart + graphWidth / 2, yPoint + graphHeight + g.MeasureString("I", graphFont).Height, sf)
 
         Dim logGraphMin As Single
         Dim logGraphMax As Single
@@ -86,8 +86,8 @@ Partial Public Class CommonGraphics
                 majorEnd = New Point(graphStart + (10 * resolution), CInt(yPoint + graphHeight - (i - logGraphMin) / (logGraphMax - logGraphMin) * graphHeight))
                 g.DrawLine(Pens.Black, majorStart, majorEnd)
 
-                ' G2 keeps the decimal labels short, so 10^-2 prints as 0.01.
-                g.DrawString((10 ^ i).ToString("G2"), graphFont, New SolidBrush(Drawing.Color.Black), majorStart, sf)
+                ' G keeps the labels plain, so 10^-2 prints as 0.01 and 10^3 as 1000.
+                g.DrawString((10 ^ i).ToString("G"), graphFont, Brushes.Black, majorStart, sf)
             End If
             For j As Integer = 1 To 8
                 If (10 ^ i + j * 10 ^ i >= 10 ^ logGraphMin And 10 ^ i + j * 10 ^ i <= 10 ^ logGraphMax) Then
@@ -100,7 +100,7 @@ Partial Public Class CommonGraphics
         Next i
         sf.Alignment = StringAlignment.Center
         sf.FormatFlags = StringFormatFlags.DirectionVertical
-        g.DrawString("Velocity (" & My.Settings.SeismicUnits & ")", graphFont, New SolidBrush(Drawing.Color.Black), graphStart - (2 * g.MeasureString("I", graphFont).Height), yPoint + graphHeight / 2, sf)
+        g.DrawString("Velocity (" & My.Settings.SeismicUnits & ")", graphFont, Brushes.Black, graphStart - (2 * g.MeasureString("I", graphFont).Height), yPoint + graphHeight / 2, sf)
 
         ' Drawn after the axes so it uses the multiplier and the shared limits set above.
         CommonFunctions.findCurvesCriteria(selectedCurve, graphWidth, graphHeight, g, graphStart, yPoint, multiplier, curvesStart, curvesEnd)
@@ -127,6 +127,7 @@ Partial Public Class CommonGraphics
         ElseIf channelName = "Transverse #2" And My.Settings.WFShowTransverse2 = True And summary.ContainsKey("MaxT2") Then
             s = s + channel7Label + " - $     "
         End If
+        labelFont.Dispose()
     End Sub
 
     ''' <summary>
@@ -161,6 +162,7 @@ Partial Public Class CommonGraphics
     ''' </summary>
     Public Shared Sub drawCriteria(setNumber As Byte, row() As DataRow, criteriaRow As DataRow, width As Integer, height As Integer, ByRef g As Graphics, xOffSet As Single, yOffSet As Single, multiplier As Single, curvesStart As Integer, curvesEnd As Integer)
         Dim p As New Pen(Drawing.Color.Black)
+        If setNumber >= 1 AndAlso setNumber <= 6 Then p.Dispose()
         If setNumber = 1 Then
             p = New Pen(Drawing.Color.Black) With {
                 .DashStyle = Drawing2D.DashStyle.Solid
@@ -226,6 +228,7 @@ Partial Public Class CommonGraphics
             Catch ex As Exception
             End Try
         Next i
+        p.Dispose()
     End Sub
 
     Public Shared Sub drawCurveData(e As PrintPageEventArgs, g As Graphics, maxYLocation As Single, channelColor As Drawing.Color, width As Integer, height As Integer, dt As DataTable, xOffset As Integer, yOffSet As Integer, multiplier As Single, selectedCurve As String, curvesStart As Integer, curvesEnd As Integer, channel As String)
@@ -236,6 +239,7 @@ Partial Public Class CommonGraphics
             Dim logCurvesEnd As Single = Math.Log10(curvesEnd)
             Dim row As DataRow() = dsCurves.Tables("Titles").Select("Criteria='" & selectedCurve & "'")
             Dim symbolFont As New Font("MS Sans Serif", 11, FontStyle.Regular)
+            Dim symbolBrush As New SolidBrush(channelColor)
             For Each r As DataRow In dt.Rows
                 ' Bounds are strict, so peaks exactly at curvesStart, at curvesEnd or at the graph
                 ' minimum are not plotted. Amp is plotted without the multiplier.
@@ -245,23 +249,25 @@ Partial Public Class CommonGraphics
                     ' Otherwise every channel uses "x".
                     If My.Settings.CurvesOnOneChart Then
                         If channel = "R" Then
-                            g.DrawString("+", symbolFont, New SolidBrush(channelColor), p, sf)
+                            g.DrawString("+", symbolFont, symbolBrush, p, sf)
                         ElseIf channel = "V" Then
-                            g.DrawString("x", symbolFont, New SolidBrush(channelColor), p, sf)
+                            g.DrawString("x", symbolFont, symbolBrush, p, sf)
                         ElseIf channel = "T" Then
-                            g.DrawString("=", symbolFont, New SolidBrush(channelColor), p, sf)
+                            g.DrawString("=", symbolFont, symbolBrush, p, sf)
                         ElseIf channel = "R2" Then
-                            g.DrawString("@", symbolFont, New SolidBrush(channelColor), p.X, p.Y, sf)
+                            g.DrawString("@", symbolFont, symbolBrush, p.X, p.Y, sf)
                         ElseIf channel = "V2" Then
-                            g.DrawString("#", symbolFont, New SolidBrush(channelColor), p.X, p.Y, sf)
+                            g.DrawString("#", symbolFont, symbolBrush, p.X, p.Y, sf)
                         ElseIf channel = "T2" Then
-                            g.DrawString("$", symbolFont, New SolidBrush(channelColor), p.X, p.Y, sf)
+                            g.DrawString("$", symbolFont, symbolBrush, p.X, p.Y, sf)
                         End If
                     Else
-                        g.DrawString("x", symbolFont, New SolidBrush(channelColor), p, sf)
+                        g.DrawString("x", symbolFont, symbolBrush, p, sf)
                     End If
                 End If
             Next
+            symbolBrush.Dispose()
+            symbolFont.Dispose()
         End Using
     End Sub
 
