@@ -62,6 +62,7 @@ Partial Public Class CommonGraphics
                 drawWFPeaks(My.Settings.Channel10, xPoint, yPoint, g, v)
 
                 ' Everything drawn after this point is black, whatever FontGraphColor is set to.
+                sb.Dispose()
                 sb = New SolidBrush(Color.Black)
 
                 ' Displacement and acceleration are only added when there are more than 50
@@ -83,8 +84,8 @@ Partial Public Class CommonGraphics
                     End If
                     yPoint = yPoint + 1.25 * g.MeasureString("I", myFont).Height
                     If summary("Channels") > 4 Then
-                        d = Math.Max(analysisAmp(5), analysisAmp(5))
-                        d = Math.Max(d, analysisAmp(5))
+                        d = Math.Max(analysisAmp(5), analysisAmp(6))
+                        d = Math.Max(d, analysisAmp(7))
                         If My.Settings.SeismicUnits = "in/s" Then
                             g.DrawString("Displacement (Geo #2:) " & d.ToString(My.Settings.SeismicPrecision) & " in", myFont, sb, xPoint, yPoint, v)
                         Else
@@ -108,8 +109,8 @@ Partial Public Class CommonGraphics
                     g.DrawString("Acceleration (Geo #1): " & d.ToString(My.Settings.SeismicPrecision) & " " & acc, myFont, sb, xPoint, yPoint, v)
                     yPoint = yPoint + 1.25 * g.MeasureString("I", myFont).Height
                     If summary("Channels") > 4 Then
-                        d = Math.Max(analysisAmp(6), analysisAmp(6))
-                        d = Math.Max(d, analysisAmp(6))
+                        d = Math.Max(analysisAmp(5), analysisAmp(6))
+                        d = Math.Max(d, analysisAmp(7))
                         g.DrawString("Acceleration (Geo #2): " & d.ToString(My.Settings.SeismicPrecision) & " " & acc, myFont, sb, xPoint, yPoint, v)
                         yPoint = yPoint + 1.25 * g.MeasureString("I", myFont).Height
                     End If
@@ -178,6 +179,7 @@ Partial Public Class CommonGraphics
             yPoint = yPoint + 1.25 * g.MeasureString("I", myFont).Height
 
             v.Alignment = StringAlignment.Near
+            sb.Dispose()
             sb = New SolidBrush(Color.Black)
             xPoint = leftMargin + (width - leftMargin) / 2
             Dim range As Single
@@ -261,6 +263,7 @@ Partial Public Class CommonGraphics
                 Else
                     drawChannelData(channel4Name, channel4Label, channel4Description, channel4Range, channel4Units, filter, yPoint, xPoint, g)
                 End If
+                f6.Dispose()
             End If
 
             ' tl becomes the lower of the two column bottoms.
@@ -269,6 +272,9 @@ Partial Public Class CommonGraphics
             End If
             g.DrawLine(Pens.Black, CSng(leftMargin + (width - leftMargin) / 2), maxYLocation, CSng(leftMargin + (width - leftMargin) / 2), tl)
             g.DrawLine(Pens.Black, leftMargin, tl, width, tl)
+            f8.Dispose()
+            f16.Dispose()
+            sb.Dispose()
             Return tl
         End Using
     End Function
@@ -306,6 +312,7 @@ Partial Public Class CommonGraphics
         g.DrawString(channelUnit, f, Brushes.Black, xPoint + 245, yPoint)
         g.DrawString(channelFilter, f, Brushes.Black, xPoint + 280, yPoint)
         yPoint = yPoint + g.MeasureString("I", f).Height
+        f.Dispose()
     End Sub
 
 #End Region
