@@ -67,7 +67,7 @@ Partial Public Class CommonGraphics
                 drawWFPeakString(g, My.Settings.WFColorVertical2, peakText, yPoint, graphFont, sf, xPoint)
             ElseIf channelName = "Transverse #2" And My.Settings.WFShowTransverse2 And summary.ContainsKey("MaxT2") Then
                 timeOffset = (CDbl(summary("TPointer2")) - CDbl(summary("PreTrigger"))) / CDbl(summary("Samplerate"))
-                peakText = "Transverse #2: " + CStr(summary("MaxT2")) + " " + My.Settings.SeismicUnits + " @ " + CStr(summary("THz")) + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
+                peakText = "Transverse #2: " + CStr(summary("MaxT2")) + " " + My.Settings.SeismicUnits + " @ " + CStr(summary("THz2")) + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
                 drawWFPeakString(g, My.Settings.WFColorTransverse2, peakText, yPoint, graphFont, sf, xPoint)
             ElseIf channelName = "1-3 VS" And My.Settings.WFShowVS Then
                 ' Called with the current window bounds before VSPointer and MaxVS are read. The
@@ -114,7 +114,7 @@ Partial Public Class CommonGraphics
                 drawWFPeakString(g, channel5Color, peakText, yPoint, graphFont, sf, xPoint)
             ElseIf channelName = "Channel 7" Then
                 timeOffset = (CDbl(summary("TPointer2")) - CDbl(summary("PreTrigger"))) / CDbl(summary("Samplerate"))
-                peakText = channel7Label + ": " + CStr(summary("MaxT2")) + " " + channel7Units + " @ " + CStr(summary("THz")) + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
+                peakText = channel7Label + ": " + CStr(summary("MaxT2")) + " " + channel7Units + " @ " + CStr(summary("THz2")) + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
                 drawWFPeakString(g, channel7Color, peakText, yPoint, graphFont, sf, xPoint)
             End If
         End If
@@ -125,8 +125,9 @@ Partial Public Class CommonGraphics
     ''' arrives as a Single and is converted to a whole Integer pixel.
     ''' </summary>
     Private Shared Sub drawWFPeakString(ByVal g As Graphics, ByVal channelColor As Color, ByVal peakText As String, ByRef yPoint As Single, ByVal graphFont As Font, ByVal sf As StringFormat, ByVal xPoint As Integer)
-        Dim b As Brush = New SolidBrush(channelColor)
-        g.DrawString(peakText, graphFont, b, xPoint, yPoint, sf)
+        Using b As Brush = New SolidBrush(channelColor)
+            g.DrawString(peakText, graphFont, b, xPoint, yPoint, sf)
+        End Using
         'tracks image row
         yPoint = CSng(yPoint + 1.25 * g.MeasureString("I", graphFont).Height)
     End Sub
