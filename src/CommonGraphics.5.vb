@@ -24,8 +24,13 @@ Partial Public Class CommonGraphics
             If wave Is Nothing Then
                 maxYZero = height - g.MeasureString("I", normalFont).Height
 
-                g.DrawString("Waveform data not available", New Font("Microsoft Sand Serif", 18, FontStyle.Bold), Brushes.Black, CSng(leftMargin + (width - leftMargin) / 2), CSng(topMargin + height / 2), sf)
+                Using naFont As New Font("Microsoft Sand Serif", 18, FontStyle.Bold)
+                    g.DrawString("Waveform data not available", naFont, Brushes.Black, CSng(leftMargin + (width - leftMargin) / 2), CSng(topMargin + height / 2), sf)
+                End Using
                 ' With no wave data, the section returns 0 instead of a Y position.
+                defaultFont.Dispose()
+                boldFont.Dispose()
+                brush.Dispose()
                 Return 0
 
             End If
@@ -203,6 +208,9 @@ Partial Public Class CommonGraphics
                 g.DrawLine(Pens.Black, CSng(leftMargin), maxYZero + g.MeasureString("I", normalFont).Height, CSng(width), maxYZero + g.MeasureString("I", normalFont).Height)
             End If
 
+            defaultFont.Dispose()
+            boldFont.Dispose()
+            brush.Dispose()
             Return maxYZero + g.MeasureString("I", normalFont).Height
 
         End Using
