@@ -9,7 +9,7 @@ Partial Public Class CommonGraphics
     Private Shared Sub drawFilterData(g As Graphics, xPoint As Single, ByRef yPoint As Single, sf As StringFormat)
 
         'add summary data: Filter settings
-        Dim sFont As New Font("MS Sans Serif", 6)
+        Using sFont As New Font("MS Sans Serif", 6)
 
         ' vs(0) holds the peak vector sum for the first sensor set and vs(1) for the second. Both
         ' start at 0, so the result is never negative, and it stays 0 when every sample is zero.
@@ -264,6 +264,7 @@ Partial Public Class CommonGraphics
                 End If
             End If
         End If
+        End Using
 
     End Sub
 
