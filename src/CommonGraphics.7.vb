@@ -9,7 +9,7 @@ Partial Public Class CommonGraphics
     ''' </summary>
     Private Shared Sub drawChannelOrder(ByVal channelName As String, ByRef channelZero As Single, ByVal channelOffset As Single, ByVal leftMargin As Integer, ByVal channelWidth As Integer, ByVal g As Graphics, ByVal resolution As Single, ByVal width As Integer, ByVal aScale As Single, ByVal sScale As Single, ByVal isSimulation As Boolean)
         Dim graphFont As Font = My.Settings.FontGraph
-        Dim aBrush As SolidBrush
+        Dim aBrush As SolidBrush = Nothing
         Using sf As New StringFormat
             sf.Alignment = StringAlignment.Far
 
@@ -65,7 +65,7 @@ Partial Public Class CommonGraphics
                 g.DrawString("R #2", graphFont, aBrush, leftMargin, channelZero - g.MeasureString("R", graphFont).Height, sf)
                 drawAmplitudeAxis(g, channelZero, leftMargin, channelOffset, (leftMargin + channelWidth), sScale, 5)
                 drawChannel(g, wave, 5, sScale, channelZero, channelWidth, channelOffset, My.Settings.WFColorRadial2, summary("RPointer2"), leftMargin, False)
-                If processType <> 5 Then drawCalibration(g, waveCal, channelZero, channelOffset, summary("CalSamples"), 5, CInt(width - (50 * resolution)), width, graphFont, aBrush)
+                If Not isSimulation And processType <> 5 Then drawCalibration(g, waveCal, channelZero, channelOffset, summary("CalSamples"), 5, CInt(width - (50 * resolution)), width, graphFont, aBrush)
                 channelZero += 2 * channelOffset
             ElseIf channelName = "Vertical #2" And My.Settings.WFShowVertical2 And summary.ContainsKey("MaxV2") Then
                 aBrush = New SolidBrush(My.Settings.WFColorVertical2)
@@ -99,6 +99,7 @@ Partial Public Class CommonGraphics
                 drawChannel(g, vs, 1, sScale, channelZero, channelWidth, channelOffset, My.Settings.WFColorVS2, summary("VSPointer2"), leftMargin, False)
                 channelZero += channelOffset
             End If
+            If aBrush IsNot Nothing Then aBrush.Dispose()
 
         End Using
 
@@ -117,6 +118,7 @@ Partial Public Class CommonGraphics
             drawChannel(g, wave, channel, peak, channelZero, channelWidth, channelOffset, channelColor, pointer, leftMargin, False)
             channelZero += 2 * channelOffset
         End Using
+        aBrush.Dispose()
 
     End Sub
 
@@ -157,22 +159,23 @@ Partial Public Class CommonGraphics
                 g.DrawLine(p, wp1, wp2)
                 ' No peak marker is drawn on an A-weighted acoustic trace.
                 If i = peakPointer And (channel <> 0 Or aWeighted = False) Then
-                    Using sf As StringFormat = New StringFormat
+                    Using sf As StringFormat = New StringFormat, starBrush As New SolidBrush(channelColor)
                         sf.Alignment = StringAlignment.Center
                         ' For a negative peak the star hangs below the point; otherwise it is
                         ' centred on it.
                         If wave(channel, i) < 0 Then
                             sf.LineAlignment = StringAlignment.Near
-                            g.DrawString("*", My.Settings.FontGraph, New SolidBrush(channelColor), wp2.X, wp2.Y, sf)
+                            g.DrawString("*", My.Settings.FontGraph, starBrush, wp2.X, wp2.Y, sf)
                         Else
                             sf.LineAlignment = StringAlignment.Center
-                            g.DrawString("*", My.Settings.FontGraph, New SolidBrush(channelColor), wp2.X, wp2.Y, sf)
+                            g.DrawString("*", My.Settings.FontGraph, starBrush, wp2.X, wp2.Y, sf)
                         End If
                     End Using
                 End If
                 wp1 = wp2
             End If
         Next i
+        p.Dispose()
     End Sub
 
     Public Shared Sub drawCalibration(ByVal g As Graphics, ByVal calTest(,) As Integer, ByVal channelZero As Single, ByVal channelOffset As Single, ByVal calSamples As Integer, ByVal channel As Integer, ByVal startDraw As Integer, ByVal endDraw As Integer, ByVal font As Font, ByVal brush As SolidBrush)
@@ -236,6 +239,7 @@ Partial Public Class CommonGraphics
             If calTest(channel, i) > max Then max = calTest(channel, i)
             If calTest(channel, i) < min Then min = calTest(channel, i)
         Next
+        calPen.Dispose()
         peak2Peak = max - min
 
         Using calSf As New StringFormat
@@ -255,7 +259,7 @@ Partial Public Class CommonGraphics
                 Dim gainAdjusted As Single
                 ' Any name containing "III", Pro models included, takes this gain formula.
                 If summary("Seismograph").Contains("III") Then
-                    If channel = 0 Or channel = 8 Then
+                    If channel = 0 Or channel = 4 Then
                         ' Rounds to two significant digits through the string, so 0.01234 shows as
                         ' 0.012.
                         gainAdjusted = CSng((peak2Peak * summary("AcousticGain") / 32768).ToString("G2"))
@@ -281,7 +285,7 @@ Partial Public Class CommonGraphics
     Public Shared Sub drawAmplitudeAxis(ByVal g As Graphics, ByVal channelZero As Single, ByVal channelXOffset As Single, ByVal channelYOffset As Single, ByVal channelWidth As Integer, ByVal scale As Single, ByVal channel As Integer)
         g.DrawLine(Pens.Black, channelXOffset, channelZero - channelYOffset, channelXOffset, channelZero + channelYOffset)
         Dim offsetStep As Single = channelYOffset / 4
-        Using sf As New StringFormat
+        Using sf As New StringFormat, labelFont As New Font("MS Sans Serif", 6)
             sf.LineAlignment = StringAlignment.Center
             ' Grid lines count up from the bottom edge while labels count down from the top. At
             ' most one branch draws per call.
@@ -298,7 +302,7 @@ Partial Public Class CommonGraphics
                                 ' Label i sits i quarter-steps below the top edge, so the bottom
                                 ' edge reads dBGain − 70. That matches the 70 dB span drawChannel
                                 ' uses for A-weighted traces.
-                                g.DrawString((summary("dBGain") - (i * 8.75)).ToString("F1"), New Font("MS Sans Serif", 6), Brushes.Black, channelXOffset, channelZero - channelYOffset + (i * offsetStep), sf)
+                                g.DrawString((summary("dBGain") - (i * 8.75)).ToString("F1"), labelFont, Brushes.Black, channelXOffset, channelZero - channelYOffset + (i * offsetStep), sf)
                             Else
                                 ' The zero line (i = 4) and the bottom edge (i = 8) carry no
                                 ' label.
@@ -310,25 +314,25 @@ Partial Public Class CommonGraphics
                                                 ' the multiply by 20, so labels move in 2 dB steps.
                                                 ' For 150 Pa against the 20 µPa reference, Log10
                                                 ' gives 6.875, which shows as 138 rather than 137.5.
-                                                g.DrawString(CStr(20 * CDbl(Log10(Abs(4 - i) * scale / 4 / 0.0000002).ToString("F1"))), New Font("MS Sans Serif", 6), Brushes.Black, channelXOffset, channelZero - channelYOffset + (i * offsetStep), sf)
+                                                g.DrawString(CStr(20 * CDbl(Log10(Abs(4 - i) * scale / 4 / 0.0000002).ToString("F1"))), labelFont, Brushes.Black, channelXOffset, channelZero - channelYOffset + (i * offsetStep), sf)
                                             ElseIf summary("AirUnits") = "Pa" Then
-                                                g.DrawString(CStr(20 * CDbl(Log10(Abs(4 - i) * scale / 4 / 0.00002).ToString("F1"))), New Font("MS Sans Serif", 6), Brushes.Black, channelXOffset, channelZero - channelYOffset + (i * offsetStep), sf)
+                                                g.DrawString(CStr(20 * CDbl(Log10(Abs(4 - i) * scale / 4 / 0.00002).ToString("F1"))), labelFont, Brushes.Black, channelXOffset, channelZero - channelYOffset + (i * offsetStep), sf)
                                             ElseIf summary("AirUnits") = "psi" Then
                                                 ' Dividing by 0.0145 converts psi to mb, then the
                                                 ' 2e-7 mb reference applies. An AirUnits value not
                                                 ' handled here leaves the label blank.
-                                                g.DrawString(CStr(20 * CDbl(Log10(Abs(4 - i) * scale / 4 / 0.0145 / 0.0000002).ToString("F1"))), New Font("MS Sans Serif", 6), Brushes.Black, channelXOffset, channelZero - channelYOffset + (i * offsetStep), sf)
+                                                g.DrawString(CStr(20 * CDbl(Log10(Abs(4 - i) * scale / 4 / 0.0145 / 0.0000002).ToString("F1"))), labelFont, Brushes.Black, channelXOffset, channelZero - channelYOffset + (i * offsetStep), sf)
                                             End If
                                         Else
-                                            g.DrawString(((4 - i) * scale / 4).ToString(My.Settings.AcousticPrecision), New Font("MS Sans Serif", 6), Brushes.Black, channelXOffset, channelZero - channelYOffset + (i * offsetStep), sf)
+                                            g.DrawString(((4 - i) * scale / 4).ToString(My.Settings.AcousticPrecision), labelFont, Brushes.Black, channelXOffset, channelZero - channelYOffset + (i * offsetStep), sf)
                                         End If
                                     Else
-                                        g.DrawString(((4 - i) * scale / 4).ToString(My.Settings.AcousticPrecision), New Font("MS Sans Serif", 6), Brushes.Black, channelXOffset, channelZero - channelYOffset + (i * offsetStep), sf)
+                                        g.DrawString(((4 - i) * scale / 4).ToString(My.Settings.AcousticPrecision), labelFont, Brushes.Black, channelXOffset, channelZero - channelYOffset + (i * offsetStep), sf)
                                     End If
                                 End If
                             End If
                         Else
-                            g.DrawString(((4 - i) * scale / 4).ToString(My.Settings.AcousticPrecision), New Font("MS Sans Serif", 6), Brushes.Black, channelXOffset, channelZero - channelYOffset + (i * offsetStep), sf)
+                            g.DrawString(((4 - i) * scale / 4).ToString(My.Settings.AcousticPrecision), labelFont, Brushes.Black, channelXOffset, channelZero - channelYOffset + (i * offsetStep), sf)
                         End If
                     End If
                 End Using
@@ -342,6 +346,7 @@ Partial Public Class CommonGraphics
         g.DrawLine(Pens.Black, leftMargin, grapHheight, graphwidth, grapHheight)
 
         Dim timeX As Single, timeValue As Single
+        Dim tickFont As New Font("MS Sans Serif", 6)
         ' Starts one sample before the window. Ticks past graphwidth are skipped.
         For i As Single = windowLeft - 1 To windowRight Step timeMark
             timeX = leftMargin + ((i - windowLeft) / (windowRight - windowLeft)) * (graphwidth - leftMargin)
@@ -350,8 +355,9 @@ Partial Public Class CommonGraphics
                 ' Seconds from the trigger. With PreTrigger 256 at 1024 samples/s, sample 768
                 ' reads 0.5.
                 timeValue = ((i - CInt(summary("PreTrigger"))) / CInt(summary("Samplerate")))
-                g.DrawString(timeValue.ToString("G4"), New Font("MS Sans Serif", 6), New SolidBrush(Color.Black), timeX, grapHheight)
+                g.DrawString(timeValue.ToString("G4"), tickFont, Brushes.Black, timeX, grapHheight)
             End If
         Next
+        tickFont.Dispose()
     End Sub
 End Class
