@@ -191,10 +191,14 @@ Public Class CommunicationSuccessful
             bwRead.RunWorkerAsync()
         Else
             'Validate the download folder entry
+            Dim dlStart As Integer
+            Dim dlEnd As Integer
             If tbDownloadFolder.TextLength = 0 Then
                 MessageBox.Show("The download folder must be specified if Download by Date Range or Download by Event Range is selected.", "Download Folder", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             ElseIf Not My.Computer.FileSystem.DirectoryExists(tbDownloadFolder.Text) Then
                 MessageBox.Show("The download folder does not exist.", "Download Folder", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            ElseIf rbDownloadByEvent.Checked AndAlso (Not Int32.TryParse(ntbStartEvent.Text, dlStart) Or Not Int32.TryParse(ntbEndEvent.Text, dlEnd)) Then
+                MessageBox.Show("Both the starting and ending event range must be specified.", "Event Range", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
                 'Set the status bar
                 lblStatus.Text = "Downloading records... please wait"
@@ -225,7 +229,7 @@ Public Class CommunicationSuccessful
     Private Sub bwRead_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwRead.DoWork
 
         'Set the progress bar to zero
-        pbStatus.Value = 0
+        Me.Invoke(New MethodInvoker(Sub() pbStatus.Value = 0))
 
         'Clear the cancel flag and the data table
         cancel = False
@@ -333,13 +337,17 @@ Public Class CommunicationSuccessful
         'Reset progress bar & clear status
         pbStatus.Value = 0
         lblStatus.Text = "Ready..."
+        If e.Error IsNot Nothing Then
+            lblStatus.Text = "The process failed."
+            MessageBox.Show("The process failed: " & e.Error.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
 
         ' A closed or lost stream ends this dialog, and no grid or terminal is opened.
         If Not MainForm.stream.CanRead Then
             'You've lost connection or the connection timed out... close this form to return to the main form
             Close()
         Else
-            If Not cancel Then
+            If Not cancel And e.Error Is Nothing Then
                 If (rbReviewByDate.Checked Or rbReviewByEvent.Checked) And dt IsNot Nothing Then
                     'Set the filename and download folder
                     If tbDownloadFolder.TextLength > 0 Then
@@ -390,7 +398,7 @@ Public Class CommunicationSuccessful
     Private Sub bwDownload_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwDownload.DoWork
 
         'Set the progress bar to zero
-        pbStatus.Value = 0
+        Me.Invoke(New MethodInvoker(Sub() pbStatus.Value = 0))
 
         'Build a list of files
         Dim fileList As New List(Of String)
@@ -462,6 +470,7 @@ Public Class CommunicationSuccessful
 ' written or kept, and Exit For, when the user cancels. Every other path reaches GoTo Repeat and
 ' retries the same event.
 Repeat:
+                If cancel Then Exit For
                 'Increment retry count
                 retries += 1
                 'Report the file being downloaded
@@ -592,7 +601,12 @@ Repeat:
         'Enable controls
         enableControls(True)
         'Reset progress bar & clear status
-        lblStatus.Text = "Download Completed"
+        If e.Error IsNot Nothing Then
+            lblStatus.Text = "Download failed."
+            MessageBox.Show("The download failed: " & e.Error.Message, "Download Failed", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Else
+            lblStatus.Text = "Download Completed"
+        End If
         pbStatus.Value = 0
 
         If Not MainForm.stream.CanRead Then
