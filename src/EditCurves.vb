@@ -76,7 +76,7 @@ Public Class EditCurves
             For f As Single = fStart To fEnd Step 1
                 Dim dr() As DataRow = dsCurves.Tables("Data").Select("ID=" & criteriaRow(0)("ID") _
                                                                         & " AND Set=" & CStr(lbSet.SelectedIndex + 1) _
-                                                                        & " AND Frequency=" & f)
+                                                                        & " AND Frequency=" & f.ToString(System.Globalization.CultureInfo.InvariantCulture))
 
 
                 If dr.Length = 0 Then
