@@ -52,7 +52,7 @@ Public Class ListHstData
                 setupGridOrder(My.Settings.Channel8)
                 setupGridOrder(My.Settings.Channel9)
                 setupGridOrder(My.Settings.Channel10)
-            ElseIf ReviewAnalyze.useAdvanced = True Then
+            ElseIf summary("Type") = "Histogram" And ReviewAnalyze.useAdvanced = True Then
                 If channel1Name.Length > 0 And My.Settings.ShowChannel1 = True Then _
                         addColumn("Channel1", channel1Label & vbCrLf & channel1Units, "Channel1Hz", channel1Label & vbCrLf & "Hz")
                 If channel2Name.Length > 0 And My.Settings.ShowChannel2 = True Then _
@@ -201,9 +201,9 @@ Public Class ListHstData
             If tsbShowInterval.Checked = False Then
                 row.Cells.Item("Date").Value = hstDateTime(maxIndex)
             Else
-                ' In interval mode the time is hstDateTime(0) advanced by index minutes and
-                ' formatted with "G", rather than the peak entry's own time.
-                row.Cells.Item("Date").Value = DateAdd(DateInterval.Minute, index, hstDateTime(0)).ToString("G")
+                ' In interval mode the time is hstDateTime(0) advanced by index entries of
+                ' summary("Interval") seconds and formatted with "G", rather than the peak entry's own time.
+                row.Cells.Item("Date").Value = DateAdd(DateInterval.Second, index * CDbl(summary("Interval")), hstDateTime(0)).ToString("G")
             End If
 
             If summary("Type") = "Histogram" Then
@@ -224,38 +224,38 @@ Public Class ListHstData
                     ' 6, Channel6 row 5, Channel7 row 7 and Channel8 row 4. The conditions here
                     ' must match setupGrid exactly.
                     If channel1Name.Length > 0 And My.Settings.ShowChannel1 = True Then
-                        row.Cells("Channel1").Value = histogram(2, index).ToString(channel1Precision)
-                        row.Cells("Channel1Hz").Value = hstHz(2, index).ToString("F1")
+                        row.Cells("Channel1").Value = histogram(2, maxIndex).ToString(channel1Precision)
+                        row.Cells("Channel1Hz").Value = hstHz(2, maxIndex).ToString("F1")
                     End If
                     If channel2Name.Length > 0 And My.Settings.ShowChannel2 = True Then
-                        row.Cells("Channel2").Value = histogram(1, index).ToString(channel2Precision)
-                        row.Cells("Channel2Hz").Value = hstHz(1, index).ToString("F1")
+                        row.Cells("Channel2").Value = histogram(1, maxIndex).ToString(channel2Precision)
+                        row.Cells("Channel2Hz").Value = hstHz(1, maxIndex).ToString("F1")
                     End If
                     If channel3Name.Length > 0 And My.Settings.ShowChannel3 = True Then
-                        row.Cells("Channel3").Value = histogram(3, index).ToString(channel3Precision)
-                        row.Cells("Channel3Hz").Value = hstHz(3, index).ToString("F1")
+                        row.Cells("Channel3").Value = histogram(3, maxIndex).ToString(channel3Precision)
+                        row.Cells("Channel3Hz").Value = hstHz(3, maxIndex).ToString("F1")
                     End If
                     If channel4Name.Length > 0 And My.Settings.ShowChannel4 = True And CBool(summary("AirOff")) = False Then
-                        row.Cells("Channel4").Value = histogram(0, index).ToString(channel4Precision)
-                        row.Cells("Channel4Hz").Value = hstHz(0, index).ToString("F1")
+                        row.Cells("Channel4").Value = histogram(0, maxIndex).ToString(channel4Precision)
+                        row.Cells("Channel4Hz").Value = hstHz(0, maxIndex).ToString("F1")
                     End If
 
                     If summary("Channels") > 4 Then
                         If channel5Name.Length > 0 And My.Settings.ShowChannel5 = True Then
-                            row.Cells("Channel5").Value = histogram(6, index).ToString(channel5Precision)
-                            row.Cells("Channel5Hz").Value = hstHz(6, index).ToString("F1")
+                            row.Cells("Channel5").Value = histogram(6, maxIndex).ToString(channel5Precision)
+                            row.Cells("Channel5Hz").Value = hstHz(6, maxIndex).ToString("F1")
                         End If
                         If channel6Name.Length > 0 And My.Settings.ShowChannel6 = True Then
-                            row.Cells("Channel6").Value = histogram(5, index).ToString(channel6Precision)
-                            row.Cells("Channel6Hz").Value = hstHz(5, index).ToString("F1")
+                            row.Cells("Channel6").Value = histogram(5, maxIndex).ToString(channel6Precision)
+                            row.Cells("Channel6Hz").Value = hstHz(5, maxIndex).ToString("F1")
                         End If
                         If channel7Name.Length > 0 And My.Settings.ShowChannel7 = True Then
-                            row.Cells("Channel7").Value = histogram(7, index).ToString(channel7Precision)
-                            row.Cells("Channel7Hz").Value = hstHz(7, index).ToString("F1")
+                            row.Cells("Channel7").Value = histogram(7, maxIndex).ToString(channel7Precision)
+                            row.Cells("Channel7Hz").Value = hstHz(7, maxIndex).ToString("F1")
                         End If
                         If channel8Name.Length > 0 And My.Settings.ShowChannel8 = True And CBool(summary("AirOff")) = False Then
-                            row.Cells("Channel8").Value = histogram(4, index).ToString(channel8Precision)
-                            row.Cells("Channel8Hz").Value = hstHz(4, index).ToString("F1")
+                            row.Cells("Channel8").Value = histogram(4, maxIndex).ToString(channel8Precision)
+                            row.Cells("Channel8Hz").Value = hstHz(4, maxIndex).ToString("F1")
                         End If
                     End If
                 End If
@@ -263,22 +263,22 @@ Public Class ListHstData
                 If My.Settings.BGShowAcoustic = True Then
                     If My.Settings.AcousticUnits = "dB" Then
                         ' Zero is shown as "0" because Log10(0) is negative infinity.
-                        If histogram(0, index) = 0 Then
+                        If histogram(0, maxIndex) = 0 Then
                             row.Cells.Item("Acoustic").Value = "0"
                         Else
                             ' Sound pressure level against the 20 micropascal reference. Example:
                             ' 0.02 Pa gives 20 * Log10(100000) = 100 dB.
-                            Dim x As Single = 20.0F * Math.Log10(histogram(0, index) / 0.0000002)
+                            Dim x As Single = 20.0F * Math.Log10(histogram(0, maxIndex) / 0.0000002)
                             row.Cells.Item("Acoustic").Value = x.ToString("F1")
                         End If
                     Else
-                        row.Cells.Item("Acoustic").Value = histogram(0, index).ToString(My.Settings.AcousticPrecision)
+                        row.Cells.Item("Acoustic").Value = histogram(0, maxIndex).ToString(My.Settings.AcousticPrecision)
                     End If
                 End If
                 If My.Settings.BGShowSeismic = True Then _
-                    row.Cells.Item("PPV").Value = histogram(1, index).ToString(My.Settings.SeismicPrecision)
+                    row.Cells.Item("PPV").Value = histogram(1, maxIndex).ToString(My.Settings.SeismicPrecision)
                 If My.Settings.BGShowVS = True Then _
-                     row.Cells.Item("VS").Value = histogram(2, index).ToString(My.Settings.SeismicPrecision)
+                     row.Cells.Item("VS").Value = histogram(2, maxIndex).ToString(My.Settings.SeismicPrecision)
             End If
         Next
     End Sub
@@ -434,6 +434,7 @@ Public Class ListHstData
                 doc.Save(dialogSave.FileName)
                 doc.Close()
             End Using
+            img.Dispose()
             ToolStripProgressBar1.Visible = False
             tslStatus.Text = ""
         End Using
