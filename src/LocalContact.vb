@@ -24,6 +24,14 @@ Public Class LocalContact
         portTimer.Enabled = True
     End Sub
     '
+    Private Sub LocalContact_VisibleChanged(sender As Object, e As EventArgs) Handles MyBase.VisibleChanged
+        portTimer.Enabled = Visible
+    End Sub
+    '
+    Private Sub LocalContact_Disposed(sender As Object, e As EventArgs) Handles MyBase.Disposed
+        portTimer.Dispose()
+    End Sub
+    '
     Private Sub disableEnableControls(value As Boolean)
         lbComPort.Enabled = value
         ntbSN.Enabled = value
@@ -46,6 +54,9 @@ Public Class LocalContact
         sn = Nothing
         ' An empty or non-numeric serial number leaves sn at 0 and useSN False.
         useSN = Integer.TryParse(ntbSN.Text, sn)
+        If sp IsNot Nothing Then
+            sp.Close()
+        End If
         sp = New SerialPort
         sp.BaudRate = My.Settings.BaudRate
         sp.PortName = comPort
