@@ -57,11 +57,18 @@ Public Class MSIIIComments
         Dim result As String = ""
         Dim result2 As String = ""
         If sharedVariables.instrumentType.Contains("Pro") Then
-            result = Communication.doGetCommand(Nothing, "CO " & tbComment.Text & vbCr)
+            result = Communication.doGetCommand(Nothing, "CO " & tbComment.Text.Replace(vbCrLf, " ").Replace(vbCr, " ").Replace(vbLf, " ") & vbCr)
             result2 = Communication.doGetCommand(Nothing, "CS 1" & vbCr)
         Else
-            result = sendCommand("CO 1 " & tbComment.Text & vbCr)
+            result = sendCommand("CO 1 " & tbComment.Text.Replace(vbCrLf, " ").Replace(vbCr, " ").Replace(vbLf, " ") & vbCr)
             result2 = sendCommand("CS 1 1" & vbCr)
+        End If
+
+        If (result.Contains("Closed") OrElse result2.Contains("Closed")) Then
+            Me.Close()
+            Exit Sub
+        ElseIf (result.Contains("Timeout") OrElse result2.Contains("Timeout")) Then
+            Exit Sub
         End If
 
         If result2.Contains("1") Then
@@ -133,6 +140,11 @@ Public Class MSIIIComments
             While True
                 Thread.Sleep(100)
                 Dim bytes As Int32 = MainForm.stream.Read(data, 0, data.Length)
+                If bytes = 0 Then
+                    MessageBox.Show("The communication stream closed.", "Stream Closed", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    MSIIITerminal.streamClosed = True
+                    Return "Closed"
+                End If
                 result = result & System.Text.Encoding.GetEncoding(28591).GetString(data, 0, bytes)
                 If result.Contains(vbCr) Then
                     Return result
