@@ -151,6 +151,8 @@ Public Class MSIIIProSystemLog
             dlg.ShowDialog()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Preview Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            dlg.Dispose()
         End Try
         docToPrint.PrintController = controller
     End Sub
@@ -197,7 +199,7 @@ Public Class MSIIIProSystemLog
             leftMargin -= docToPrint.DefaultPageSettings.HardMarginX
             topMargin -= docToPrint.DefaultPageSettings.HardMarginY
             rightMargin += docToPrint.DefaultPageSettings.HardMarginX
-            bottomMargin += docToPrint.DefaultPageSettings.HardMarginX
+            bottomMargin += docToPrint.DefaultPageSettings.HardMarginY
         End If
 
         Dim pageWidth = e.MarginBounds.Width
@@ -225,6 +227,7 @@ Public Class MSIIIProSystemLog
                               stringFont, System.Drawing.Brushes.Black, leftMargin, yPos)
         yPos += 2.0 * e.Graphics.MeasureString("S", stringFont).Height
 
+        stringFont.Dispose()
         stringFont = New Font("Microsoft Sans Serif", 10, FontStyle.Regular)
         For k As Integer = entryIndex To logLines.Length - 1
             e.Graphics.DrawString(logLines(k), stringFont, System.Drawing.Brushes.Black, leftMargin, yPos)
@@ -237,6 +240,7 @@ Public Class MSIIIProSystemLog
                                    stringFont, Brushes.Black, pageWidth - rightMargin, pageHeight - bottomMargin)
                 'Force print to end this page
                 e.HasMorePages = True
+                stringFont.Dispose()
                 Exit Sub
             End If
         Next
@@ -244,6 +248,7 @@ Public Class MSIIIProSystemLog
         pageNumber += 1
         e.Graphics.DrawString("Page: " & pageNumber,
                                stringFont, Brushes.Black, pageWidth - rightMargin, pageHeight - bottomMargin)
+        stringFont.Dispose()
     End Sub
 
     Private Sub tsbPDF_Click(sender As Object, e As EventArgs) Handles tsbPDF.Click
@@ -283,12 +288,16 @@ Public Class MSIIIProSystemLog
                     scaledImage.Save(stream, Imaging.ImageFormat.Bmp)
                     Dim img As XImage = XImage.FromStream(stream)
                     xgr.DrawImage(img, 0, 0, page.Width, page.Height)
+                    xgr.Dispose()
+                    img.Dispose()
+                    stream.Dispose()
                     My.Application.DoEvents()
                 Loop Until done
                 document.Save(saveFileDialog.FileName)
                 document.Close()
 
             End Using
+            scaledImage.Dispose()
         End Using
     End Sub
 
