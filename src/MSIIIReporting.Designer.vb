@@ -122,7 +122,7 @@ Partial Class MSIIIReporting
         '
         Me.tbFixedReport.Anchor = System.Windows.Forms.AnchorStyles.Left
         Me.tbFixedReport.Location = New System.Drawing.Point(223, 126)
-        Me.tbFixedReport.MaxLength = 5
+        Me.tbFixedReport.MaxLength = 8
         Me.tbFixedReport.Name = "tbFixedReport"
         Me.tbFixedReport.Size = New System.Drawing.Size(39, 20)
         Me.tbFixedReport.TabIndex = 6
@@ -221,7 +221,7 @@ Partial Class MSIIIReporting
         '
         Me.tbHeartbeat.Anchor = System.Windows.Forms.AnchorStyles.Left
         Me.tbHeartbeat.Location = New System.Drawing.Point(223, 244)
-        Me.tbHeartbeat.MaxLength = 5
+        Me.tbHeartbeat.MaxLength = 8
         Me.tbHeartbeat.Name = "tbHeartbeat"
         Me.tbHeartbeat.Size = New System.Drawing.Size(39, 20)
         Me.tbHeartbeat.TabIndex = 13
