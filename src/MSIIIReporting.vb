@@ -77,6 +77,9 @@ Public Class MSIIIReporting
                 Me.Close()
                 Exit Sub
             End If
+            If gotit = "Timeout" Then
+                Exit Sub
+            End If
             If gotit.Contains("0") = False Then
                 MessageBox.Show("The command to turn off reporting failed.", "Reporting", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
@@ -109,7 +112,7 @@ Public Class MSIIIReporting
             If gotit = "Timeout" Then
                 Exit Sub
             End If
-            If gotit.Contains("2") = False And gotit.Contains(CInt(reportingHour)) = False And gotit.Contains(CInt(reportingMinute)) = False Then
+            If gotit.Contains("2") = False Or gotit.Contains(CInt(reportingHour)) = False Or gotit.Contains(CInt(reportingMinute)) = False Then
                 MessageBox.Show("The command to turn on fixed reporting at a specified time failed.", "Reporting", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
@@ -144,7 +147,7 @@ Public Class MSIIIReporting
             If gotit = "Timeout" Then
                 Exit Sub
             End If
-            If gotit.Contains("1") = False And gotit.Contains(CInt(reportingHeartbeatHour)) = False And gotit.Contains(CInt(reportingHeartbeatMinute)) = False Then
+            If gotit.Contains("1") = False Or gotit.Contains(CInt(reportingHeartbeatHour)) = False Or gotit.Contains(CInt(reportingHeartbeatMinute)) = False Then
                 MessageBox.Show("The command to turn on the heartbeat failed.", "Heartbeat", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
