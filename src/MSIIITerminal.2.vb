@@ -91,13 +91,15 @@ Partial Public Class MSIIITerminal
         ' date read returns True.
         Dim cntr As Integer = 0
         Do
+            streamClosed = False
+            isTimeout = False
             If getDate() Then Exit Do
 
             cntr += 1
         Loop While cntr <= 3
 
-        ' Neither flag is cleared inside the retry loop, so a Closed or Timeout reply on any
-        ' attempt skips every later query, even if a later date read succeeded.
+        ' Both flags are cleared before each attempt, so only a Closed or Timeout reply on the
+        ' last attempt skips every later query.
         If Not streamClosed And Not isTimeout Then getDataByCommand()
 
     End Sub
