@@ -373,6 +373,7 @@ Partial Public Class MSIIITerminal
             pbLoad.Value += 1
             ' Shows instDateTime as it stands when this report arrives.
             dgvReview.Rows.Add(New Object() {"Date/Time", instDateTime, "Not Editable"})
+            dgvReview.Rows(rowIndex).Cells(2).ReadOnly = True
             rowIndex += 1
 
         End If
