@@ -55,7 +55,11 @@ Partial Public Class MSIIITerminal
             ' 32768.
             test = (((row.Cells(2).Value - 50) * 65535) / 70)
             Dim ack As String = sendCommand("TA " & test & Chr(13))
-            Return True
+            If ack.Contains("Closed") Then
+                streamClosed = True
+                Return False
+            End If
+            Return IsNumeric(ack)
         End If
         Return False
     End Function
@@ -152,6 +156,7 @@ Partial Public Class MSIIITerminal
 
         If response.Contains("Closed") Then
             streamClosed = True
+            Me.Close()
         ElseIf response.Contains("WF BUSY") Then
             MessageBox.Show("Waveform Mode is active.", "Waveform Mode Active", MessageBoxButtons.OK, MessageBoxIcon.Information)
         ElseIf response.Contains("HI BUSY") Then
