@@ -150,13 +150,13 @@ Public Class MSTerminal
 
             ' The reply to "^" must contain both "256" and "336" before XY is attempted. Otherwise
             ' the user gets the manual steps.
-            If doResponse.Contains(CStr(256)) And doResponse.Contains("336") Then
+            If doResponse = "Closed" Then
+                MessageBox.Show("The communication stream has closed.", "Stream Closed", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Me.Close()
+                Exit Sub
+            End If
 
-                If doResponse = "Closed" Then
-                    MessageBox.Show("The communication stream has closed.", "Stream Closed", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Me.Close()
-                    Exit Sub
-                End If
+            If doResponse.Contains(CStr(256)) And doResponse.Contains("336") Then
 
                 doResponse = Communication.doGetCommand(Nothing, "XY" & vbCr)
                 ' XY must answer with a prompt containing "SELECT". Tab plus CR then confirms it.
@@ -254,7 +254,7 @@ Public Class MSTerminal
             End If
 
             ' COLD is sent only after "^" gave a reply other than "Closed".
-            Communication.doGetCommand(Nothing, "COLD" & vbCr)
+            doResponse = Communication.doGetCommand(Nothing, "COLD" & vbCr)
             If doResponse.Length > 0 Then
                 MessageBox.Show("The seismograph was reset.", "Reset Seismograph", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
