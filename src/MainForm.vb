@@ -33,9 +33,13 @@ Public Class MainForm
     Private Sub checkForUpdate()
         Try
             Dim verPath As String = "http://www.vendor.example/MemberPages/SoftwareDownloads/SDAV13/InnoSetup/Version.txt"
-            Dim downloadClient As New Net.WebClient
-            Dim sr As New IO.StreamReader(downloadClient.OpenRead(verPath))
-            Dim versionParts() As String = sr.ReadToEnd.Split(".")
+            Dim versionText As String
+            Using downloadClient As New Net.WebClient
+                Using sr As New IO.StreamReader(downloadClient.OpenRead(verPath))
+                    versionText = sr.ReadToEnd
+                End Using
+            End Using
+            Dim versionParts() As String = versionText.Split(".")
             Dim shortParts() As String = Application.ProductVersion.Split(".")
             Dim updateRequired As Boolean = False
             If CInt(versionParts(0)) > CInt(shortParts(0)) Then
@@ -360,14 +364,18 @@ Public Class MainForm
         End Using
     End Sub
     Private Function testDatabase(ByVal file As String) As Boolean
-        Dim myConnection As New SQLiteConnection
-        myConnection.ConnectionString = "Data Source=" & file & ";Version=3;"
-        Try
-            Dim myCommand As New SQLiteCommand("SELECT * FROM Headings ORDER BY SN", myConnection)
-            myCommand.Connection = myConnection
-        Catch ex As Exception
-            Return False
-        End Try
+        Using myConnection As New SQLiteConnection
+            myConnection.ConnectionString = "Data Source=" & file & ";Version=3;"
+            Try
+                Using myCommand As New SQLiteCommand("SELECT * FROM Headings ORDER BY Code", myConnection)
+                    myCommand.Connection = myConnection
+                    myConnection.Open()
+                    myCommand.ExecuteScalar()
+                End Using
+            Catch ex As Exception
+                Return False
+            End Try
+        End Using
         Return True
     End Function
     Private Sub tsmiGeneralPreferences_Click(sender As System.Object, e As System.EventArgs) Handles tsmiGeneralPreferences.Click
