@@ -88,7 +88,6 @@ Public Class ParseMSIIISummary
             sharedVariables.summary.Add("Seismograph", "Mini-Seis III")
             sharedVariables.summary.Add("Type", "Histogram")
             Call CommonFunctions.setTimeFormat(sharedVariables.summary)
-            sharedVariables.summary.Add("Status", "Okay")
             ' Setting the triggers to N/A before formatSummaryData skips trigger scaling and stops
             ' a second dBTrig from being added.
             sharedVariables.summary.Add("SeisTrig", "N/A")
@@ -100,6 +99,7 @@ Public Class ParseMSIIISummary
             sharedVariables.summary.Add("Duration", "N/A")
             addKeys(sharedVariables.summary)
             formatSummaryData(sharedVariables.summary)
+            sharedVariables.summary.Add("Status", "Okay")
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Program Error - ParseMSIIISummary.doHistogramParse", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -266,6 +266,7 @@ Public Class ParseMSIIISummary
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Program Error - ParseMSIIISummary.formatsummaryData", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Throw
         End Try
 
     End Sub
@@ -330,7 +331,9 @@ Public Class ParseMSIIISummary
                 If CDbl(summary("Channels")) > 4 Then
                     summary("MaxA2") = (CDbl(summary("MaxA2")) * summary("AcousticGain") / resolution).ToString(My.Settings.AcousticPrecision)
 
-                    If summary("AirUnits") = "Mb" Then
+                    If Not CDbl(summary("MaxA2")) > 0 Then
+                        If summary("AirUnits") = "Mb" Or summary("AirUnits") = "Pa" Or summary("AirUnits") = "psi" Then summary.Add("MaxdB2", 0)
+                    ElseIf summary("AirUnits") = "Mb" Then
                         summary.Add("MaxdB2", (20 * Math.Log10(CDbl(summary("MaxA2")) / 0.0000002)).ToString("F1"))
                     ElseIf summary("AirUnits") = "Pa" Then
                         summary.Add("MaxdB2", (20 * Math.Log10(CDbl(summary("MaxA2")) / 0.00002)).ToString("F1"))
