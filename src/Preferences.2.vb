@@ -219,8 +219,10 @@ Partial Public Class Preferences
             Dim sqliteImportCmd As New SQLiteCommand("SELECT * FROM Headings", sqliteImportConn) With {
                 .Connection = sqliteImportConn
             }
+            Dim sqliteImportRdr As SQLiteDataReader = Nothing
+            Try
             sqliteImportConn.Open()
-            Dim sqliteImportRdr As SQLiteDataReader = sqliteImportCmd.ExecuteReader()
+            sqliteImportRdr = sqliteImportCmd.ExecuteReader()
             While sqliteImportRdr.Read
                 ' A code that is already in the list is skipped, so existing headings are never
                 ' overwritten. Rows added earlier in this loop are in the list too, so a code that
@@ -238,7 +240,11 @@ Partial Public Class Preferences
             ' All imported rows are written in one pass here. Before this they exist only in
             ' dsPreferences.
             daHeadings.Update(dsPreferences, "Headings")
-            sqliteImportRdr.Close()
+            Finally
+                If sqliteImportRdr IsNot Nothing Then sqliteImportRdr.Close()
+                sqliteImportCmd.Dispose()
+                sqliteImportConn.Dispose()
+            End Try
         End If
     End Sub
 
