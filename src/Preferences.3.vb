@@ -37,7 +37,8 @@ Partial Public Class Preferences
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show("The IP address or DNS is invalid.", "Invalid IP or DNS", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
         End Try
 
         ' The button text decides between adding and updating; any other text skips both and only
@@ -111,18 +112,18 @@ Partial Public Class Preferences
         If fileName IsNot Nothing Then
 
             ' The chosen file must hold a Remote table with Code, TCP and Port columns.
-            Dim connV10Prefs As New SQLiteConnection
+            Using connV10Prefs As New SQLiteConnection
             connV10Prefs.ConnectionString = _
                 "Data Source=" & fileName & ";Version=3;"
 
             Dim lookupRemote As String = "SELECT * FROM Remote"
 
-            Dim cmdV10Remote As New SQLiteCommand(lookupRemote, connV10Prefs)
+            Using cmdV10Remote As New SQLiteCommand(lookupRemote, connV10Prefs)
             cmdV10Remote.Connection = connV10Prefs
 
             'Retrieve V12 remote items
             connV10Prefs.Open()
-            Dim readV10Remote As SQLiteDataReader = cmdV10Remote.ExecuteReader
+            Using readV10Remote As SQLiteDataReader = cmdV10Remote.ExecuteReader
 
             Do While readV10Remote.Read
 
@@ -145,6 +146,9 @@ Partial Public Class Preferences
             daRemote.Update(dsPreferences, "Remote")
 
             readV10Remote.Close()
+            End Using
+            End Using
+            End Using
 
         End If
 
@@ -402,7 +406,7 @@ Partial Public Class Preferences
 
         Dim dummyVal As Single
 
-        If (Not Single.TryParse(ntbLogoWidth.Text, dummyVal) Or Not Single.TryParse(ntbLogoHeight.Text, dummyVal)) And cbUseLogo.Checked Then
+        If Not Single.TryParse(ntbLogoWidth.Text, dummyVal) Or Not Single.TryParse(ntbLogoHeight.Text, dummyVal) Then
             MessageBox.Show("The logo height or width is invalid.", "Logo Size", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         ElseIf ntbLogoHeight.TextLength = 0 Or ntbLogoWidth.TextLength = 0 Then
@@ -446,14 +450,18 @@ Partial Public Class Preferences
 
                 'create image file
                 Dim LogoDisplay As Image = New Bitmap(logoWidth, logoHeight)
-                Dim LogoDisplayGraphics As Graphics = Graphics.FromImage(LogoDisplay)
+                Using LogoDisplayGraphics As Graphics = Graphics.FromImage(LogoDisplay)
 
                 'Resize the image
-                pbLogo.Image = Image.FromFile(My.Settings.LogoPath)
+                Using logoSource As Image = Image.FromFile(My.Settings.LogoPath)
                 ' Bicubic interpolation gives smoother results when the logo is scaled.
                 LogoDisplayGraphics.InterpolationMode = InterpolationMode.HighQualityBicubic
-                LogoDisplayGraphics.DrawImage(pbLogo.Image, 0, 0, logoWidth, logoHeight)
+                LogoDisplayGraphics.DrawImage(logoSource, 0, 0, logoWidth, logoHeight)
+                End Using
+                End Using
+                Dim oldLogo As Image = pbLogo.Image
                 pbLogo.Image = LogoDisplay
+                If oldLogo IsNot Nothing Then oldLogo.Dispose()
 
             End If
 
