@@ -168,6 +168,7 @@ Partial Public Class Preferences
                 ntbChannel8Precision.Text = dr(0)("Channel8Precision").ToString
                 If Not IsDBNull(dr(0)("Channel8Color")) Then pbChannel8Color.BackColor = Color.FromArgb(dr(0)("Channel8Color"))
 
+                setAdvancedControls(True)
                 btnAdvancedDelete.Enabled = True
             Else
                 'Unit does not exist
@@ -227,13 +228,16 @@ Partial Public Class Preferences
                     tbChannel8Units.Text = "Mb"
                     ntbChannel8Precision.Text = "3"
 
+                    setAdvancedControls(True)
                     btnAdvancedDelete.Enabled = False
+                Else
+                    btnAdvancedUpload.Enabled = False
+                    btnAdvancedDelete.Enabled = False
+                    tlpAdvanced.Enabled = False
                 End If
             End If
-            ' This is reached for any non-empty SN, also when the user declines the defaults. It
-            ' sets the delete button along with the other controls, after either branch has set
-            ' it.
-            setAdvancedControls(True)
+            ' Each branch above sets the controls and then the delete button; declining the
+            ' defaults locks the Advanced tab as setupAdvanced leaves it.
         End If
     End Sub
 
