@@ -166,12 +166,26 @@ Public Class RegressionGraphParameters
                     MessageBox.Show("The maximum X axis value must be greater than 0.", "Invalid Value", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Return False
                 End If
+            End If
 
-                If Not CDbl(ntbXaxisMaximum.Text) > CDbl(ntbXaxisMinimum.Text) Then
-                    MessageBox.Show("The maximum X axis value must be greater than the minimum X axis value.", "Invalid Value", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Return False
-                End If
+            If Not CDbl(ntbXaxisMaximum.Text) > CDbl(ntbXaxisMinimum.Text) Then
+                MessageBox.Show("The maximum X axis value must be greater than the minimum X axis value.", "Invalid Value", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Return False
+            End If
+        End If
 
+        If Not cbYaxisAutoScale.Checked Then
+            If Me.ntbYAxisMinimum.TextLength = 0 Then
+                MessageBox.Show("The minimum Y axis value must be specified if Auto Scale is not checked.", "Value Needed", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Return False
+            End If
+
+            If Me.ntbYAxisMaximum.TextLength = 0 Then
+                MessageBox.Show("The maximum Y axis value must be specified if Auto Scale is not checked.", "Value Needed", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Return False
+            End If
+
+            If cbAxisLog.Checked = True Then
                 If ntbYAxisMinimum.Text <= 0 Then
                     MessageBox.Show("The minimum Y axis value must be greater than 0.", "Invalid Value", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Return False
@@ -181,11 +195,11 @@ Public Class RegressionGraphParameters
                     MessageBox.Show("The maximum Y axis value must be greater than 0.", "Invalid Value", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Return False
                 End If
+            End If
 
-                If Not CDbl(ntbYAxisMaximum.Text) > CDbl(ntbYAxisMinimum.Text) Then
-                    MessageBox.Show("The maximum Y axis value must be greater than the minimum X axis value.", "Invalid Value", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Return False
-                End If
+            If Not CDbl(ntbYAxisMaximum.Text) > CDbl(ntbYAxisMinimum.Text) Then
+                MessageBox.Show("The maximum Y axis value must be greater than the minimum X axis value.", "Invalid Value", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Return False
             End If
         End If
 
