@@ -6,8 +6,8 @@ Public Class RegressionParameters
         lbGrouping.Items.Clear()
         lbGrouping.Items.Add("None")
         lbGrouping.SelectedIndex = 0
-        ' Blast IDs must be loaded before groups so "Blast ID" lands at index 1 and "Group Name"
-        ' at index 2, which are the indices btnOK_Click checks.
+        ' Blast IDs are loaded before groups so "Blast ID" is listed ahead of "Group Name";
+        ' btnOK_Click checks the selected item by its text.
         setupBlastIDGrid()
         setupGroupGrid()
 
@@ -131,7 +131,7 @@ Public Class RegressionParameters
             End If
         Next
 
-        If lbGrouping.SelectedIndex = 0 Or (lbGrouping.SelectedIndex = 2 And groupSelected) Or (lbGrouping.SelectedIndex = 1 And blastSelected) Then
+        If lbGrouping.SelectedIndex = 0 Or (lbGrouping.SelectedItem = "Group Name" And groupSelected) Or (lbGrouping.SelectedItem = "Blast ID" And blastSelected) Then
             RegressionFunctions.groupBy = lbGrouping.SelectedItem
             Dim minDs, maxDs, minPPV, maxPPV As Single
             ' Empty boxes leave these defaults, so the range is open at that end.
