@@ -27,6 +27,7 @@ Public Class RenameFiles
 
     Private Sub OK_Button_Click(sender As Object, e As EventArgs) Handles OK_Button.Click
         sharedVariables.summary = New Dictionary(Of String, String)
+        If String.IsNullOrWhiteSpace(tbFolder.Text) Then Exit Sub
         Dim folderList As New List(Of String)
         If cbSubfolders.Checked Then
             ' tbFolder must name an existing folder, since GetDirectories throws on empty text.
@@ -46,6 +47,7 @@ Public Class RenameFiles
             ' only.
             ProgressBar1.Value = 0
             ProgressBar1.Maximum = filesInfo.Count
+            ProgressBar1.Step = 1
             For Each file As String In filesInfo
                 lblStatus.Text = "Reading File: " & file
                 Dim fileBytes As Byte() = My.Computer.FileSystem.ReadAllBytes(file)
