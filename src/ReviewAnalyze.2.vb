@@ -104,8 +104,9 @@ Partial Public Class ReviewAnalyze
             ' overwrite stays True unless the destination already has a file of that name.
             If My.Computer.FileSystem.FileExists(thisSubFolder & "\" & dgvRecords.Rows(i).Cells("Record").Value) Then
                 Dim msg As String = "The record " & dgvRecords.Rows(i).Cells("Record").Value & " already exists in the destination folder. Overwrite this record?"
-                ' Invoke runs showMessage on the UI thread and blocks until it returns.
-                Me.Invoke(New myDelegate(AddressOf showMessage), msg, overwrite)
+                ' This runs on the UI thread, so showMessage is called directly and its ByRef answer
+                ' reaches overwrite (Invoke would write it into its own argument array).
+                showMessage(msg, overwrite)
             End If
 
 
