@@ -201,13 +201,13 @@ Partial Public Class ReviewAnalyze
 
                 'Load Advanced Records table
                 advancedDT = New DataTable
-                Dim advancedConnect As New SQLiteConnection With {
+                Using advancedConnect As New SQLiteConnection With {
                     .ConnectionString = "Data Source=" & My.Settings.PreferencesDatabase & ";Version=3;"
                 }
 
                 ' Only rows with Inactive=0 are loaded into advancedDT, which is rebuilt on every
                 ' advanced load.
-                Dim advancedCommand As New SQLiteCommand("SELECT * FROM Advanced WHERE Inactive=0", advancedConnect) With {
+                Using advancedCommand As New SQLiteCommand("SELECT * FROM Advanced WHERE Inactive=0", advancedConnect) With {
                     .Connection = advancedConnect
                 }
 
@@ -218,6 +218,8 @@ Partial Public Class ReviewAnalyze
                 End Using
 
                 advancedConnect.Close()
+                End Using
+                End Using
             Else
                 tsmiGraphPeaks.Enabled = True
                 tsbGraphPeaks.Enabled = True
