@@ -233,8 +233,8 @@ Partial Public Class ReviewAnalyze
             sz = New Size(pbReview.Width, pbReview.Height)
         End If
 
-        ' myImage is always a new white bitmap, even when nothing is drawn or drawing fails, and
-        ' the caller keeps the bitmap.
+        ' myImage starts as a new white bitmap and is set to Nothing when the waveform or
+        ' histogram data cannot be read or drawing fails. Otherwise the caller keeps the bitmap.
         myImage = New Bitmap(sz.Width, sz.Height)
         Using g As Graphics = Graphics.FromImage(myImage)
             g.Clear(Color.White)
@@ -246,6 +246,8 @@ Partial Public Class ReviewAnalyze
                     If wave IsNot Nothing Then
                         getPeakPointers(wave, summary)
                         drawThumbnail(myImage, g, wave)
+                    Else
+                        myImage = Nothing
                     End If
                 ElseIf LCase(file).Contains(".cal") Or LCase(file).Contains(".procal") Then
                     waveCal = MSIIICal(bytes)
@@ -255,6 +257,8 @@ Partial Public Class ReviewAnalyze
                     If MSIIIHistogram(bytes) Then
                         getPeakHstPointers()
                         drawThumbnail(myImage, g, histogram)
+                    Else
+                        myImage = Nothing
                     End If
                 ElseIf LCase(file).Contains(".dtb") Then
                     getWaveformData(LCase(file), bytes)
@@ -284,6 +288,7 @@ Partial Public Class ReviewAnalyze
                     drawThumbnail(myImage, g, wave)
                 End If
             Catch ex As Exception
+                myImage = Nothing
                 MessageBox.Show(ex.Message, "Program Error - ReviewAnalyze.drawImage", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
