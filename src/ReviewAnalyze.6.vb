@@ -150,11 +150,12 @@ Partial Public Class ReviewAnalyze
         Dim choice As DialogResult = MessageBox.Show(msg, "Replace Record", MessageBoxButtons.YesNoCancel, _
                                         MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
 
-        ' Yes leaves doProcess as passed in (True), No skips only this record, and Cancel only
-        ' sets cancelProcess, which the worker loop checks at the top of its next pass.
+        ' Yes leaves doProcess as passed in (True), No skips only this record, and Cancel skips
+        ' this record and sets cancelProcess, which the worker loop checks at the top of its next pass.
         If choice = Windows.Forms.DialogResult.No Then
             doProcess = False
         ElseIf choice = Windows.Forms.DialogResult.Cancel Then
+            doProcess = False
             cancelProcess = True
         End If
     End Sub
@@ -191,6 +192,7 @@ Partial Public Class ReviewAnalyze
         Else
             lblStatus.Text = "Status: Process Canceled"
         End If
+        cancelProcess = False
         pbProgress.Value = 0
         ' The selection and the file list are rebuilt from the data folder after rows were removed
         ' or files changed.
@@ -303,7 +305,7 @@ Partial Public Class ReviewAnalyze
                             DuplicateFile.Dispose()
                         End If
 
-                        If doAll = Windows.Forms.DialogResult.Yes Then
+                        If (doAll = Windows.Forms.DialogResult.Yes) Or Not My.Computer.FileSystem.FileExists(newFile) Then
                             lblStatus.Text = "Status: Writing text file for " & drwVisible.Cells("Record").Value
                             pbProgress.Value += 1
                             ' DoEvents lets the status label and progress bar repaint while the
@@ -368,7 +370,7 @@ Partial Public Class ReviewAnalyze
                             DuplicateFile.Dispose()
                         End If
 
-                        If doAll = Windows.Forms.DialogResult.Yes Then
+                        If (doAll = Windows.Forms.DialogResult.Yes) Or Not My.Computer.FileSystem.FileExists(newFile) Then
                             pbProgress.Value += 1
                             lblStatus.Text = "Status: Writing text file for " & drwVisible.Cells("Record").Value
                             My.Application.DoEvents()
@@ -378,8 +380,10 @@ Partial Public Class ReviewAnalyze
                                 setWholeRecordWindow()
                                 If summary("Type") = "Waveform" Then
                                     getWaveformData(LCase(drwVisible.Cells("Path").Value), binPrint)
-                                Else
+                                ElseIf summary("Type") = "Histogram" Then
                                     getHistogramData(LCase(drwVisible.Cells("Path").Value), binPrint)
+                                Else
+                                    Mini_Seis.getBarData(binPrint)
                                 End If
 
                                 Dim xtwSettings As New XmlWriterSettings()
@@ -387,9 +391,13 @@ Partial Public Class ReviewAnalyze
 
                                 ' Each record gets its own indented XML file at newFile.
                                 Dim xtwData As XmlWriter = XmlWriter.Create(newFile, xtwSettings)
-                                writeXMLHeader(xtwData, newFile, drwVisible.Cells("Path").Value)
+                                Try
+                                    writeXMLHeader(xtwData, newFile, drwVisible.Cells("Path").Value)
 
-                                writeData(xtwData, drwVisible.Cells("Path").Value, drwVisible.Cells("Path").Value, Nothing, drwVisible.Cells("Status").Value, "XML")
+                                    writeData(xtwData, drwVisible.Cells("Path").Value, drwVisible.Cells("Path").Value, Nothing, drwVisible.Cells("Status").Value, "XML")
+                                Finally
+                                    xtwData.Close()
+                                End Try
                             End If
                         ElseIf (doAll = Windows.Forms.DialogResult.Cancel) Then
                             Exit For
