@@ -239,7 +239,11 @@ Partial Public Class ReviewAnalyze
                 Dim temp As Image = Nothing
 
                 drawImage(myData, "Review", dgvRecords.CurrentRow.Cells("Path").Value, temp)
+                Dim oldImage As Image = pbReview.BackgroundImage
                 pbReview.BackgroundImage = temp
+                If (oldImage IsNot Nothing) Then
+                    oldImage.Dispose()
+                End If
             Else
                 pbReview.BackgroundImage = Nothing
             End If
