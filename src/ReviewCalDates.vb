@@ -25,8 +25,12 @@ Public Class ReviewCalDates
                 s = s.Replace(vbCrLf, "")
                 ' The stripped reply is DDMMYYYY. For example, "15032021" gives day 15, month 3,
                 ' year 2021, shown as a short date in the current culture. A reply that is not all
-                ' digits throws here.
-                lblSeis1CalDate.Text = (DateSerial(CInt(s.Substring(4)), CInt(s.Substring(2, 2)), CInt(s.Substring(0, 2))).ToString("d"))
+                ' digits is shown as invalid.
+                Try
+                    lblSeis1CalDate.Text = (DateSerial(CInt(s.Substring(4)), CInt(s.Substring(2, 2)), CInt(s.Substring(0, 2))).ToString("d"))
+                Catch ex As Exception
+                    lblSeis1CalDate.Text = "Invalid Data"
+                End Try
             ElseIf s = "Timeout" Then
                 lblSeis1CalDate.Text = "Data Timeout"
             ElseIf s = "Closed" Then
@@ -43,7 +47,11 @@ Public Class ReviewCalDates
                 s = s.Replace(vbCr, "")
                 s = s.Replace(vbLf, "")
                 s = s.Replace(vbCrLf, "")
-                lblAir1CalDate.Text = (DateSerial(CInt(s.Substring(4)), CInt(s.Substring(2, 2)), CInt(s.Substring(0, 2))).ToString("d"))
+                Try
+                    lblAir1CalDate.Text = (DateSerial(CInt(s.Substring(4)), CInt(s.Substring(2, 2)), CInt(s.Substring(0, 2))).ToString("d"))
+                Catch ex As Exception
+                    lblAir1CalDate.Text = "Invalid Data"
+                End Try
             ElseIf s = "Timeout" Then
                 lblAir1CalDate.Text = "Data Timeout"
             ElseIf s = "Closed" Then
@@ -62,7 +70,11 @@ Public Class ReviewCalDates
                 ' DDMMYYYY slicing applies.
                 s = s.Replace("Sensor 1: ", "")
                 s = s.Replace(" ", "")
-                lblSeis1CalDate.Text = (DateSerial(CInt(s.Substring(4)), CInt(s.Substring(2, 2)), CInt(s.Substring(0, 2))).ToString("d"))
+                Try
+                    lblSeis1CalDate.Text = (DateSerial(CInt(s.Substring(4)), CInt(s.Substring(2, 2)), CInt(s.Substring(0, 2))).ToString("d"))
+                Catch ex As Exception
+                    lblSeis1CalDate.Text = "Invalid Data"
+                End Try
             ElseIf s = "Timeout" Then
                 lblSeis1CalDate.Text = "Data Timeout"
             ElseIf s = "Closed" Then
@@ -80,7 +92,11 @@ Public Class ReviewCalDates
                 s = s.Replace(vbCrLf, "")
                 s = s.Replace("Sensor 1: ", "")
                 s = s.Replace(" ", "")
-                lblAir1CalDate.Text = (DateSerial(CInt(s.Substring(4)), CInt(s.Substring(2, 2)), CInt(s.Substring(0, 2))).ToString("d"))
+                Try
+                    lblAir1CalDate.Text = (DateSerial(CInt(s.Substring(4)), CInt(s.Substring(2, 2)), CInt(s.Substring(0, 2))).ToString("d"))
+                Catch ex As Exception
+                    lblAir1CalDate.Text = "Invalid Data"
+                End Try
             ElseIf s = "Timeout" Then
                 lblAir1CalDate.Text = "Data Timeout"
             ElseIf s = "Closed" Then
@@ -98,7 +114,11 @@ Public Class ReviewCalDates
                 s = s.Replace(vbCrLf, "")
                 s = s.Replace("Sensor 2: ", "")
                 s = s.Replace(" ", "")
-                lblSeis2CalDate.Text = (DateSerial(CInt(s.Substring(4)), CInt(s.Substring(2, 2)), CInt(s.Substring(0, 2))).ToString("d"))
+                Try
+                    lblSeis2CalDate.Text = (DateSerial(CInt(s.Substring(4)), CInt(s.Substring(2, 2)), CInt(s.Substring(0, 2))).ToString("d"))
+                Catch ex As Exception
+                    lblSeis2CalDate.Text = "Invalid Data"
+                End Try
             ElseIf s = "Timeout" Then
                 lblSeis2CalDate.Text = "Data Timeout"
             ElseIf s = "Closed" Then
@@ -116,7 +136,11 @@ Public Class ReviewCalDates
                 s = s.Replace(vbCrLf, "")
                 s = s.Replace("Sensor 2: ", "")
                 s = s.Replace(" ", "")
-                lblAir2CalDate.Text = (DateSerial(CInt(s.Substring(4)), CInt(s.Substring(2, 2)), CInt(s.Substring(0, 2))).ToString("d"))
+                Try
+                    lblAir2CalDate.Text = (DateSerial(CInt(s.Substring(4)), CInt(s.Substring(2, 2)), CInt(s.Substring(0, 2))).ToString("d"))
+                Catch ex As Exception
+                    lblAir2CalDate.Text = "Invalid Data"
+                End Try
             ElseIf s = "Timeout" Then
                 lblAir2CalDate.Text = "Data Timeout"
             ElseIf s = "Closed" Then
@@ -153,10 +177,16 @@ Public Class ReviewCalDates
         Do
             Try
                 byteCount = MainForm.stream.Read(inData, 0, inData.Length)
+                If byteCount = 0 Then
+                    Return "Closed"
+                End If
                 fullString = fullString & System.Text.Encoding.GetEncoding(28591).GetString(inData, 0, byteCount)
-                ' Returns once at least 8 characters have built up over one or more reads, the
-                ' length of a DDMMYYYY date. It does not wait for a line ending.
-                If fullString.Length >= 8 Then
+                ' Returns once at least 8 characters after any "Sensor n:" prefix have built up over
+                ' one or more reads, the length of a DDMMYYYY date. It does not wait for a line ending.
+                Dim datePart As String = fullString
+                If datePart.Contains(":") Then datePart = datePart.Substring(datePart.IndexOf(":") + 1)
+                datePart = datePart.Replace(vbCr, "").Replace(vbLf, "").Replace(" ", "")
+                If datePart.Length >= 8 Then
                     Return fullString
                 End If
             Catch ex As Exception
