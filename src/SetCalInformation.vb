@@ -220,6 +220,7 @@ Public Class SetCalInformation
         Do
             Try
                 Dim numbytes As Integer = MainForm.stream.Read(bytes, 0, bytes.Length)
+                If numbytes = 0 Then Return ("Closed")
 
                 Incoming = Incoming & System.Text.Encoding.GetEncoding(28591).GetString(bytes, 0, numbytes)
                 ' Carriage returns are stripped before matching, so the reply accumulates across
