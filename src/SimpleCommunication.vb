@@ -66,7 +66,7 @@ Public Class SimpleCommunication
 
     Private Sub dgvEvents_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvEvents.CellContentClick
         ' Flips the stored value between 1 and 0, matching TrueValue and FalseValue above.
-        If e.ColumnIndex = 0 Then dgvEvents.Rows(e.RowIndex).Cells("Selected").Value = 1 - dgvEvents.Rows(e.RowIndex).Cells("Selected").Value
+        If e.ColumnIndex = 0 AndAlso e.RowIndex >= 0 Then dgvEvents.Rows(e.RowIndex).Cells("Selected").Value = 1 - dgvEvents.Rows(e.RowIndex).Cells("Selected").Value
     End Sub
 
     Private Sub tsbSelectAll_Click(sender As Object, e As EventArgs) Handles tsbSelectAll.Click
@@ -347,7 +347,7 @@ Public Class SimpleCommunication
         Loop While response.Length <= 0 And Not retries = My.Settings.Retries
 
         ' NoResponse also sets cancel, so the run reports as cancelled.
-        If retries = My.Settings.Retries Then
+        If retries = My.Settings.Retries And response.Length <= 0 Then
             'Could not connect to instrument. End downloadsub.
             MSIIIbwDownload.ReportProgress(0, "NoResponse")
         ElseIf response.Length > 0 Then
@@ -384,7 +384,7 @@ Public Class SimpleCommunication
                                 MSIIIbwDownload.ReportProgress(dgvEvents.Rows(n).Cells("Event").Value, "Failed")
                                 Dim action As DialogResult = MessageBox.Show("The download of event " & dgvEvents.Rows(n).Cells("Event").Value & " failed. Do you want to turn off compression and try again?", "Download Failed", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                                 If action = Windows.Forms.DialogResult.Cancel Then
-                                    Communication.cancel = True
+                                    cancel = True
                                     Exit For
                                 ElseIf action = Windows.Forms.DialogResult.No Then
                                     Exit Do
