@@ -249,7 +249,7 @@ Partial Public Class WriteTextXML
                                         xmlWR.WriteElementString("Channel7", wave(7, ii).ToString(sharedVariables.channel7Precision))
                                     End If
                                     If sharedVariables.channel8Name.Length > 0 And My.Settings.ShowChannel8 And Not Convert.ToBoolean(sharedVariables.summary.Item("AirOff")) Then
-                                        xmlWR.WriteElementString("Channel8", wave(8, ii).ToString(sharedVariables.channel8Precision))
+                                        xmlWR.WriteElementString("Channel8", wave(4, ii).ToString(sharedVariables.channel8Precision))
                                     End If
                                 End If
                             Else
@@ -270,6 +270,8 @@ Partial Public Class WriteTextXML
             End With
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Program Error - writeTextXML.writeWaveformXMLData", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            If xmlWR IsNot Nothing Then xmlWR.Close()
         End Try
     End Sub
 
