@@ -115,9 +115,11 @@ Partial Public Class WriteTextXML
 
 
         Catch ex As Exception
-            ' The error is shown and not rethrown. The section and document are then left
-            ' unclosed, and the caller is not told.
+            ' The error is shown and not rethrown; Finally closes the writer, which ends the
+            ' section and document still open.
             MessageBox.Show(ex.Message, "Program Error - writeTextXML.writeAnalysisXMLData", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            If xmlWR IsNot Nothing Then xmlWR.Close()
         End Try
     End Sub
     ''' <summary>
