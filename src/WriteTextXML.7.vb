@@ -267,7 +267,7 @@ Partial Public Class WriteTextXML
                             xmlWR.WriteEndElement()
                         Next
                     End If
-                    If CDbl(summary("Samples")) > 4 Then
+                    If CDbl(summary("Channels")) > 4 Then
                         If channel5Name.Length > 0 And My.Settings.ShowChannel5 Then
                             For i As Integer = windowLeft To windowRight
                                 xmlWR.WriteStartElement("Channel5")
