@@ -11,16 +11,16 @@ Public Class Filter
         ElseIf filterType = "Band Pass" Then
             rbBandPass.Checked = True
         End If
-        ' Every stored value is shown, including zeros written for blank boxes, so a reopened
-        ' dialog shows "0" and that box then counts as filled in getFilters.
-        ntbAcousticLowPass.Text = filterAcousticLowPass
-        ntbSeismicLowPass.Text = filterSeismicLowPass
-        ntbAcousticHighPass.Text = filterAcousticHighPass
-        ntbSeismicHighPass.Text = filterSeismicHighPass
-        ntbAcousticBandPassLow.Text = filterAcousticBandPassLow
-        ntbAcousticBandPassHigh.Text = filterAcousticBandPassHigh
-        ntbSeismicBandPassLow.Text = filterSeismicBandPassLow
-        ntbSeismicBandPassHigh.Text = filterSeismicBandPassHigh
+        ' Zeros written for blank boxes are left blank, so a reopened dialog does not
+        ' count those boxes as filled in getFilters.
+        If filterAcousticLowPass <> 0 Then ntbAcousticLowPass.Text = filterAcousticLowPass
+        If filterSeismicLowPass <> 0 Then ntbSeismicLowPass.Text = filterSeismicLowPass
+        If filterAcousticHighPass <> 0 Then ntbAcousticHighPass.Text = filterAcousticHighPass
+        If filterSeismicHighPass <> 0 Then ntbSeismicHighPass.Text = filterSeismicHighPass
+        If filterAcousticBandPassLow <> 0 Then ntbAcousticBandPassLow.Text = filterAcousticBandPassLow
+        If filterAcousticBandPassHigh <> 0 Then ntbAcousticBandPassHigh.Text = filterAcousticBandPassHigh
+        If filterSeismicBandPassLow <> 0 Then ntbSeismicBandPassLow.Text = filterSeismicBandPassLow
+        If filterSeismicBandPassHigh <> 0 Then ntbSeismicBandPassHigh.Text = filterSeismicBandPassHigh
     End Sub
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
