@@ -53,7 +53,7 @@ Partial Public Class WriteTextXML
 
 								End If
 								If sharedVariables.channel3Name.Length > 0 And My.Settings.ShowChannel3 Then
-									SW.Write(delimiter & sharedVariables.histogram(3, i).ToString(sharedVariables.channel4Precision))
+									SW.Write(delimiter & sharedVariables.histogram(3, i).ToString(sharedVariables.channel3Precision))
 									SW.Write(delimiter & sharedVariables.hstHz(3, i).ToString("F1"))
 								End If
 								' AirOff suppresses the acoustic rows (0 and 4) in every mode.
@@ -151,7 +151,7 @@ Partial Public Class WriteTextXML
 					wr.Write(delimiter & sharedVariables.hstHz(3, i).ToString("F1"))
 				ElseIf channel = "1-3 VS" And My.Settings.SaveAsVS1 Then
 						' VS values come from row 0 of vs and have no frequency column.
-						wr.WriteLine(delimiter & sharedVariables.vs(0, i).ToString(My.Settings.SeismicPrecision))
+						wr.Write(delimiter & sharedVariables.vs(0, i).ToString(My.Settings.SeismicPrecision))
 				ElseIf channel = "Acoustic #2" And My.Settings.SaveASAcoustic2 And Not Convert.ToBoolean(sharedVariables.summary("AirOff")) _
 					And sharedVariables.summary.ContainsKey("MaxA2") Then
 					If My.Settings.AcousticUnits = "dB" Then
@@ -169,8 +169,8 @@ Partial Public Class WriteTextXML
 				ElseIf channel = "Transverse #2" And My.Settings.SaveAsTransverse2 And sharedVariables.summary.ContainsKey("MaxT2") Then
 					wr.Write(delimiter & sharedVariables.histogram(7, i).ToString(My.Settings.SeismicPrecision))
 					wr.Write(delimiter & sharedVariables.hstHz(7, i).ToString("F1"))
-				ElseIf channel = "3-5 VS" And My.Settings.SaveAsVS2 And sharedVariables.summary.ContainsKey("MaxVS2") Then
-						wr.WriteLine(delimiter & sharedVariables.vs(1, i).ToString(My.Settings.SeismicPrecision))
+				ElseIf channel = "5-7 VS" And My.Settings.SaveAsVS2 And sharedVariables.summary.ContainsKey("MaxVS2") Then
+						wr.Write(delimiter & sharedVariables.vs(1, i).ToString(My.Settings.SeismicPrecision))
 				End If
 			End If
 		Catch ex As Exception
@@ -237,7 +237,7 @@ Partial Public Class WriteTextXML
 							If sharedVariables.channel4Name.Length > 0 And My.Settings.ShowChannel4 And
 										Not Convert.ToBoolean(sharedVariables.summary("AirOff")) Then
 								.WriteStartElement("Channel4")
-								.WriteElementString("Amp", sharedVariables.histogram(0, i).ToString(sharedVariables.channel1Precision))
+								.WriteElementString("Amp", sharedVariables.histogram(0, i).ToString(sharedVariables.channel4Precision))
 								.WriteElementString("Hz", sharedVariables.hstHz(0, i).ToString("F1"))
 								.WriteEndElement()
 							End If
