@@ -10,17 +10,17 @@ Partial Public Class WriteTextXML
                 With sw
                     If status.Contains("Okay") Then
                         .WriteLine()
-                        .WriteLine("Date And Time" & delimiter & "Acoustic(" & My.Settings.AcousticUnits & ")" & delimiter & "PPV(" & My.Settings.SeismicUnits & ")" & delimiter & "Vector Sum(" & My.Settings.SeismicUnits & ")")
+                        .WriteLine("Date And Time" & delimiter & "Acoustic(" & My.Settings.AcousticUnits & ")" & If(My.Settings.BGShowSeismic, delimiter & "PPV(" & My.Settings.SeismicUnits & ")", "") & If(My.Settings.BGShowVS, delimiter & "Vector Sum(" & My.Settings.SeismicUnits & ")", ""))
                         Dim samples As Integer = summary("Samples")
                         ' When Samples is zero or less, only the header line is written.
                         For s As Integer = 1 To samples
                             ' Each row is stamped RecordDate plus s times Interval seconds. With
                             ' an Interval of 60, sample 3 is 180 s after RecordDate.
                             .Write(DateAdd("s", s * CInt(summary("Interval")), CDate(summary("RecordDate"))))
-                            ' The value goes through getdBValue only when the units are dB and the
-                            ' acoustic display is on. Otherwise the raw value is written with
+                            ' The value goes through getdBValue whenever the units are dB.
+                            ' Otherwise the raw value is written with
                             ' AcousticPrecision, so every row carries an acoustic column.
-                            If My.Settings.AcousticUnits = "dB" And My.Settings.BGShowAcoustic = True Then
+                            If My.Settings.AcousticUnits = "dB" Then
                                 .Write(delimiter & CStr(getdBValue(summary, histogram(0, s))))
                             Else
                                 .Write(delimiter & histogram(0, s).ToString(My.Settings.AcousticPrecision))
