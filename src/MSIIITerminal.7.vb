@@ -99,6 +99,7 @@ Partial Public Class MSIIITerminal
                     Return "Cancel"
                 End If
                 byteCount = MainForm.stream.Read(message, 0, message.Length)
+                If byteCount = 0 Then Return "Closed"
                 sentence = sentence & System.Text.Encoding.GetEncoding(28591).GetString(message, 0, byteCount)
 
                 If (s.Contains("SM") And sentence.Contains(vbCr) = True) Then
