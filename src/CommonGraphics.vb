@@ -15,7 +15,7 @@ Partial Public Class CommonGraphics
         ' A missing logo file draws nothing, as does a LogoPosition that matches none of the
         ' cases.
         If My.Computer.FileSystem.FileExists(My.Settings.LogoPath) Then
-            Dim logo As Image = Image.FromFile(My.Settings.LogoPath)
+            Using logo As Image = Image.FromFile(My.Settings.LogoPath)
             ' Size in pixels at 96 per inch, scaled by resolution; e.g. 2 in at resolution 1 gives
             ' 192, and 5 cm gives 5 * 96 / 2.54 ≈ 189. The Integer assignment rounds the result.
             Dim logoWidth As Integer = My.Settings.LogoWidth * 96 / unit * resolution
@@ -63,6 +63,7 @@ Partial Public Class CommonGraphics
                     g.DrawImage(logo, locationX, locationY, logoWidth, logoHeight)
 
             End Select
+            End Using
 
         End If
 
