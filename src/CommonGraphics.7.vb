@@ -58,7 +58,7 @@ Partial Public Class CommonGraphics
                 drawAmplitudeAxis(g, channelZero, leftMargin, channelOffset, (leftMargin + channelWidth), aScale, 4)
                 g.DrawString("A #2", graphFont, aBrush, leftMargin + (5 * resolution), channelZero - g.MeasureString("A", graphFont).Height, sf)
                 drawChannel(g, wave, 4, aScale, channelZero, channelWidth, channelOffset, My.Settings.WFColorAcoustic2, summary("APointer2"), leftMargin, False)
-                If processType <> 5 Then drawCalibration(g, waveCal, channelZero, channelOffset, summary("CalSamples"), 4, CInt(width - (50 * resolution)), width, graphFont, aBrush)
+                If processType <> 5 And Not CBool(summary("AWeighted")) Then drawCalibration(g, waveCal, channelZero, channelOffset, summary("CalSamples"), 4, CInt(width - (50 * resolution)), width, graphFont, aBrush)
                 channelZero += 2 * channelOffset
             ElseIf channelName = "Radial #2" And My.Settings.WFShowRadial2 And summary.ContainsKey("MaxR2") Then
                 aBrush = New SolidBrush(My.Settings.WFColorRadial2)
