@@ -101,12 +101,12 @@ Partial Public Class CommonGraphics
             End If
 
             ' Half the height of one channel band, passed back through the ByRef argument. For
-            ' example, maxYZero 400, maxYLocation 100 and divisor 3 give 300 / 6 = 50, so each
+            ' example, maxYZero 400, yLocation 100 and divisor 3 give 300 / 6 = 50, so each
             ' band is 100 tall.
-            channelOffset = (maxYZero - maxYLocation) / (2 * divisor)
+            channelOffset = (maxYZero - yLocation) / (2 * divisor)
 
-            ' The first channel is centred half a band below the top.
-            Dim channelYLocation As Single = maxYLocation + channelOffset
+            ' The first channel is centred half a band below the title.
+            Dim channelYLocation As Single = yLocation + channelOffset
             ' This leaves 50 units, scaled by resolution, on the right. Process type 5 uses the
             ' full width instead.
             Dim graphWidth As Integer = CInt(width - (50 * resolution) - leftMargin)
