@@ -459,7 +459,9 @@ Public Module CommonAnalyses
                 Else
                     text = value.ToString(My.Settings.SeismicPrecision) & " " & My.Settings.SeismicUnits
                 End If
-                g.DrawString(names(row) & " RMS: " & text, My.Settings.FontGraph, New SolidBrush(rowColor(row)), width, y, sf)
+                Using rowBrush As New SolidBrush(rowColor(row))
+                    g.DrawString(names(row) & " RMS: " & text, My.Settings.FontGraph, rowBrush, width, y, sf)
+                End Using
                 y += g.MeasureString("I", My.Settings.FontGraph).Height
             Next
         End Using

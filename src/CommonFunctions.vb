@@ -810,11 +810,12 @@ Public Module CommonFunctions
                 Dim rows() As DataRow = dsCurves.Tables("Titles").Select("Criteria='" & My.Settings.WFCurvesSelectedItem.Replace("'", "''") & "'")
                 Dim title As String = "Velocity vs. Frequency"
                 If rows.Length > 0 Then title &= " (" & rows(0)("Title") & ")"
-                Using sf As New StringFormat
+                Using sf As New StringFormat, titleBrush As New SolidBrush(My.Settings.FontGraphColor)
                     sf.Alignment = StringAlignment.Center
-                    g.DrawString(title, titleFont, New SolidBrush(My.Settings.FontGraphColor), (leftMargin + width - rightMargin) / 2, barTop, sf)
+                    g.DrawString(title, titleFont, titleBrush, (leftMargin + width - rightMargin) / 2, barTop, sf)
                 End Using
                 barTop += g.MeasureString("I", titleFont).Height
+                titleFont.Dispose()
 
                 ' The curves of each histogram channel shown, side by side.
                 initializeAnalysis()

@@ -251,6 +251,7 @@ Partial Public Class CommonGraphics
             ' curves can start below it.
             g.DrawLine(Pens.Black, leftMargin, footerHeight, width, footerHeight)
 
+            notesFont.Dispose()
             ' The return is inside the Using block, so sf is still disposed.
             Return footerHeight
 
@@ -306,22 +307,22 @@ Partial Public Class CommonGraphics
             ' Channel 4, and any number outside 1–3 and 5–7, gets no title and no data, only the
             ' axes.
             If channel = 1 Then
-                fontBrush = New SolidBrush(My.Settings.WFColorRadial)
+                fontBrush.Color = My.Settings.WFColorRadial
                 g.DrawString("R", graphFont, fontBrush, iWidth + iHeight / 2, graphHeight, sf)
             ElseIf channel = 2 Then
-                fontBrush = New SolidBrush(My.Settings.WFColorVertical)
+                fontBrush.Color = My.Settings.WFColorVertical
                 g.DrawString("V", graphFont, fontBrush, iWidth + iHeight / 2, graphHeight, sf)
             ElseIf channel = 3 Then
-                fontBrush = New SolidBrush(My.Settings.WFColorTransverse)
+                fontBrush.Color = My.Settings.WFColorTransverse
                 g.DrawString("T", graphFont, fontBrush, iWidth + iHeight / 2, graphHeight, sf)
             ElseIf channel = 5 Then
-                fontBrush = New SolidBrush(My.Settings.WFColorRadial)
+                fontBrush.Color = My.Settings.WFColorRadial
                 g.DrawString("R #2", graphFont, fontBrush, iWidth + iHeight / 2, graphHeight, sf)
             ElseIf channel = 6 Then
-                fontBrush = New SolidBrush(My.Settings.WFColorVertical)
+                fontBrush.Color = My.Settings.WFColorVertical
                 g.DrawString("V #2", graphFont, fontBrush, iWidth + iHeight / 2, graphHeight, sf)
             ElseIf channel = 7 Then
-                fontBrush = New SolidBrush(My.Settings.WFColorTransverse)
+                fontBrush.Color = My.Settings.WFColorTransverse
                 g.DrawString("T #2", graphFont, fontBrush, iWidth + iHeight / 2, graphHeight, sf)
             End If
 
@@ -361,6 +362,9 @@ Partial Public Class CommonGraphics
                 drawCurveData(e, g, maxYLocation, My.Settings.WFColorTransverse2, iHeight, maxGraphHeight, sharedVariables.analysisDT(7), iWidth, graphHeight, xScale, _
                               selectedCurve, curvesStart, curvesEnd, "T #2")
             End If
+            fontBrush.Dispose()
+            R_Font.Dispose()
+            notesFont.Dispose()
         End Using
     End Sub
     ' draw the RVT curves all in the same graph box
@@ -433,6 +437,9 @@ Partial Public Class CommonGraphics
             drawCurvesTogetherOrder(My.Settings.Channel9, e, g, maxYLocation, iHeight, maxGraphHeight, iWidth, graphHeight, xScale, selectedCurve, curvesStart, curvesEnd)
             drawCurvesTogetherOrder(My.Settings.Channel10, e, g, maxYLocation, iHeight, maxGraphHeight, iWidth, graphHeight, xScale, selectedCurve, curvesStart, curvesEnd)
 
+            fontBrush.Dispose()
+            R_Font.Dispose()
+            notesFont.Dispose()
         End Using
     End Sub
 End Class
