@@ -171,6 +171,7 @@ Partial Public Class Preferences
         sqliteConn.Open()
         daHeadings.SelectCommand = sqliteCmd
         daHeadings.Fill(dsPreferences, "Headings")
+        sqliteConn.Close()
         bsHeadings.DataSource = dsPreferences.Tables("Headings")
         ' The builder is not used again, but while it lives it supplies the insert, update and
         ' delete commands that daHeadings.Update needs, built from the SELECT. OverwriteChanges
@@ -317,6 +318,7 @@ Partial Public Class Preferences
         }
         daRemote.SelectCommand = sqliteCmd
         daRemote.Fill(dsPreferences, "Remote")
+        sqliteConn.Close()
         bsRemote.DataSource = dsPreferences.Tables("Remote")
         ' Same as for headings: this supplies daRemote's write commands, with key-only matching.
         Dim custCB As New SQLiteCommandBuilder(daRemote) With {

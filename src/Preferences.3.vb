@@ -547,6 +547,7 @@ Partial Public Class Preferences
 
             daAdvanced.SelectCommand = prefCmd
             daAdvanced.Fill(dsPreferences, "Advanced")
+            prefConn.Close()
 
             bsAdvanced.DataSource = dsPreferences.Tables("Advanced")
 
