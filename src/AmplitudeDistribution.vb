@@ -377,6 +377,7 @@ Public Class AmplitudeDistribution
 
                     Using MS As New MemoryStream
                     bmp.Save(MS, Imaging.ImageFormat.Bmp)
+                    MS.Position = 0
                     Dim xImage As XImage = XImage.FromStream(MS)
                     XGFX.DrawImage(xImage, 0, 0, PDFPage.Width, PDFPage.Height)
 

@@ -805,8 +805,8 @@ Public Module CommonAnalyses
     End Sub
 
     Private Sub drawTitle(g As Graphics, title As String, maxYLocation As Single, leftMargin As Integer, width As Integer)
-        Using sf As New StringFormat With {.Alignment = StringAlignment.Center}
-            g.DrawString(title, New Font(My.Settings.FontGraph.FontFamily, My.Settings.FontGraph.Size, FontStyle.Bold), New SolidBrush(My.Settings.FontGraphColor), CSng((leftMargin + width) / 2), maxYLocation, sf)
+        Using sf As New StringFormat With {.Alignment = StringAlignment.Center}, titleFont As New Font(My.Settings.FontGraph.FontFamily, My.Settings.FontGraph.Size, FontStyle.Bold), titleBrush As New SolidBrush(My.Settings.FontGraphColor)
+            g.DrawString(title, titleFont, titleBrush, CSng((leftMargin + width) / 2), maxYLocation, sf)
         End Using
     End Sub
 

@@ -426,6 +426,7 @@ Public Class ListHstData
                     ' The bitmap is passed to PdfSharp through a memory stream and scaled to fill
                     ' the whole PDF page.
                     img.Save(ms, Imaging.ImageFormat.Bmp)
+                    ms.Position = 0
                     Dim xImage As PdfSharp.Drawing.XImage = PdfSharp.Drawing.XImage.FromStream(ms)
                     xgr.DrawImage(xImage, 0, 0, page.Width, page.Height)
                     ' Lets the marquee progress bar and status text repaint during a long export.
