@@ -191,6 +191,7 @@ Partial Public Class Analyze
         ' and Graphics.FromImage fails if it is still Nothing.
         CommonFunctions.setImageData(pageHeight, pageWidth, bitSize, docToPrint)
 
+        Using bitSize
         Using g As Graphics = Graphics.FromImage(bitSize)
             ' A new Bitmap is transparent black, so without this clear, the areas that are never
             ' drawn come out black in JPEG and transparent in PNG.
@@ -253,6 +254,7 @@ Partial Public Class Analyze
                 ' The bitmap goes through an in-memory BMP so PDFsharp can load it with
                 ' XImage.FromStream.
                 bitSize.Save(url, Imaging.ImageFormat.Bmp)
+                url.Position = 0
                 Dim image As PdfSharp.Drawing.XImage = PdfSharp.Drawing.XImage.FromStream(url)
                 ' The image is drawn across the whole page width and height, so it takes the
                 ' page's proportions whatever the bitmap's shape.
@@ -262,6 +264,7 @@ Partial Public Class Analyze
             Else
                 bitSize.Save(file, imageType)
             End If
+        End Using
         End Using
 
         Return "Okay"

@@ -293,6 +293,7 @@ Public Class CombineCurves
                     'clean up
                     doc.Close()
                 End Using
+                bmp.Dispose()
             End With
         End Using
     End Sub

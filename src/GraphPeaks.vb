@@ -225,11 +225,13 @@ Public Class GraphPeaks
                     Dim xGraphics As PdfSharp.Drawing.XGraphics = PdfSharp.Drawing.XGraphics.FromPdfPage(page)
                     Dim mstream As New System.IO.MemoryStream
                     bmp.Save(mstream, Imaging.ImageFormat.Bmp)
+                    mstream.Position = 0
                     Dim pdfImage As PdfSharp.Drawing.XImage = PdfSharp.Drawing.XImage.FromStream(mstream)
                     xGraphics.DrawImage(pdfImage, 0, 0, page.Width, page.Height)
                     doc.Save(.FileName)
                     doc.Close()
                 End Using
+                bmp.Dispose()
             End With
         End Using
     End Sub

@@ -562,6 +562,7 @@ Public Class ListCurvesData
                         Dim xgr As XGraphics = XGraphics.FromPdfPage(myPage)
                         Dim stream As New MemoryStream
                         img.Save(stream, Imaging.ImageFormat.Bmp)
+                        stream.Position = 0
                         Dim ximage As XImage = XImage.FromStream(stream)
                         xgr.DrawImage(ximage, 0, 0, myPage.Width, myPage.Height)
                         My.Application.DoEvents()
@@ -569,6 +570,7 @@ Public Class ListCurvesData
                     document.Save(.FileName)
                     document.Close()
                 End Using
+                img.Dispose()
                 ToolStripProgressBar1.Visible = False
                 tslStatus.Text = ""
             End With

@@ -661,6 +661,7 @@ Public Class PrintRecords
                     cancelPrint = False
                     ' One Graphics over one bitmap serves every page. Each page clears it first so
                     ' the previous drawing does not show through.
+                    Using myImage
                     Using g As Graphics = Graphics.FromImage(myImage)
                             For Each dgvr As DataGridViewRow In ReviewAnalyze.dgvRecords.Rows
                                 ' Once Cancel is clicked, the remaining rows are still looped over
@@ -877,6 +878,7 @@ Public Class PrintRecords
                                 End If
                             Next
                     End Using
+                    End Using
                     ' Resets the progress display once the loop finishes.
                     cntr = 0
                     bw.ReportProgress(0)
@@ -907,6 +909,7 @@ Public Class PrintRecords
         ' The bitmap is encoded as BMP, which is lossless, before PdfSharp reads it back as an
         ' XImage.
         myImage.Save(ms, ImageFormat.Bmp)
+        ms.Position = 0
         xImg = XImage.FromStream(ms)
         ' The image is stretched to the page size, so its shape follows the PDF page and not the
         ' bitmap.

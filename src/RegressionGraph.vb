@@ -398,11 +398,13 @@ Public Class RegressionGraph
                         Dim xgr As PdfSharp.Drawing.XGraphics = PdfSharp.Drawing.XGraphics.FromPdfPage(pdfPageTop)
                         Dim imgStream As New System.IO.MemoryStream
                         img.Save(imgStream, System.Drawing.Imaging.ImageFormat.Bmp)
+                        imgStream.Position = 0
                         Dim imgX As PdfSharp.Drawing.XImage = PdfSharp.Drawing.XImage.FromStream(imgStream)
                         xgr.DrawImage(imgX, 0, 0, pdfPageTop.Width, pdfPageTop.Height)
                         pdf.Save(dlg.FileName)
                         pdf.Close()
                     End Using
+                    img.Dispose()
                 End With
             End Using
         Catch ex As Exception

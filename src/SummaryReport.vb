@@ -292,6 +292,7 @@ Public Class SummaryReport
                     Dim xgr As PdfSharp.Drawing.XGraphics = PdfSharp.Drawing.XGraphics.FromPdfPage(page)
                     Dim ms As New IO.MemoryStream
                     img.Save(ms, Imaging.ImageFormat.Bmp)
+                    ms.Position = 0
                     Dim xImage As PdfSharp.Drawing.XImage = PdfSharp.Drawing.XImage.FromStream(ms)
                     xgr.DrawImage(xImage, 0, 0, page.Width, page.Height)
                     My.Application.DoEvents()
@@ -299,6 +300,7 @@ Public Class SummaryReport
                 doc.Save(dialogSave.FileName)
                 doc.Close()
             End Using
+            img.Dispose()
             ToolStripProgressBar1.Visible = False
             tslStatus.Text = ""
         End Using
