@@ -75,7 +75,11 @@ Partial Public Class Analyze
 
                 ' The bitmap stays assigned after the Using block disposes only the Graphics drawn
                 ' on it.
+                Dim oldImage As Image = pbAnalysis.Image
                 pbAnalysis.Image = locatorBitmap
+                If oldImage IsNot Nothing Then
+                    oldImage.Dispose()
+                End If
             End Using
         End If
     End Sub
