@@ -218,7 +218,9 @@ Partial Public Class Analyze
                      g.DrawString("No Data Available", noDataFont, Brushes.Black, pbAnalysis.Width / 2, pbAnalysis.Height / 2, drawFormat)
                   End Using
                End Using
+               Dim oldImage As Image = pbAnalysis.BackgroundImage
                pbAnalysis.BackgroundImage = objBitmap
+               If oldImage IsNot Nothing Then oldImage.Dispose()
             End Using
          End If
 
