@@ -43,9 +43,9 @@ Partial Public Class CommonGraphics
         ElseIf channelName = "Acoustic #2" And My.Settings.HIShowAcoustic2 And Not Convert.ToBoolean(summary.Item("AirOff")) And summary.ContainsKey("MaxA2") Then 'Show Acoustic
             sBrush = New SolidBrush(My.Settings.HIColorAcoustic2)
             If My.Settings.AcousticUnits = "dB" Then
-                g.DrawString("A: " & summary.Item("MaxdB2") & " dB @ " & summary.Item("AHz2") & " Hz (" & peakHstDateTime(4) & ")", graphFont, sBrush, xPoint, yPoint, sf)
+                g.DrawString("A #2: " & summary.Item("MaxdB2") & " dB @ " & summary.Item("AHz2") & " Hz (" & peakHstDateTime(4) & ")", graphFont, sBrush, xPoint, yPoint, sf)
             Else
-                g.DrawString("A: " & summary.Item("MaxA2") & " " & My.Settings.AcousticUnits & " @ " & summary.Item("AHz2") & " Hz (" & peakHstDateTime(4) & ")", graphFont, sBrush, xPoint, yPoint, sf)
+                g.DrawString("A #2: " & summary.Item("MaxA2") & " " & My.Settings.AcousticUnits & " @ " & summary.Item("AHz2") & " Hz (" & peakHstDateTime(4) & ")", graphFont, sBrush, xPoint, yPoint, sf)
             End If
             yPoint = yPoint + g.MeasureString("I", graphFont).Height * 1.25
         ElseIf channelName = "Radial #2" And My.Settings.HIShowRadial2 And summary.ContainsKey("MaxR2") Then
