@@ -155,10 +155,10 @@ Public Class AdvancedFilter
         If lb.SelectedIndex < 0 Then
             MessageBox.Show("Please select a filter type for " & channelName, "Filter Type", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return False
-        ElseIf lb.SelectedIndex < 2 And ntbFrom.TextLength = 0 Then
+        ElseIf lb.SelectedIndex < 2 And Val(ntbFrom.Text) = 0 Then
             MessageBox.Show("Please enter a From filter value for " & channelName, "From Filter Value", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return False
-        ElseIf lb.SelectedIndex = 2 And (ntbFrom.TextLength = 0 Or ntbTo.TextLength = 0) Then
+        ElseIf lb.SelectedIndex = 2 And (Val(ntbFrom.Text) = 0 Or Val(ntbTo.Text) = 0) Then
             MessageBox.Show("Please enter a band pass filter from and to value for " & channelName, "Filter Values", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return False
         End If
