@@ -449,6 +449,7 @@ Public Class ListHstData
         PageSetup.landscape = My.Settings.ListHstLandscape
         PageSetup.fit = True
         PageSetup.setupForm()
+        PageSetup.cbFit.Checked = fit
         ' Settings are saved only on OK. The landscape and fit values below are taken from the
         ' dialog either way.
         If PageSetup.ShowDialog = Windows.Forms.DialogResult.OK Then

@@ -314,6 +314,7 @@ Public Class SummaryReport
         PageSetup.landscape = My.Settings.SummaryLandscape
         PageSetup.fit = True
         PageSetup.setupForm()
+        PageSetup.cbFit.Checked = fit
         If PageSetup.ShowDialog = Windows.Forms.DialogResult.OK Then
             My.Settings.SummaryMarginBottom = PageSetup.bottomMargin
             My.Settings.SummaryMarginLeft = PageSetup.leftMargin
