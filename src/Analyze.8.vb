@@ -107,6 +107,7 @@ Partial Public Class Analyze
                         writeData(writer, ReviewAnalyze.dgvRows(recordCounter).Cells("Path").Value, outFile, delimiter, ReviewAnalyze.dgvRows(recordCounter).Cells("Status").Value, "XML")
                     End If
                 End If
+                If writer IsNot Nothing Then writer.Close()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Program Error - Analyze.saveAsTextXML", MessageBoxButtons.OK, MessageBoxIcon.Error)
