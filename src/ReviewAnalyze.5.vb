@@ -124,7 +124,9 @@ Partial Public Class ReviewAnalyze
 
             drawImage(theFile, "Review", dgvRow.Cells("Path").Value, myImage)
 
+            Dim oldImage As Image = pbReview.BackgroundImage
             pbReview.BackgroundImage = myImage
+            If (oldImage IsNot Nothing) Then oldImage.Dispose()
         Else
             pbReview.BackgroundImage = Nothing
         End If
