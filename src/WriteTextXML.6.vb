@@ -71,8 +71,8 @@ Partial Public Class WriteTextXML
                 If sharedVariables.channel4Name.Length > 0 And My.Settings.ShowChannel4 And Convert.ToBoolean(sharedVariables.summary("AirOff")) = False Then
                     writeXMLAnalysisValues(xmlWR, sharedVariables.analysisDT(0), "Channel4", My.Settings.Channel4FStart, My.Settings.Channel4FEnd)
                 End If
-                ' Channels 5–8 are written only when summary "Samples" is greater than 4.
-                If sharedVariables.summary("Samples") > 4 Then
+                ' Channels 5–8 are written only when summary "Channels" is greater than 4.
+                If sharedVariables.summary("Channels") > 4 Then
                     If sharedVariables.channel5Name.Length > 0 And My.Settings.ShowChannel5 Then
                         writeXMLAnalysisValues(xmlWR, sharedVariables.analysisDT(6), "Channel5", My.Settings.Channel5FStart, My.Settings.Channel5FEnd)
                     End If
