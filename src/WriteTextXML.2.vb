@@ -201,7 +201,7 @@ Partial Public Class WriteTextXML
                     ElseIf channel = "Transverse #2" And My.Settings.SaveAsTransverse2 And summary.ContainsKey("MaxT2") Then
                         xmlWR.WriteElementString("Transverse2", summary.Item("MaxT2"))
                         xmlWR.WriteElementString("TransverseHz2", summary.Item("THz2"))
-                    ElseIf channel = "3-5 VS" And My.Settings.SaveAsVS2 And summary.ContainsKey("MaxVS2") Then
+                    ElseIf channel = "5-7 VS" And My.Settings.SaveAsVS2 And summary.ContainsKey("MaxVS2") Then
                         xmlWR.WriteElementString("VS2", summary.Item("MaxVS2"))
                     End If
                 ElseIf summary.Item("Type") = "Bargraph" Then
