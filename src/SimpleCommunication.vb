@@ -297,7 +297,10 @@ Public Class SimpleCommunication
     End Sub
 
     Private Sub bwDownload_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles MSbwDownload.RunWorkerCompleted
-        If cancel = False Then
+        If e.Error IsNot Nothing Then
+            tsslRecord.Text = "Download failed"
+            MessageBox.Show("The download failed: " & e.Error.Message, "Download Failed", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        ElseIf cancel = False Then
             tsslRecord.Text = "Download Finished"
         Else
             tsslRecord.Text = "Download Canceled"
@@ -484,7 +487,10 @@ Public Class SimpleCommunication
             MessageBox.Show("The communication stream is closed.", "Stream Closed", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Close()
         Else
-            If cancel = False Then
+            If e.Error IsNot Nothing Then
+                tsslRecord.Text = "Download failed"
+                MessageBox.Show("The download failed: " & e.Error.Message, "Download Failed", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            ElseIf cancel = False Then
                 tsslRecord.Text = "Download Finished"
             ElseIf cancel Then
                 tsslRecord.Text = "Download Canceled"
