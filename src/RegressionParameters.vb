@@ -161,7 +161,7 @@ Public Class RegressionParameters
     ''' Clicking any other row unchecks "All" and toggles that row.
     ''' </summary>
     Private Sub dgvGroups_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvGroups.CellContentClick
-        If e.ColumnIndex = 0 Then
+        If e.ColumnIndex = 0 AndAlso e.RowIndex >= 0 Then
             If e.RowIndex = 0 Then
                 For Each row As DataGridViewRow In dgvGroups.Rows
                     row.Cells("Selected").Value = 0
@@ -175,7 +175,7 @@ Public Class RegressionParameters
         End If
     End Sub
     Private Sub dgvBlasts_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvBlasts.CellContentClick
-        If e.ColumnIndex = 0 Then
+        If e.ColumnIndex = 0 AndAlso e.RowIndex >= 0 Then
             If e.RowIndex = 0 Then
                 For Each row As DataGridViewRow In dgvBlasts.Rows
                     row.Cells("Selected").Value = 0
