@@ -565,6 +565,9 @@ Public Class ListCurvesData
                         stream.Position = 0
                         Dim ximage As XImage = XImage.FromStream(stream)
                         xgr.DrawImage(ximage, 0, 0, myPage.Width, myPage.Height)
+                        xgr.Dispose()
+                        ximage.Dispose()
+                        stream.Dispose()
                         My.Application.DoEvents()
                     Loop Until createNewPage = False
                     document.Save(.FileName)
@@ -612,7 +615,7 @@ Public Class ListCurvesData
         End If
         Dim x, y As Single
         Dim gBrush As New SolidBrush(Drawing.Color.Black)
-        Using fm As New StringFormat
+        Using fm As New StringFormat, listFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
             fm.Alignment = StringAlignment.Center
             Dim drawFont As New Font("Microsoft Sans Serif", 12, FontStyle.Bold)
             x = (leftMargin + width) / 2
@@ -656,7 +659,8 @@ Public Class ListCurvesData
             y += g.MeasureString("I", drawFont).Height
             x = leftMargin
             fm.Alignment = StringAlignment.Far
-            drawFont = New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
+            drawFont.Dispose()
+            drawFont = listFont
             'Draw column headers
             For Each col As DataGridViewColumn In dgv.Columns
                 If col.Visible Then

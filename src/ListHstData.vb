@@ -429,6 +429,9 @@ Public Class ListHstData
                     ms.Position = 0
                     Dim xImage As PdfSharp.Drawing.XImage = PdfSharp.Drawing.XImage.FromStream(ms)
                     xgr.DrawImage(xImage, 0, 0, page.Width, page.Height)
+                    xgr.Dispose()
+                    xImage.Dispose()
+                    ms.Dispose()
                     ' Lets the marquee progress bar and status text repaint during a long export.
                     My.Application.DoEvents()
                 Loop While continueY

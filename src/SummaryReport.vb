@@ -295,6 +295,9 @@ Public Class SummaryReport
                     ms.Position = 0
                     Dim xImage As PdfSharp.Drawing.XImage = PdfSharp.Drawing.XImage.FromStream(ms)
                     xgr.DrawImage(xImage, 0, 0, page.Width, page.Height)
+                    xgr.Dispose()
+                    xImage.Dispose()
+                    ms.Dispose()
                     My.Application.DoEvents()
                 Loop While continueY
                 doc.Save(dialogSave.FileName)
