@@ -184,10 +184,24 @@ Public Class AnalyzeTests
         Assert.Equal("Radial (Inverted)", analyze.tsmiPolarityRadial.Text)
     End Sub
 
-    ''' <summary>A low pass filter is applied to the record, and removed again.</summary>
+    ''' <summary>
+    ''' A high pass filter without a value is refused; a low pass filter is applied to the record,
+    ''' and removed again.
+    ''' </summary>
     <Fact>
     Public Sub FilterIsAppliedAndRemoved()
         open(spec(RecordKind.Evt))
+        Using closer As New ModalCloser, driver As New ReviewDialogs(Function(f)
+                                                                      If TypeOf f IsNot Filter Then Return False
+                                                                      CType(f, Filter).rbHighPass.Checked = True
+                                                                      CType(f, Filter).OK_Button.PerformClick()
+                                                                      If f.DialogResult = DialogResult.None Then CType(f, Filter).Cancel_Button.PerformClick()
+                                                                      Return True
+                                                                  End Function)
+            analyze.tsmiApplyFilter.PerformClick()
+            Assert.Contains("you must supply a filter value", closer.AllText)
+        End Using
+        Assert.Equal("None", sharedVariables.filterType)
         Dim transverse As Single = CSng(sharedVariables.summary("MaxT"))
         Using driver As New ReviewDialogs(Function(f)
                                              If TypeOf f IsNot Filter Then Return False
@@ -483,6 +497,28 @@ Public Class AnalyzeTests
         Assert.Equal("Seismograph SN: 1234", shown)
         analyze.tsmiCloseForm.PerformClick()
         Assert.False(analyze.Visible)
+    End Sub
+
+    ''' <summary>
+    ''' Change Parameters shows the stored parameters again after a change that was cancelled.
+    ''' </summary>
+    <Fact>
+    Public Sub ChangeParametersShowsTheStoredValuesAfterACancel()
+        open(spec(RecordKind.Evt))
+        drawn(Sub() analyze.tsmiFFT.PerformClick())
+        Dim shown As New List(Of String)
+        For i As Integer = 1 To 2
+            Using driver As New ReviewDialogs(Function(f)
+                                                 If TypeOf f IsNot AnalysisParameters Then Return False
+                                                 shown.Add(CType(f, AnalysisParameters).ntbFFTaScale.Text)
+                                                 CType(f, AnalysisParameters).ntbFFTaScale.Text = "5"
+                                                 CType(f, AnalysisParameters).Cancel_Button.PerformClick()
+                                                 Return True
+                                             End Function)
+                analyze.btnChangeParameters.PerformClick()
+            End Using
+        Next
+        Assert.Equal({"", ""}, shown)
     End Sub
 
     ''' <summary>

@@ -210,6 +210,16 @@ Public Class RegressionTests
         runParameters("PPV", "None", "", "100")
         Assert.Empty(RegressionFunctions.groups)
         Assert.Equal({10.0F, 100.0F, 10.0F, 100.0F}, RegressionFunctions.Ds)
+
+        ' Groups without blast IDs: Group Name is listed second, and groups the checked group
+        openRecords({"", "North", 10.0, 10.0, 1.0}, {"", "South", 20.0, 10.0, 1.0}, {"", "South", 0.2, 100.0, 1.0})
+        RegressionFunctions.selectedGroups = New List(Of String) From {"South"}
+        Using closer As New ModalCloser
+            runParameters("PPV", "Group Name")
+            Assert.Equal("", closer.AllText)
+        End Using
+        Assert.Equal({"South"}, RegressionFunctions.groups)
+        Assert.Equal(-2, RegressionFunctions.slope, 4)
     End Sub
 
     <Fact>

@@ -401,17 +401,28 @@ Public Class ReviewAnalyzeTests
         End Try
     End Sub
 
-    ''' <summary>Ctrl+Shift+F12 moves every listed record into a folder for its year and month.</summary>
+    ''' <summary>
+    ''' Ctrl+Shift+F12 moves every listed record into a folder for its year and month, keeping the
+    ''' one already there when asked.
+    ''' </summary>
     <Fact>
     Public Sub CtrlShiftF12MovesTheRecordsIntoMonthFolders()
         Dim record As String = write(RecordKind.Evt)
+        Dim kept As String = write(RecordKind.Evt, 2)
+        Dim month As String = Path.Combine(folder, "2024", "2024-03-31")
+        Directory.CreateDirectory(month)
+        File.WriteAllText(Path.Combine(month, Path.GetFileName(kept)), "old")
         Dim review As ReviewAnalyze = OpenReview(folder)
-        Using closer As New ModalCloser(DialogResult.Yes)
+        ' Yes to moving the records, No to replacing the one already there.
+        Using closer As New ModalCloser(DialogResult.No, DialogResult.Yes)
             review.GetType.GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(review, {New KeyEventArgs(Keys.F12 Or Keys.Control Or Keys.Shift)})
             Assert.Contains("Auto move records", closer.AllText)
+            Assert.Contains("Replace Record: The record " & Path.GetFileName(kept) & " already exists", closer.AllText)
         End Using
-        Assert.True(File.Exists(Path.Combine(folder, "2024", "2024-03-31", Path.GetFileName(record))))
-        Assert.Equal(0, review.dgvRecords.Rows.Count)
+        Assert.True(File.Exists(Path.Combine(month, Path.GetFileName(record))))
+        Assert.Equal("old", File.ReadAllText(Path.Combine(month, Path.GetFileName(kept))))
+        Assert.True(File.Exists(kept))
+        Assert.Equal(1, review.dgvRecords.Rows.Count)
     End Sub
 
     ''' <summary>
@@ -679,8 +690,8 @@ Public Class ReviewAnalyzeTests
     End Sub
 
     ''' <summary>
-    ''' Summarize lists the selected records with the columns chosen in Summary Setup, and saves the
-    ''' report as PDF.
+    ''' Summarize lists the selected records with the columns chosen in Summary Setup, keeps the fit
+    ''' chosen in Page Setup when the page is set up again, and saves the report as PDF.
     ''' </summary>
     <Fact>
     Public Sub SummaryReportListsTheChosenColumnsOfTheSelectedRecords()
@@ -690,8 +701,16 @@ Public Class ReviewAnalyzeTests
         SelectAll(review)
         Dim pdf As String = Path.Combine(folder, "Summary Report.pdf")
         Dim report As New List(Of String)
+        Dim pageSetups As Integer = 0
+        Dim fit As Boolean = False
         Using closer As New ModalCloser, driver As New ReviewDialogs(Function(f)
-                                                                      If TypeOf f Is SummarySetup Then
+                                                                      If TypeOf f Is PageSetup Then
+                                                                          ' Fit is checked at the first Page Setup; the second is only confirmed.
+                                                                          pageSetups += 1
+                                                                          If pageSetups = 1 Then CType(f, PageSetup).cbFit.Checked = True
+                                                                          CType(f, PageSetup).OK_Button.PerformClick()
+                                                                          Return True
+                                                                      ElseIf TypeOf f Is SummarySetup Then
                                                                           Dim setup As SummarySetup = f
                                                                           For Each box As CheckBox In {setup.cbFileName, setup.cbSN, setup.cbRadial, setup.cbRDisplacement, setup.cbInterval, setup.cbImage}
                                                                               box.Checked = True
@@ -705,6 +724,9 @@ Public Class ReviewAnalyzeTests
                                                                               report.Add(row.Cells("Record").Value & " " & row.Cells("SN").Value & " " & row.Cells("MaxR").Value & " " & row.Cells("RDisplacement").Value & " " & row.Cells("Interval").Value)
                                                                           Next
                                                                           Assert.False(summaryReport.dgvRecords.Columns.Contains("RecordComments"))
+                                                                          summaryReport.tsbPageSetup.PerformClick()
+                                                                          summaryReport.tsbPageSetup.PerformClick()
+                                                                          fit = summaryReport.GetType.GetField("fit", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(summaryReport)
                                                                           summaryReport.tsbPDF.PerformClick()
                                                                           summaryReport.Close()
                                                                           Return True
@@ -717,6 +739,8 @@ Public Class ReviewAnalyzeTests
         Assert.Equal(2, report.Count)
         Assert.Matches("\.evt 1357 0\.5 0\.0\d+ N/A$", report(0))
         Assert.Matches("\.hst 1357 0\.5  60$", report(1))
+        Assert.Equal(2, pageSetups)
+        Assert.True(fit, "fit is off after Page Setup was opened again")
         Assert.True(New FileInfo(pdf).Length > 1000)
     End Sub
 End Class
