@@ -24,8 +24,13 @@ Partial Public Class CommonGraphics
             If wave Is Nothing Then
                 maxYZero = height - g.MeasureString("I", normalFont).Height
 
-                g.DrawString("Waveform data not available", New Font("Microsoft Sand Serif", 18, FontStyle.Bold), Brushes.Black, CSng(leftMargin + (width - leftMargin) / 2), CSng(topMargin + height / 2), sf)
+                Using naFont As New Font("Microsoft Sand Serif", 18, FontStyle.Bold)
+                    g.DrawString("Waveform data not available", naFont, Brushes.Black, CSng(leftMargin + (width - leftMargin) / 2), CSng(topMargin + height / 2), sf)
+                End Using
                 ' With no wave data, the section returns 0 instead of a Y position.
+                defaultFont.Dispose()
+                boldFont.Dispose()
+                brush.Dispose()
                 Return 0
 
             End If
@@ -96,12 +101,12 @@ Partial Public Class CommonGraphics
             End If
 
             ' Half the height of one channel band, passed back through the ByRef argument. For
-            ' example, maxYZero 400, maxYLocation 100 and divisor 3 give 300 / 6 = 50, so each
+            ' example, maxYZero 400, yLocation 100 and divisor 3 give 300 / 6 = 50, so each
             ' band is 100 tall.
-            channelOffset = (maxYZero - maxYLocation) / (2 * divisor)
+            channelOffset = (maxYZero - yLocation) / (2 * divisor)
 
-            ' The first channel is centred half a band below the top.
-            Dim channelYLocation As Single = maxYLocation + channelOffset
+            ' The first channel is centred half a band below the title.
+            Dim channelYLocation As Single = yLocation + channelOffset
             ' This leaves 50 units, scaled by resolution, on the right. Process type 5 uses the
             ' full width instead.
             Dim graphWidth As Integer = CInt(width - (50 * resolution) - leftMargin)
@@ -203,6 +208,9 @@ Partial Public Class CommonGraphics
                 g.DrawLine(Pens.Black, CSng(leftMargin), maxYZero + g.MeasureString("I", normalFont).Height, CSng(width), maxYZero + g.MeasureString("I", normalFont).Height)
             End If
 
+            defaultFont.Dispose()
+            boldFont.Dispose()
+            brush.Dispose()
             Return maxYZero + g.MeasureString("I", normalFont).Height
 
         End Using

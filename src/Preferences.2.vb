@@ -171,6 +171,7 @@ Partial Public Class Preferences
         sqliteConn.Open()
         daHeadings.SelectCommand = sqliteCmd
         daHeadings.Fill(dsPreferences, "Headings")
+        sqliteConn.Close()
         bsHeadings.DataSource = dsPreferences.Tables("Headings")
         ' The builder is not used again, but while it lives it supplies the insert, update and
         ' delete commands that daHeadings.Update needs, built from the SELECT. OverwriteChanges
@@ -219,8 +220,10 @@ Partial Public Class Preferences
             Dim sqliteImportCmd As New SQLiteCommand("SELECT * FROM Headings", sqliteImportConn) With {
                 .Connection = sqliteImportConn
             }
+            Dim sqliteImportRdr As SQLiteDataReader = Nothing
+            Try
             sqliteImportConn.Open()
-            Dim sqliteImportRdr As SQLiteDataReader = sqliteImportCmd.ExecuteReader()
+            sqliteImportRdr = sqliteImportCmd.ExecuteReader()
             While sqliteImportRdr.Read
                 ' A code that is already in the list is skipped, so existing headings are never
                 ' overwritten. Rows added earlier in this loop are in the list too, so a code that
@@ -238,7 +241,11 @@ Partial Public Class Preferences
             ' All imported rows are written in one pass here. Before this they exist only in
             ' dsPreferences.
             daHeadings.Update(dsPreferences, "Headings")
-            sqliteImportRdr.Close()
+            Finally
+                If sqliteImportRdr IsNot Nothing Then sqliteImportRdr.Close()
+                sqliteImportCmd.Dispose()
+                sqliteImportConn.Dispose()
+            End Try
         End If
     End Sub
 
@@ -311,6 +318,7 @@ Partial Public Class Preferences
         }
         daRemote.SelectCommand = sqliteCmd
         daRemote.Fill(dsPreferences, "Remote")
+        sqliteConn.Close()
         bsRemote.DataSource = dsPreferences.Tables("Remote")
         ' Same as for headings: this supplies daRemote's write commands, with key-only matching.
         Dim custCB As New SQLiteCommandBuilder(daRemote) With {

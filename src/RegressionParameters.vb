@@ -6,8 +6,8 @@ Public Class RegressionParameters
         lbGrouping.Items.Clear()
         lbGrouping.Items.Add("None")
         lbGrouping.SelectedIndex = 0
-        ' Blast IDs must be loaded before groups so "Blast ID" lands at index 1 and "Group Name"
-        ' at index 2, which are the indices btnOK_Click checks.
+        ' Blast IDs are loaded before groups so "Blast ID" is listed ahead of "Group Name";
+        ' btnOK_Click checks the selected item by its text.
         setupBlastIDGrid()
         setupGroupGrid()
 
@@ -131,7 +131,7 @@ Public Class RegressionParameters
             End If
         Next
 
-        If lbGrouping.SelectedIndex = 0 Or (lbGrouping.SelectedIndex = 2 And groupSelected) Or (lbGrouping.SelectedIndex = 1 And blastSelected) Then
+        If lbGrouping.SelectedIndex = 0 Or (lbGrouping.SelectedItem = "Group Name" And groupSelected) Or (lbGrouping.SelectedItem = "Blast ID" And blastSelected) Then
             RegressionFunctions.groupBy = lbGrouping.SelectedItem
             Dim minDs, maxDs, minPPV, maxPPV As Single
             ' Empty boxes leave these defaults, so the range is open at that end.
@@ -161,7 +161,7 @@ Public Class RegressionParameters
     ''' Clicking any other row unchecks "All" and toggles that row.
     ''' </summary>
     Private Sub dgvGroups_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvGroups.CellContentClick
-        If e.ColumnIndex = 0 Then
+        If e.ColumnIndex = 0 AndAlso e.RowIndex >= 0 Then
             If e.RowIndex = 0 Then
                 For Each row As DataGridViewRow In dgvGroups.Rows
                     row.Cells("Selected").Value = 0
@@ -175,7 +175,7 @@ Public Class RegressionParameters
         End If
     End Sub
     Private Sub dgvBlasts_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvBlasts.CellContentClick
-        If e.ColumnIndex = 0 Then
+        If e.ColumnIndex = 0 AndAlso e.RowIndex >= 0 Then
             If e.RowIndex = 0 Then
                 For Each row As DataGridViewRow In dgvBlasts.Rows
                     row.Cells("Selected").Value = 0

@@ -292,13 +292,18 @@ Public Class SummaryReport
                     Dim xgr As PdfSharp.Drawing.XGraphics = PdfSharp.Drawing.XGraphics.FromPdfPage(page)
                     Dim ms As New IO.MemoryStream
                     img.Save(ms, Imaging.ImageFormat.Bmp)
+                    ms.Position = 0
                     Dim xImage As PdfSharp.Drawing.XImage = PdfSharp.Drawing.XImage.FromStream(ms)
                     xgr.DrawImage(xImage, 0, 0, page.Width, page.Height)
+                    xgr.Dispose()
+                    xImage.Dispose()
+                    ms.Dispose()
                     My.Application.DoEvents()
                 Loop While continueY
                 doc.Save(dialogSave.FileName)
                 doc.Close()
             End Using
+            img.Dispose()
             ToolStripProgressBar1.Visible = False
             tslStatus.Text = ""
         End Using
@@ -312,6 +317,7 @@ Public Class SummaryReport
         PageSetup.landscape = My.Settings.SummaryLandscape
         PageSetup.fit = True
         PageSetup.setupForm()
+        PageSetup.cbFit.Checked = fit
         If PageSetup.ShowDialog = Windows.Forms.DialogResult.OK Then
             My.Settings.SummaryMarginBottom = PageSetup.bottomMargin
             My.Settings.SummaryMarginLeft = PageSetup.leftMargin

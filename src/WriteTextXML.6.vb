@@ -71,8 +71,8 @@ Partial Public Class WriteTextXML
                 If sharedVariables.channel4Name.Length > 0 And My.Settings.ShowChannel4 And Convert.ToBoolean(sharedVariables.summary("AirOff")) = False Then
                     writeXMLAnalysisValues(xmlWR, sharedVariables.analysisDT(0), "Channel4", My.Settings.Channel4FStart, My.Settings.Channel4FEnd)
                 End If
-                ' Channels 5–8 are written only when summary "Samples" is greater than 4.
-                If sharedVariables.summary("Samples") > 4 Then
+                ' Channels 5–8 are written only when summary "Channels" is greater than 4.
+                If sharedVariables.summary("Channels") > 4 Then
                     If sharedVariables.channel5Name.Length > 0 And My.Settings.ShowChannel5 Then
                         writeXMLAnalysisValues(xmlWR, sharedVariables.analysisDT(6), "Channel5", My.Settings.Channel5FStart, My.Settings.Channel5FEnd)
                     End If
@@ -115,9 +115,11 @@ Partial Public Class WriteTextXML
 
 
         Catch ex As Exception
-            ' The error is shown and not rethrown. The section and document are then left
-            ' unclosed, and the caller is not told.
+            ' The error is shown and not rethrown; Finally closes the writer, which ends the
+            ' section and document still open.
             MessageBox.Show(ex.Message, "Program Error - writeTextXML.writeAnalysisXMLData", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            If xmlWR IsNot Nothing Then xmlWR.Close()
         End Try
     End Sub
     ''' <summary>
