@@ -54,16 +54,16 @@ Partial Public Class AdvancedAnalysisParameters
             ' 0. The branches are tested in order, so a histogram summary gets its tab only when
             ' processType is neither 1, 3 nor 4, and is not 0 on a waveform. If no branch matches,
             ' the control is left with no tabs at all.
-            If (sharedVariables.processType = 0 And sharedVariables.summary("Type") = "Waveform") Then
+            If (sharedVariables.processType = ProcessTypes.Standard And sharedVariables.summary("Type") = "Waveform") Then
                 .TabPages.Add(tpStandard)
                 setupStandard()
-            ElseIf (sharedVariables.processType = 1) Then
+            ElseIf (sharedVariables.processType = ProcessTypes.FFT) Then
                 .TabPages.Add(tpFFT)
                 setupFFT()
-            ElseIf (sharedVariables.processType = 3) Then
+            ElseIf (sharedVariables.processType = ProcessTypes.Displacement) Then
                 .TabPages.Add(tpIntegration)
                 setupIntegration()
-            ElseIf (sharedVariables.processType = 4) Then
+            ElseIf (sharedVariables.processType = ProcessTypes.Acceleration) Then
                 .TabPages.Add(tpDifferentiation)
                 setupDifferentiation()
             ElseIf (sharedVariables.summary("Type") = "Histogram") Then

@@ -26,31 +26,31 @@ Public Class AnalysisParameters
             .TabPages.Remove(tpResponseWaveform)
             .TabPages.Remove(tpHistogram)
 
-            If processType = 1 Then
+            If processType = ProcessTypes.FFT Then
                 .TabPages.Add(tpFFT)
                 setupFFT()
-            ElseIf processType = 2 Then
+            ElseIf processType = ProcessTypes.Curve Then
                 .TabPages.Add(tpCurves)
                 setupCurves()
-            ElseIf processType = 3 Then
+            ElseIf processType = ProcessTypes.Displacement Then
                 .TabPages.Add(tpDisplacement)
                 setupDisplacement()
-            ElseIf processType = 4 Then
+            ElseIf processType = ProcessTypes.Acceleration Then
                 .TabPages.Add(tpAcceleration)
                 setupAcceleration()
-            ElseIf processType = 5 Then
+            ElseIf processType = ProcessTypes.Compare Then
                 .TabPages.Add(tpCompare)
                 setupCompare()
-            ElseIf processType = 7 Then
+            ElseIf processType = ProcessTypes.ResponseSpectra Then
                 .TabPages.Add(tpResponseSpectra)
                 setupPVRS()
-            ElseIf processType = 8 Then
+            ElseIf processType = ProcessTypes.ResponseWaveform Then
                 .TabPages.Add(tpResponseWaveform)
                 setupPVRSWaveform()
-            ElseIf processType = 9 Then
+            ElseIf processType = ProcessTypes.Ponderation Then
                 .TabPages.Add(tpPonderation)
                 setupPonderation()
-            ElseIf processType = 0 Then
+            ElseIf processType = ProcessTypes.Standard Then
                 .TabPages.Add(tpHistogram)
                 setupHistogram()
             End If
@@ -271,23 +271,23 @@ Public Class AnalysisParameters
 
         ' These branches must match the processType values in AnalysisParameters_Load, or OK would
         ' check a tab that is not shown.
-        If processType = 1 Then
+        If processType = ProcessTypes.FFT Then
             Return testFFT()
-        ElseIf processType = 2 Then
+        ElseIf processType = ProcessTypes.Curve Then
             Return testCurves()
-        ElseIf processType = 3 Then
+        ElseIf processType = ProcessTypes.Displacement Then
             Return testDisplacement()
-        ElseIf processType = 4 Then
+        ElseIf processType = ProcessTypes.Acceleration Then
             Return testAcceleration()
-        ElseIf processType = 5 Then
+        ElseIf processType = ProcessTypes.Compare Then
             Return testCompare()
-        ElseIf processType = 7 Then
+        ElseIf processType = ProcessTypes.ResponseSpectra Then
             Return testPVRS()
-        ElseIf processType = 8 Then
+        ElseIf processType = ProcessTypes.ResponseWaveform Then
             Return testPVRSWaveform()
-        ElseIf processType = 9 Then
+        ElseIf processType = ProcessTypes.Ponderation Then
             Return testPonderation()
-        ElseIf processType = 0 Then
+        ElseIf processType = ProcessTypes.Standard Then
             Return testHistogram()
         Else
             ' Only this branch calls My.Settings.Save. The test functions only assign values in

@@ -144,7 +144,7 @@ Partial Public Class Analyze
     Private Sub pbAnalysis_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pbAnalysis.MouseDown
         ' In view 6 all three mouse handlers return at once, so no zoom or locator change happens
         ' there.
-        If processType = 6 Then
+        If processType = ProcessTypes.CompareFFT Then
             Return
         End If
 
@@ -152,7 +152,7 @@ Partial Public Class Analyze
             If summary("Type") = "Waveform" Or summary("Type") = "Simulation" Then
                 If Not ReviewAnalyze.useAdvanced Then
                     If (Not wave Is Nothing) And e.X <= (pbAnalysis.Width - calWidth) Then
-                        If processType = 5 Then
+                        If processType = ProcessTypes.Compare Then
                             ' "/" is floating-point division in VB, so the fraction is not
                             ' truncated before scaling. The compare view has no calWidth strip, so
                             ' labelMargin 50, Width 550 and a window of 1000..3000 give a plot 500 px wide. A
@@ -199,7 +199,7 @@ Partial Public Class Analyze
     End Sub
 
     Private Sub pbAnalysis_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pbAnalysis.MouseMove
-        If processType = 6 Then
+        If processType = ProcessTypes.CompareFFT Then
             Return
         End If
 
@@ -253,7 +253,7 @@ Partial Public Class Analyze
     End Sub
 
     Private Sub pbAnalysis_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pbAnalysis.MouseUp
-        If processType = 6 Then
+        If processType = ProcessTypes.CompareFFT Then
             Return
         End If
 
@@ -362,7 +362,7 @@ Partial Public Class Analyze
         analysisScale = 0.0
         ' Clearing comes before checking this item, so only one view stays checked.
         clearAnalysisChecks()
-        processType = 3
+        processType = ProcessTypes.Displacement
         tsmiDisplacement.CheckState = CheckState.Checked
         tsmiListCurves.Enabled = False
         runAnalysis()
@@ -371,7 +371,7 @@ Partial Public Class Analyze
     Private Sub tsmiAcceleration_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiAcceleration.Click, cmsiAcceleration.Click
         analysisScale = 0.0
         clearAnalysisChecks()
-        processType = 4
+        processType = ProcessTypes.Acceleration
         tsmiAcceleration.CheckState = CheckState.Checked
         tsmiListCurves.Enabled = False
         runAnalysis()
@@ -380,7 +380,7 @@ Partial Public Class Analyze
     Private Sub tsmiResponseSpectra_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiResponseSpectra.Click
         analysisScale = 0.0
         clearAnalysisChecks()
-        processType = 7
+        processType = ProcessTypes.ResponseSpectra
         tsmiResponseSpectra.CheckState = CheckState.Checked
         tsmiListCurves.Enabled = False
         runAnalysis()
@@ -389,7 +389,7 @@ Partial Public Class Analyze
     Private Sub tsmiResponseWaveform_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiResponseWaveform.Click
         analysisScale = 0.0
         clearAnalysisChecks()
-        processType = 8
+        processType = ProcessTypes.ResponseWaveform
         tsmiResponseWaveform.CheckState = CheckState.Checked
         tsmiListCurves.Enabled = False
         runAnalysis()
@@ -398,7 +398,7 @@ Partial Public Class Analyze
     Private Sub tsmiPonderation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiPonderation.Click
         analysisScale = 0.0
         clearAnalysisChecks()
-        processType = 9
+        processType = ProcessTypes.Ponderation
         tsmiPonderation.CheckState = CheckState.Checked
         tsmiListCurves.Enabled = False
         runAnalysis()

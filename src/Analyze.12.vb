@@ -15,21 +15,21 @@ Partial Public Class Analyze
             If summary("RecordHeadings") IsNot Nothing Then drawHeading(g)
             ' Type 2 on a waveform with no filter needs only the analysis setup. With a filter,
             ' the next branch builds the FFT first and then the analysis.
-            If processType = 2 And filterType = "None" And summary.Item("Type") = "Waveform" Then
+            If processType = ProcessTypes.Curve And filterType = "None" And summary.Item("Type") = "Waveform" Then
                 initializeAnalysis()
-            ElseIf processType = 2 And summary.Item("Type") = "Waveform" Then
+            ElseIf processType = ProcessTypes.Curve And summary.Item("Type") = "Waveform" Then
                 initializeFFT()
                 CommonAnalyses.calcFFT(wave, My.Settings.AnalysisFFTPowerSpectrum, fftDT)
                 initializeAnalysis()
-            ElseIf processType >= 7 Then
+            ElseIf processType >= ProcessTypes.ResponseSpectra Then
                 initializeAnalysis()
-            ElseIf ReviewAnalyze.useAdvanced = False And processType = 1 Or processType = 6 Or filterType <> "None" Then
+            ElseIf ReviewAnalyze.useAdvanced = False And processType = ProcessTypes.FFT Or processType = ProcessTypes.CompareFFT Or filterType <> "None" Then
                 initializeFFT()
                 CommonAnalyses.calcFFT(wave, My.Settings.AnalysisFFTPowerSpectrum, fftDT)
             ElseIf useAdvanced = True Then
                 If channel1UseFilter = True Or channel2UseFilter = True Or channel3UseFilter = True _
                         Or channel4UseFilter = True Or channel5UseFilter = True Or channel6UseFilter = True _
-                        Or channel7UseFilter = True Or channel8UseFilter = True Or processType = 1 Then
+                        Or channel7UseFilter = True Or channel8UseFilter = True Or processType = ProcessTypes.FFT Then
                     initializeFFT()
                     CommonAnalyses.calcFFT(wave, My.Settings.AnalysisFFTPowerSpectrum, fftDT)
                 End If
@@ -42,24 +42,24 @@ Partial Public Class Analyze
                 Dim isABSF As Boolean = False
                 If tstbRecord.Text.Contains(".absf") Then isABSF = True
                 ' Type 6 draws only spectra, so no waveform is drawn and barTop stays 0.
-                If processType <> 6 Then
+                If processType <> ProcessTypes.CompareFFT Then
                     If ReviewAnalyze.useAdvanced = False Then
                         barTop = CommonGraphics.drawWaveform(Nothing, g, locatorTop, linearAcousticScale, ntbSeismicScale.Text, pbAnalysis.Width, pbAnalysis.Height, 0, locatorTop, isABSF, bw, 0, 0, 1, isCorrected, 0)
                     Else
                         barTop = CommonGraphics.drawWaveform(Nothing, g, locatorTop, 0, 0, pbAnalysis.Width, pbAnalysis.Height, 0, locatorTop, isABSF, bw, 0, 0, 1, isCorrected, 0)
                     End If
                 End If
-                If processType = 1 And Not wave Is Nothing Then
+                If processType = ProcessTypes.FFT And Not wave Is Nothing Then
                     CommonAnalyses.startDrawFFT(Nothing, g, summary, wave, barTop, pbAnalysis.Width, pbAnalysis.Height, 0, 0, My.Settings.AnalysisFFTPowerSpectrum, bw)
-                ElseIf processType = 2 And Not wave Is Nothing Then
+                ElseIf processType = ProcessTypes.Curve And Not wave Is Nothing Then
                     CommonAnalyses.doCurves(Nothing, g, barTop, pbAnalysis.Width, pbAnalysis.Height, 0, barTop, My.Settings.WFCurvesSelectedItem, My.Settings.AnalysisCurvesStart, My.Settings.AnalysisCurvesEnd, bw)
-                ElseIf processType = 3 Then
+                ElseIf processType = ProcessTypes.Displacement Then
                     initializeFFT()
                     CommonAnalyses.calcFFT(wave, My.Settings.AnalysisFFTPowerSpectrum, fftDT)
                     CommonAnalyses.doDisplacement(Nothing, g, barTop, pbAnalysis.Width, pbAnalysis.Height, 0, barTop, bw)
-                ElseIf processType = 4 Then
+                ElseIf processType = ProcessTypes.Acceleration Then
                     CommonAnalyses.doAcceleration(Nothing, g, barTop, pbAnalysis.Width, pbAnalysis.Height, 0, barTop, bw)
-                ElseIf processType = 5 Then
+                ElseIf processType = ProcessTypes.Compare Then
                     CommonAnalyses.getVS(analysis)
                     barTop = CommonGraphics.drawSecondWaveform(Nothing, g, barTop, linearAcousticScale, CSng(ntbSeismicScale.Text), pbAnalysis.Width, pbAnalysis.Height, 0, 0, locatorTop, False, bw, 0, 0, 1)
                     Dim Acoustics As Single = 0
@@ -71,7 +71,7 @@ Partial Public Class Analyze
                         Acoustics = My.Settings.CompareAcousticScale
                     End If
                     CommonGraphics.drawOverlay(Nothing, g, barTop, Acoustics, My.Settings.CompareSeismicScale, pbAnalysis.Width, pbAnalysis.Height, 0, locatorTop, False, bw, 0, 0, 1, 0)
-                ElseIf processType = 6 Then
+                ElseIf processType = ProcessTypes.CompareFFT Then
                     initializeFFT()
                     CommonAnalyses.calcFFT(wave, My.Settings.AnalysisFFTPowerSpectrum, fftDT)
                     ' The compare FFT splits the area below locatorTop into thirds. With a height
@@ -82,11 +82,11 @@ Partial Public Class Analyze
                     CommonAnalyses.startDrawFFT(Nothing, g, compareSummary, analysis, locatorTop + (pbAnalysis.Height - locatorTop) / 3, pbAnalysis.Width, CInt(locatorTop + 2 * (pbAnalysis.Height - locatorTop) / 3 - 10), 0, 0, My.Settings.AnalysisFFTPowerSpectrum, bw, , , , True)
                     CommonAnalyses.startDrawFFT(Nothing, g, summary, wave, locatorTop + 2 * (pbAnalysis.Height - locatorTop) / 3, pbAnalysis.Width, pbAnalysis.Height, 0, 0, My.Settings.AnalysisFFTPowerSpectrum, bw, , , , , True)
                     CommonAnalyses.startDrawFFT(Nothing, g, compareSummary, analysis, locatorTop + 2 * (pbAnalysis.Height - locatorTop) / 3, pbAnalysis.Width, pbAnalysis.Height, 0, 0, My.Settings.AnalysisFFTPowerSpectrum, bw, , , , True, True)
-                ElseIf processType = 7 And Not wave Is Nothing Then
+                ElseIf processType = ProcessTypes.ResponseSpectra And Not wave Is Nothing Then
                     CommonAnalyses.doPVRS(Nothing, g, barTop, pbAnalysis.Width, pbAnalysis.Height, 0, barTop, My.Settings.AnalysisPVRSStart, My.Settings.AnalysisPVRSEnd, bw)
-                ElseIf processType = 8 And Not wave Is Nothing Then
+                ElseIf processType = ProcessTypes.ResponseWaveform And Not wave Is Nothing Then
                     CommonAnalyses.doPVRSWaveform(Nothing, g, barTop, pbAnalysis.Width, pbAnalysis.Height, 0, barTop, bw)
-                ElseIf processType = 9 And Not wave Is Nothing Then
+                ElseIf processType = ProcessTypes.Ponderation And Not wave Is Nothing Then
                     CommonAnalyses.doPonderationHeading(Nothing, g, barTop, pbAnalysis.Width, pbAnalysis.Height, 0, barTop, bw)
                 End If
                 If needRMs Then CommonAnalyses.RMS(g, pbAnalysis.Width, pbAnalysis.Height)
@@ -100,7 +100,7 @@ Partial Public Class Analyze
                     ' picture box width.
                     barTop = CommonGraphics.drawHistogram(Nothing, g, locatorTop, 1, 1, Me.Width, pbAnalysis.Height, 0, locatorTop, 0, 0, 1)
                 End If
-                If hiProcessType = 2 And Not histogram Is Nothing Then
+                If hiProcessType = ProcessTypes.Curve And Not histogram Is Nothing Then
                     Me.Invoke(New MethodInvoker(Sub() tsmiListCurves.Enabled = True))
                     Using sf As New StringFormat, fnt As New Font(My.Settings.FontGraph.FontFamily, My.Settings.FontGraph.Size, FontStyle.Bold), br As New SolidBrush(My.Settings.FontGraphColor)
                         sf.Alignment = StringAlignment.Center
@@ -193,7 +193,7 @@ Partial Public Class Analyze
         ' After a cancelled run, the view falls back to process type 0 and the record is reloaded,
         ' so a partial drawing is not left on screen.
         If cancelAnalysis = True Then
-            processType = 0
+            processType = ProcessTypes.Standard
             getRecord()
         End If
         showProperties()
@@ -221,7 +221,7 @@ Partial Public Class Analyze
     Private Sub tsmiCompare_Click(sender As System.Object, e As System.EventArgs) Handles tsmiCompare.Click
         If SecondWaveform.ShowDialog() = Windows.Forms.DialogResult.OK Then
             clearAnalysisChecks()
-            processType = 5
+            processType = ProcessTypes.Compare
             tsmiCompare.CheckState = CheckState.Checked
             tsmiListCurves.Enabled = False
             ' Compare mode scales both records together, so the current record's peaks are read
@@ -308,7 +308,7 @@ Partial Public Class Analyze
     Private Sub tsmiCompareFFT_Click(sender As Object, e As EventArgs) Handles tsmiCompareFFT.Click
         If SecondWaveform.ShowDialog() = Windows.Forms.DialogResult.OK Then
             clearAnalysisChecks()
-            processType = 6
+            processType = ProcessTypes.CompareFFT
             tsmiCompareFFT.CheckState = CheckState.Checked
             tsmiListCurves.Enabled = False
             ' The compare FFT lays out its spectra from locatorTop, and the locator is reset to its
@@ -348,7 +348,7 @@ Partial Public Class Analyze
     ''' The left and right arrow keys move the locator one sample, within the window.
     ''' </summary>
     Private Sub pbAnalysis_KeyDown(sender As Object, e As KeyEventArgs) Handles pbAnalysis.KeyDown
-        If processType = 6 Or Not nudLocator.Enabled Then Return
+        If processType = ProcessTypes.CompareFFT Or Not nudLocator.Enabled Then Return
         If e.KeyCode = Keys.Left And nudLocator.Value > Math.Max(windowLeft, nudLocator.Minimum) Then
             nudLocator.Value -= 1
         ElseIf e.KeyCode = Keys.Right And nudLocator.Value < Math.Min(windowRight, nudLocator.Maximum) Then

@@ -36,18 +36,18 @@ Partial Public Class Analyze
             Dim locatorPosition As Single
             Using locatorGraphics As Graphics = Graphics.FromImage(locatorBitmap), locatorFont As New Font("MS Sans Serif", 6)
                 If summary("Type") = "Waveform" Or summary("Type") = "Simulation" Or summary("Type") = "Cal" Then
-                    If processType = 5 Then 'Comparison waveform
+                    If processType = ProcessTypes.Compare Then 'Comparison waveform
                         ' Maps the sample index onto the plot right of the label margin. For
                         ' example, a margin of 40, a width of 840 and a window of 0 to 1000 put
                         ' sample 500 at x = 40 + 800 * 0.5 = 440.
                         locatorPosition = My.Settings.labelMargin + (pbAnalysis.Width - My.Settings.labelMargin) * (nudLocator.Value - windowLeft) / (windowRight - windowLeft)
                         ' The line stops one small-font text height above the bottom edge.
                         locatorGraphics.DrawLine(Pens.Black, locatorPosition, locatorTop, locatorPosition, pbAnalysis.Height - locatorGraphics.MeasureString("A", locatorFont).Height)
-                    ElseIf processType = 6 Then 'Density
+                    ElseIf processType = ProcessTypes.CompareFFT Then 'Density
                     Else
                         'Scale locator from bottom calibration  to top, All channels menu option ignored (because all channels are shown on one screen
                         locatorPosition = My.Settings.labelMargin + (pbAnalysis.Width - (My.Settings.labelMargin + calWidth)) * (nudLocator.Value - windowLeft) / (windowRight - windowLeft)
-                        If processType = 0 Or processType = 3 Or processType = 4 Or processType = 8 Then
+                        If processType = ProcessTypes.Standard Or processType = ProcessTypes.Displacement Or processType = ProcessTypes.Acceleration Or processType = ProcessTypes.ResponseWaveform Then
                             locatorGraphics.DrawLine(Pens.Black, locatorPosition, locatorTop, locatorPosition, pbAnalysis.Height - locatorGraphics.MeasureString("A", locatorFont).Height)
                         Else
                             ' Other process types end the line halfway between locatorTop and the
@@ -63,9 +63,9 @@ Partial Public Class Analyze
                     Else
                         locatorPosition = pbAnalysis.Width * (nudLocator.Value - windowLeft) / (windowRight - windowLeft)
                     End If
-                    If hiProcessType = 0 Then 'Pass
+                    If hiProcessType = ProcessTypes.Standard Then 'Pass
                         locatorGraphics.DrawLine(Pens.Black, locatorPosition, locatorTop, locatorPosition, pbAnalysis.Height)
-                    ElseIf hiProcessType = 2 Then 'Integration
+                    ElseIf hiProcessType = ProcessTypes.Curve Then 'Integration
                         locatorGraphics.DrawLine(Pens.Black, locatorPosition, locatorTop, locatorPosition, (locatorTop + pbAnalysis.Height) / 2)
                     End If
                 Else 'Bar_Graph #2
@@ -123,7 +123,7 @@ Partial Public Class Analyze
             End If
 
 
-            If processType = 3 Or processType = 4 Then
+            If processType = ProcessTypes.Displacement Or processType = ProcessTypes.Acceleration Then
                 ' A blank line separates the raw values from the integrated or differentiated
                 ' values.
                 tbLocatorData.Text &= vbCrLf
@@ -143,7 +143,7 @@ Partial Public Class Analyze
                     End If
                 End If
 
-            ElseIf processType = 5 Then 'Comparison waveform
+            ElseIf processType = ProcessTypes.Compare Then 'Comparison waveform
                 ' The heading is written even when the offset index is out of range and no values
                 ' follow.
                 tbLocatorData.Text &= vbCrLf & "Second Waveform" & vbCrLf

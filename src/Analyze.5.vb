@@ -67,13 +67,13 @@ Partial Public Class Analyze
         Dim units As String = ""
 
         '   If waveform, then determine units.
-        If processType = 3 Then             '   Determine waveform type
+        If processType = ProcessTypes.Displacement Then             '   Determine waveform type
             ' The heading and units depend on processType: 3 is displacement, 4 is acceleration
             ' and 8 is response waveform. Any other value adds no heading and passes empty units
             ' to every channel.
             tbLocatorData.Text &= "Displacement" & vbCrLf
             If My.Settings.SeismicUnits = "in/s" Then units = "in" Else units = "mm"
-        ElseIf processType = 4 Then
+        ElseIf processType = ProcessTypes.Acceleration Then
             tbLocatorData.Text &= "Acceleration" & vbCrLf
             ' g's is the default. With UseG off the units become in/sec/sec or mm/sec/sec,
             ' depending on whether the seismic units are in/s.
@@ -83,7 +83,7 @@ Partial Public Class Analyze
             Else
                 If My.Settings.UseG = False Then units = "mm/sec/sec" '   Show g's or mm/sec/sec.
             End If
-        ElseIf processType = 8 Then
+        ElseIf processType = ProcessTypes.ResponseWaveform Then
             tbLocatorData.Text &= "Response Waveform" & vbCrLf
             units = My.Settings.SeismicUnits
         End If
@@ -111,10 +111,10 @@ Partial Public Class Analyze
         '   Results:    Populates the tbLocatorData textbox with values in chronological order.
         '   Note:       Due to a bug in AGS Seismic software.  A & V can be in any chronological order.
 
-        If processType = 3 Then
+        If processType = ProcessTypes.Displacement Then
             ' Only processType 3 and 4 add a heading. Any other type lists values with no heading.
             tbLocatorData.Text &= "Integration" & vbCrLf
-        ElseIf processType = 4 Then
+        ElseIf processType = ProcessTypes.Acceleration Then
             tbLocatorData.Text &= "Differentiation" & vbCrLf
         End If
 

@@ -360,8 +360,8 @@ Partial Public Class Analyze
 
         clearAnalysisChecks()
         ' Standard mode resets both process types to 0 and disables curve listing.
-        processType = 0
-        hiProcessType = 0
+        processType = ProcessTypes.Standard
+        hiProcessType = ProcessTypes.Standard
         tsmiStandard.CheckState = CheckState.Checked
         tsmiListCurves.Enabled = False
         runAnalysis()
@@ -370,7 +370,7 @@ Partial Public Class Analyze
     Private Sub tsmiFFT_Click(sender As Object, e As EventArgs) Handles tsmiFFT.Click, cmsiFFT.Click
 
         clearAnalysisChecks()
-        processType = 1
+        processType = ProcessTypes.FFT
         tsmiFFT.CheckState = CheckState.Checked
         tsmiListCurves.Enabled = False
 
@@ -434,7 +434,7 @@ Partial Public Class Analyze
     Private Sub btnChangeParameters_Click(sender As Object, e As EventArgs) Handles btnChangeParameters.Click
 
         ' A standard analysis of a waveform outside advanced mode has no parameters to edit.
-        If processType = 0 And CStr(summary("Type")) = "Waveform" And Not ReviewAnalyze.useAdvanced Then
+        If processType = ProcessTypes.Standard And CStr(summary("Type")) = "Waveform" And Not ReviewAnalyze.useAdvanced Then
             MessageBox.Show("There are no analysis parameters to change for a standard analysis.", "Standard Analysis", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
             If Not ReviewAnalyze.useAdvanced Then
@@ -473,8 +473,8 @@ Partial Public Class Analyze
         My.Settings.Save()
 
         ' Curve mode is processType 2, and curve listing is enabled only in this mode.
-        processType = 2
-        hiProcessType = 2
+        processType = ProcessTypes.Curve
+        hiProcessType = ProcessTypes.Curve
         tsmiListCurves.Enabled = True
         runAnalysis()
 
@@ -494,8 +494,8 @@ Partial Public Class Analyze
         My.Settings.WFCurvesSelectedItem = sender.text
         My.Settings.Save()
 
-        processType = 2
-        hiProcessType = 2
+        processType = ProcessTypes.Curve
+        hiProcessType = ProcessTypes.Curve
         tsmiListCurves.Enabled = True
         runAnalysis()
 

@@ -27,23 +27,23 @@ Partial Public Class Analyze
             ' Only these process types get a file-name prefix. Types 5 and 6 keep the plain record
             ' name.
             If summary("Type") = "Waveform" Then
-                If processType = 1 Then
+                If processType = ProcessTypes.FFT Then
                     initialName = "FFT_" & initialName
-                ElseIf processType = 2 Then
+                ElseIf processType = ProcessTypes.Curve Then
                     initialName = "Curves_" & initialName
-                ElseIf processType = 3 Then
+                ElseIf processType = ProcessTypes.Displacement Then
                     initialName = "Displacement_" & initialName
-                ElseIf processType = 4 Then
+                ElseIf processType = ProcessTypes.Acceleration Then
                     initialName = "Acceleration_" & initialName
-                ElseIf processType = 7 Then
+                ElseIf processType = ProcessTypes.ResponseSpectra Then
                     initialName = "ResponseSpectra_" & initialName
-                ElseIf processType = 8 Then
+                ElseIf processType = ProcessTypes.ResponseWaveform Then
                     initialName = "ResponseWaveform_" & initialName
-                ElseIf processType = 9 Then
+                ElseIf processType = ProcessTypes.Ponderation Then
                     initialName = "Ponderation_" & initialName
                 End If
             ElseIf summary("Type") = "Histogram" Then
-                If hiProcessType = 2 Then
+                If hiProcessType = ProcessTypes.Curve Then
                     initialName = "Curves_" & initialName
                 End If
             End If
@@ -77,11 +77,11 @@ Partial Public Class Analyze
 
                     ' processType 0 writes the record data itself. The other branches write the
                     ' results of the current analysis.
-                    If processType = 0 Then
+                    If processType = ProcessTypes.Standard Then
                         writeData(writer, ReviewAnalyze.dgvRows(recordCounter).Cells("Path").Value, outFile, delimiter, ReviewAnalyze.dgvRows(recordCounter).Cells("Status").Value, My.Settings.SaveAsType)
-                    ElseIf processType = 1 Or processType = 2 Or processType = 7 Then
+                    ElseIf processType = ProcessTypes.FFT Or processType = ProcessTypes.Curve Or processType = ProcessTypes.ResponseSpectra Then
                         If My.Settings.SaveAsType = "Text" Then
-                            If processType = 1 Then
+                            If processType = ProcessTypes.FFT Then
                                 writeAnalysisTxtData(outFile, delimiter, fftDT)
                             Else
                                 writeAnalysisTxtData(outFile, delimiter, analysisDT)
@@ -89,7 +89,7 @@ Partial Public Class Analyze
                         Else
                             writeAnalysisXMLData(writer, outFile)
                         End If
-                    ElseIf processType = 3 Or processType = 4 Or processType = 8 Or processType = 9 Then
+                    ElseIf processType = ProcessTypes.Displacement Or processType = ProcessTypes.Acceleration Or processType = ProcessTypes.ResponseWaveform Or processType = ProcessTypes.Ponderation Then
                         If My.Settings.SaveAsType = "Text" Then
                             writeAnalysisWaveformTxtData(outFile, delimiter)
                         Else
@@ -201,27 +201,27 @@ Partial Public Class Analyze
             Dim file As String = IO.Path.GetFileNameWithoutExtension(CType(row.Cells("Record").Value, String))
 
             If summary("Type") = "Waveform" Then
-                If processType = 1 Then
+                If processType = ProcessTypes.FFT Then
                     file &= " FFT"
-                ElseIf processType = 2 Then
+                ElseIf processType = ProcessTypes.Curve Then
                     file &= " Curves"
-                ElseIf processType = 3 Then
+                ElseIf processType = ProcessTypes.Displacement Then
                     file &= " Displacement"
-                ElseIf processType = 4 Then
+                ElseIf processType = ProcessTypes.Acceleration Then
                     file &= " Acceleration"
-                ElseIf processType = 5 Then
+                ElseIf processType = ProcessTypes.Compare Then
                     file &= " Compare"
-                ElseIf processType = 6 Then
+                ElseIf processType = ProcessTypes.CompareFFT Then
                     file &= " Compare FFT"
-                ElseIf processType = 7 Then
+                ElseIf processType = ProcessTypes.ResponseSpectra Then
                     file &= " PVRS"
-                ElseIf processType = 8 Then
+                ElseIf processType = ProcessTypes.ResponseWaveform Then
                     file &= " PVR Waveform"
-                ElseIf processType = 9 Then
+                ElseIf processType = ProcessTypes.Ponderation Then
                     file &= " Ponderation"
                 End If
             ElseIf summary("Type") = "Histogram" Then
-                If hiProcessType = 2 Then
+                If hiProcessType = ProcessTypes.Curve Then
                     file &= " Curves"
                 End If
             End If

@@ -25,7 +25,7 @@ Partial Public Class Analyze
                 windowPeaksOrder(My.Settings.Channel9, wave)
                 windowPeaksOrder(My.Settings.Channel10, wave)
 
-                If processType = 5 Then
+                If processType = ProcessTypes.Compare Then
                     tbWindowData.Text &= vbNewLine
                     tbWindowData.Text &= "Second Waveform" & vbNewLine
                     ' Second-waveform peaks are listed only while the locator position shifted by
@@ -215,10 +215,10 @@ Partial Public Class Analyze
                 maxI = i
             End If
         Next
-        If processType = 3 Then
+        If processType = ProcessTypes.Displacement Then
             tbWindowData.Text &= channelLabel & ": " & max.ToString(precision) & " " & units & " - sec" &
                     " @ " & CommonFunctions.getLocatorFrequency(analysis, channel, maxI, summary) & " Hz" & vbNewLine
-        ElseIf processType = 4 Then
+        ElseIf processType = ProcessTypes.Acceleration Then
             tbWindowData.Text &= channelLabel & ": " & max.ToString(precision) & " " & units & "/sec" &
                     " @ " & CommonFunctions.getLocatorFrequency(analysis, channel, maxI, summary) & " Hz" & vbNewLine
         End If

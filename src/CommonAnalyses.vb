@@ -97,7 +97,7 @@ Public Module CommonAnalyses
             sFFTScale = Math.Max(My.Settings.AnalysisFFTFixedSScale, 0)
             For Each list As List(Of DataTable) In {fftDT, compareFFTDT}
                 ' Only the compare FFT puts a second record's spectra in compareFFTDT.
-                If list Is Nothing OrElse (list Is compareFFTDT And processType <> 6) Then Continue For
+                If list Is Nothing OrElse (list Is compareFFTDT And processType <> ProcessTypes.CompareFFT) Then Continue For
                 For row As Integer = 0 To list.Count - 1
                     If row = 0 Or row = 4 Then
                         If My.Settings.AnalysisFFTFixedAScale <= 0 Then aFFTScale = Math.Max(aFFTScale, largestAmp(list(row), My.Settings.AnalysisAFFTStart, My.Settings.AnalysisAFFTEnd))

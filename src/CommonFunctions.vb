@@ -757,32 +757,32 @@ Public Module CommonFunctions
             Dim channelOffset As Single = 0
             yPoint = CommonGraphics.drawWFGraphData(e, g, yPoint, width, leftMargin, topMargin, isSimulation, rightMargin)
             Dim barTop As Single = yPoint
-            If processType <> 6 Then barTop = CommonGraphics.drawWaveform(e, g, yPoint, aScale, sScale, width, height, leftMargin, topMargin, isSimulation, Nothing, rightMargin, bottomMargin, resolution, isCorrected, channelOffset)
+            If processType <> ProcessTypes.CompareFFT Then barTop = CommonGraphics.drawWaveform(e, g, yPoint, aScale, sScale, width, height, leftMargin, topMargin, isSimulation, Nothing, rightMargin, bottomMargin, resolution, isCorrected, channelOffset)
             ' The analyses are drawn below the waveform as the Analyze window draws them.
             If wave IsNot Nothing And summary("Type") <> "Cal" Then
                 Select Case processType
-                    Case 1
+                    Case ProcessTypes.FFT
                         initializeFFT()
                         CommonAnalyses.calcFFT(wave, My.Settings.AnalysisFFTPowerSpectrum, fftDT)
                         CommonAnalyses.startDrawFFT(e, g, summary, wave, barTop, width, height, leftMargin, topMargin, My.Settings.AnalysisFFTPowerSpectrum, Nothing, rightMargin, bottomMargin, resolution)
-                    Case 2
+                    Case ProcessTypes.Curve
                         initializeAnalysis()
                         CommonAnalyses.doCurves(e, g, barTop, width - rightMargin, height - bottomMargin, leftMargin, barTop, My.Settings.WFCurvesSelectedItem, My.Settings.AnalysisCurvesStart, My.Settings.AnalysisCurvesEnd, Nothing)
-                    Case 3
+                    Case ProcessTypes.Displacement
                         initializeAnalysis()
                         initializeFFT()
                         CommonAnalyses.calcFFT(wave, My.Settings.AnalysisFFTPowerSpectrum, fftDT)
                         CommonAnalyses.doDisplacement(e, g, barTop, width - rightMargin, height - bottomMargin, leftMargin, barTop, Nothing)
-                    Case 4
+                    Case ProcessTypes.Acceleration
                         initializeAnalysis()
                         CommonAnalyses.doAcceleration(e, g, barTop, width - rightMargin, height - bottomMargin, leftMargin, barTop, Nothing)
-                    Case 5
+                    Case ProcessTypes.Compare
                         CommonAnalyses.getVS(analysis)
                         barTop = CommonGraphics.drawSecondWaveform(e, g, barTop, aScale, sScale, width, height, leftMargin, 0, topMargin, False, Nothing, rightMargin, bottomMargin, resolution)
                         Dim acoustics As Single = My.Settings.CompareAcousticScale
                         If My.Settings.AcousticUnits = "dB" Then acoustics = 10 ^ (My.Settings.CompareAcousticScale / 20) * 0.0000002
                         CommonGraphics.drawOverlay(e, g, barTop, acoustics, My.Settings.CompareSeismicScale, width, height, leftMargin, topMargin, False, Nothing, rightMargin, bottomMargin, resolution, 0)
-                    Case 6
+                    Case ProcessTypes.CompareFFT
                         ' Three bands: the record's spectra, the second record's, then both together.
                         Dim band As Single = (height - bottomMargin - yPoint) / 3
                         initializeFFT()
@@ -792,11 +792,11 @@ Public Module CommonFunctions
                         CommonAnalyses.startDrawFFT(e, g, compareSummary, analysis, yPoint + band, width - rightMargin, CInt(yPoint + 2 * band - 10), leftMargin, topMargin, My.Settings.AnalysisFFTPowerSpectrum, Nothing, , , , True)
                         CommonAnalyses.startDrawFFT(e, g, summary, wave, yPoint + 2 * band, width - rightMargin, height - bottomMargin, leftMargin, topMargin, My.Settings.AnalysisFFTPowerSpectrum, Nothing, , , , , True)
                         CommonAnalyses.startDrawFFT(e, g, compareSummary, analysis, yPoint + 2 * band, width - rightMargin, height - bottomMargin, leftMargin, topMargin, My.Settings.AnalysisFFTPowerSpectrum, Nothing, , , , True, True)
-                    Case 7
+                    Case ProcessTypes.ResponseSpectra
                         CommonAnalyses.doPVRS(e, g, barTop, width - rightMargin, height - bottomMargin, leftMargin, barTop, My.Settings.AnalysisPVRSStart, My.Settings.AnalysisPVRSEnd, Nothing)
-                    Case 8
+                    Case ProcessTypes.ResponseWaveform
                         CommonAnalyses.doPVRSWaveform(e, g, barTop, width - rightMargin, height - bottomMargin, leftMargin, barTop, Nothing)
-                    Case 9
+                    Case ProcessTypes.Ponderation
                         CommonAnalyses.doPonderationHeading(e, g, barTop, width - rightMargin, height - bottomMargin, leftMargin, barTop, Nothing)
                 End Select
             End If
@@ -805,7 +805,7 @@ Public Module CommonFunctions
         ElseIf isHistogram Then
             yPoint = CommonGraphics.drawHIGraphData(e, g, yPoint, aScale, sScale, width, leftMargin, topMargin, rightMargin)
             Dim barTop As Single = CommonGraphics.drawHistogram(e, g, yPoint, aScale, sScale, width, height, leftMargin, topMargin, rightMargin, bottomMargin, resolution)
-            If hiProcessType = 2 And histogram IsNot Nothing Then
+            If hiProcessType = ProcessTypes.Curve And histogram IsNot Nothing Then
                 Dim titleFont As New Font(My.Settings.FontGraph.FontFamily, My.Settings.FontGraph.Size, FontStyle.Bold)
                 Dim rows() As DataRow = dsCurves.Tables("Titles").Select("Criteria='" & My.Settings.WFCurvesSelectedItem.Replace("'", "''") & "'")
                 Dim title As String = "Velocity vs. Frequency"

@@ -108,7 +108,7 @@ Partial Public Class CommonGraphics
             ' maxY is the bottom of the last row; two text lines are kept below it for the time
             ' scale.
             maxY = height - 2 * g.MeasureString("I", graphFont).Height 'Determine the axis
-            If hiProcessType = 2 Then
+            If hiProcessType = ProcessTypes.Curve Then
                 ' Here the chart takes only the upper half of the space left. Example: height 1000
                 ' and maxYLocation 200 put the midpoint at 600, then two text lines are taken off.
                 maxY = ((height + maxYLocation) / 2) - 2 * g.MeasureString("I", graphFont).Height
@@ -285,7 +285,7 @@ Partial Public Class CommonGraphics
             End If
 
             ' Draws a separator under the time scale, at the same Y that is returned.
-            If processType > 0 Then
+            If processType > ProcessTypes.Standard Then
                 g.DrawLine(Pens.Black, CSng(leftMargin), maxY + 2 * g.MeasureString("I", graphFont).Height, CSng(width), maxY + (2 * g.MeasureString("I", graphFont).Height))
             End If
             smallFont.Dispose()

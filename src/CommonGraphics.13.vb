@@ -15,7 +15,7 @@ Partial Public Class CommonGraphics
         ' sizes.
         width = width - rightMargin
         ' The bottom margin is not subtracted when processType is 6, unless this is an overlay.
-        If processType <> 6 Or overlay = True Then
+        If processType <> ProcessTypes.CompareFFT Or overlay = True Then
             height = height - bottomMargin
         End If
         Using sf As New StringFormat

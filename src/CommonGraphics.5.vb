@@ -38,9 +38,9 @@ Partial Public Class CommonGraphics
             ' processType sets how much of the space below maxYLocation the waveform uses. With
             ' maxYLocation 100 and height 1000, types 0 and 11 run to 1000, types 5 and 6 to 400,
             ' and the rest to 550. One text line is taken off each.
-            If processType = 0 Or processType = 11 Then
+            If processType = ProcessTypes.Standard Or processType = 11 Then
                 maxYZero = height - g.MeasureString("I", normalFont).Height
-            ElseIf processType = 5 Or processType = 6 Then
+            ElseIf processType = ProcessTypes.Compare Or processType = ProcessTypes.CompareFFT Then
                 maxYZero = maxYLocation + (height - maxYLocation) / 3 - g.MeasureString("I", normalFont).Height
             Else
                 maxYZero = (height + maxYLocation) / 2 - g.MeasureString("I", normalFont).Height
@@ -110,7 +110,7 @@ Partial Public Class CommonGraphics
             ' This leaves 50 units, scaled by resolution, on the right. Process type 5 uses the
             ' full width instead.
             Dim graphWidth As Integer = CInt(width - (50 * resolution) - leftMargin)
-            If processType = 5 Then graphWidth = width - leftMargin
+            If processType = ProcessTypes.Compare Then graphWidth = width - leftMargin
             If Not ReviewAnalyze.useAdvanced Then
 
                 'If the user wants to sort the channels differently, then change the array order before drawing each.
@@ -204,7 +204,7 @@ Partial Public Class CommonGraphics
 
             ' The baseline is drawn one text line below maxYZero, which is the same Y that is
             ' returned.
-            If processType > 0 Then
+            If processType > ProcessTypes.Standard Then
                 g.DrawLine(Pens.Black, CSng(leftMargin), maxYZero + g.MeasureString("I", normalFont).Height, CSng(width), maxYZero + g.MeasureString("I", normalFont).Height)
             End If
 

@@ -21,7 +21,7 @@ Partial Public Class CommonGraphics
                     drawChannel(g, wave, 0, aScale, channelZero, channelWidth, channelOffset, My.Settings.WFColorAcoustic, summary("APointer"), leftMargin, False)
                     ' The calibration trace fills the last 50 × resolution pixels up to width. It
                     ' is skipped for A-weighted data.
-                    If processType <> 5 Then drawCalibration(g, waveCal, channelZero, channelOffset, summary("CalSamples"), 0, CInt(width - (50 * resolution)), width, graphFont, aBrush)
+                    If processType <> ProcessTypes.Compare Then drawCalibration(g, waveCal, channelZero, channelOffset, summary("CalSamples"), 0, CInt(width - (50 * resolution)), width, graphFont, aBrush)
                 Else
                     ' A-weighted traces rise from the band's bottom edge, so the label sits there
                     ' instead of on the zero line.
@@ -36,14 +36,14 @@ Partial Public Class CommonGraphics
                 g.DrawString("R", graphFont, aBrush, leftMargin, channelZero - g.MeasureString("R", graphFont).Height, sf)
                 drawAmplitudeAxis(g, channelZero, leftMargin, channelOffset, (leftMargin + channelWidth), sScale, 1)
                 drawChannel(g, wave, 1, sScale, channelZero, channelWidth, channelOffset, My.Settings.WFColorRadial, summary("RPointer"), leftMargin, False)
-                If Not isSimulation And processType <> 5 Then drawCalibration(g, waveCal, channelZero, channelOffset, summary("CalSamples"), 1, CInt(width - (50 * resolution)), width, graphFont, aBrush)
+                If Not isSimulation And processType <> ProcessTypes.Compare Then drawCalibration(g, waveCal, channelZero, channelOffset, summary("CalSamples"), 1, CInt(width - (50 * resolution)), width, graphFont, aBrush)
                 channelZero += 2 * channelOffset
             ElseIf channelName = "Vertical #1" And My.Settings.WFShowVertical Then
                 aBrush = New SolidBrush(My.Settings.WFColorVertical)
                 g.DrawString("V", graphFont, aBrush, leftMargin, channelZero - g.MeasureString("V", graphFont).Height, sf)
                 drawAmplitudeAxis(g, channelZero, leftMargin, channelOffset, (leftMargin + channelWidth), sScale, 2)
                 drawChannel(g, wave, 2, sScale, channelZero, channelWidth, channelOffset, My.Settings.WFColorVertical, summary("VPointer"), leftMargin, False)
-                If Not isSimulation And processType <> 5 Then drawCalibration(g, waveCal, channelZero, channelOffset, summary("CalSamples"), 2, CInt(width - (50 * resolution)), width, graphFont, aBrush)
+                If Not isSimulation And processType <> ProcessTypes.Compare Then drawCalibration(g, waveCal, channelZero, channelOffset, summary("CalSamples"), 2, CInt(width - (50 * resolution)), width, graphFont, aBrush)
                 channelZero += 2 * channelOffset
             ElseIf channelName = "Transverse #1" And My.Settings.WFShowTransverse Then
                 aBrush = New SolidBrush(My.Settings.WFColorTransverse)
@@ -51,35 +51,35 @@ Partial Public Class CommonGraphics
 
                 drawAmplitudeAxis(g, channelZero, leftMargin, channelOffset, (leftMargin + channelWidth), sScale, 3)
                 drawChannel(g, wave, 3, sScale, channelZero, channelWidth, channelOffset, My.Settings.WFColorTransverse, summary("TPointer"), leftMargin, False)
-                If Not isSimulation And processType <> 5 Then drawCalibration(g, waveCal, channelZero, channelOffset, summary("CalSamples"), 3, CInt(width - (50 * resolution)), width, graphFont, aBrush)
+                If Not isSimulation And processType <> ProcessTypes.Compare Then drawCalibration(g, waveCal, channelZero, channelOffset, summary("CalSamples"), 3, CInt(width - (50 * resolution)), width, graphFont, aBrush)
                 channelZero += 2 * channelOffset
             ElseIf channelName = "Acoustic #2" And My.Settings.WFShowAcoustic2 And Not CBool(summary("AirOff")) And summary.ContainsKey("MaxA2") Then
                 aBrush = New SolidBrush(My.Settings.WFColorAcoustic2)
                 drawAmplitudeAxis(g, channelZero, leftMargin, channelOffset, (leftMargin + channelWidth), aScale, 4)
                 g.DrawString("A #2", graphFont, aBrush, leftMargin + (5 * resolution), channelZero - g.MeasureString("A", graphFont).Height, sf)
                 drawChannel(g, wave, 4, aScale, channelZero, channelWidth, channelOffset, My.Settings.WFColorAcoustic2, summary("APointer2"), leftMargin, False)
-                If processType <> 5 And Not CBool(summary("AWeighted")) Then drawCalibration(g, waveCal, channelZero, channelOffset, summary("CalSamples"), 4, CInt(width - (50 * resolution)), width, graphFont, aBrush)
+                If processType <> ProcessTypes.Compare And Not CBool(summary("AWeighted")) Then drawCalibration(g, waveCal, channelZero, channelOffset, summary("CalSamples"), 4, CInt(width - (50 * resolution)), width, graphFont, aBrush)
                 channelZero += 2 * channelOffset
             ElseIf channelName = "Radial #2" And My.Settings.WFShowRadial2 And summary.ContainsKey("MaxR2") Then
                 aBrush = New SolidBrush(My.Settings.WFColorRadial2)
                 g.DrawString("R #2", graphFont, aBrush, leftMargin, channelZero - g.MeasureString("R", graphFont).Height, sf)
                 drawAmplitudeAxis(g, channelZero, leftMargin, channelOffset, (leftMargin + channelWidth), sScale, 5)
                 drawChannel(g, wave, 5, sScale, channelZero, channelWidth, channelOffset, My.Settings.WFColorRadial2, summary("RPointer2"), leftMargin, False)
-                If Not isSimulation And processType <> 5 Then drawCalibration(g, waveCal, channelZero, channelOffset, summary("CalSamples"), 5, CInt(width - (50 * resolution)), width, graphFont, aBrush)
+                If Not isSimulation And processType <> ProcessTypes.Compare Then drawCalibration(g, waveCal, channelZero, channelOffset, summary("CalSamples"), 5, CInt(width - (50 * resolution)), width, graphFont, aBrush)
                 channelZero += 2 * channelOffset
             ElseIf channelName = "Vertical #2" And My.Settings.WFShowVertical2 And summary.ContainsKey("MaxV2") Then
                 aBrush = New SolidBrush(My.Settings.WFColorVertical2)
                 g.DrawString("V #2", graphFont, aBrush, leftMargin, channelZero - g.MeasureString("V", graphFont).Height, sf)
                 drawAmplitudeAxis(g, channelZero, leftMargin, channelOffset, (leftMargin + channelWidth), sScale, 6)
                 drawChannel(g, wave, 6, sScale, channelZero, channelWidth, channelOffset, My.Settings.WFColorVertical2, summary("VPointer2"), leftMargin, False)
-                If Not isSimulation And processType <> 5 Then drawCalibration(g, waveCal, channelZero, channelOffset, summary("CalSamples"), 6, CInt(width - (50 * resolution)), width, graphFont, aBrush)
+                If Not isSimulation And processType <> ProcessTypes.Compare Then drawCalibration(g, waveCal, channelZero, channelOffset, summary("CalSamples"), 6, CInt(width - (50 * resolution)), width, graphFont, aBrush)
                 channelZero += 2 * channelOffset
             ElseIf channelName = "Transverse #2" And My.Settings.WFShowTransverse2 And summary.ContainsKey("MaxT2") Then
                 aBrush = New SolidBrush(My.Settings.WFColorTransverse2)
                 g.DrawString("T #2", graphFont, aBrush, leftMargin, channelZero - g.MeasureString("T", graphFont).Height, sf)
                 drawAmplitudeAxis(g, channelZero, leftMargin, channelOffset, (leftMargin + channelWidth), sScale, 7)
                 drawChannel(g, wave, 7, sScale, channelZero, channelWidth, channelOffset, My.Settings.WFColorTransverse2, summary("TPointer2"), leftMargin, False)
-                If Not isSimulation And processType <> 5 Then drawCalibration(g, waveCal, channelZero, channelOffset, summary("CalSamples"), 7, CInt(width - (50 * resolution)), width, graphFont, aBrush)
+                If Not isSimulation And processType <> ProcessTypes.Compare Then drawCalibration(g, waveCal, channelZero, channelOffset, summary("CalSamples"), 7, CInt(width - (50 * resolution)), width, graphFont, aBrush)
                 channelZero += 2 * channelOffset
 
             ElseIf channelName = "1-3 VS" And My.Settings.WFShowVS Then

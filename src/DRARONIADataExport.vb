@@ -103,7 +103,7 @@ Public Class DRARONIADataExport
             ' The analysis settings are shared across the program, so the caller's processType is
             ' saved here and put back once both passes have run.
             Dim processType As Integer = sharedVariables.processType
-            sharedVariables.processType = 1
+            sharedVariables.processType = ProcessTypes.FFT
             sharedVariables.filterType = "None"
             sharedVariables.initializeAnalysis()
             sharedVariables.initializeFFT()
@@ -128,7 +128,7 @@ Public Class DRARONIADataExport
             My.Settings.Save()
             ' Displacement is taken from a second pass with a 2 high-pass filter, unlike the
             ' unfiltered FFT and acceleration pass.
-            sharedVariables.processType = 3
+            sharedVariables.processType = ProcessTypes.Displacement
             sharedVariables.filterType = "High Pass"
             sharedVariables.filterSeismicHighPass = 2
             CommonAnalyses.Displacement(Nothing)      'get displacement

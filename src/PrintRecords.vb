@@ -308,7 +308,7 @@ Public Class PrintRecords
         'save settings within saved variables file
         Try
             ' processType is reset to 0 before the settings are saved.
-            processType = 0
+            processType = ProcessTypes.Standard
             My.Settings.UseHeadings = rbUseStoredHeadings.Checked
             If TabControl1.SelectedIndex = 0 Then  'save Waveform parameters
                 ' A curve is saved only while one is selected, so clearing the selection keeps the
@@ -384,7 +384,7 @@ Public Class PrintRecords
                     ' page order within a record. testForMoreWFPages and the image export loop
                     ' must keep the same order.
                     If cbWFIncludeStandard.Checked And Not standardPrinted Then
-                        processType = 0
+                        processType = ProcessTypes.Standard
                         doPrint(ReviewAnalyze.dgvRows(printCounter), e, e.Graphics, e.MarginBounds.Width, e.MarginBounds.Height, docToPrint, 0, 0, False, False, "")
                         standardPrinted = True
                         ' HasMorePages with Exit Sub skips the flag reset and the printCounter
@@ -395,7 +395,7 @@ Public Class PrintRecords
                             Exit Sub
                         End If
                     ElseIf cbWFIncludeFFT.Checked And Not fftPrinted Then
-                        processType = 1
+                        processType = ProcessTypes.FFT
                         doPrint(ReviewAnalyze.dgvRows(printCounter), e, e.Graphics, e.MarginBounds.Width, e.MarginBounds.Height, docToPrint, 0, 0, False, False, "")
                         fftPrinted = True
                         If testForMoreWFPages() = True Then 'test if there are more include pages for this record
@@ -403,7 +403,7 @@ Public Class PrintRecords
                             Exit Sub
                         End If
                     ElseIf cbWFIncludeCurves.Checked And Not curvesPrinted Then
-                        processType = 2
+                        processType = ProcessTypes.Curve
                         doPrint(ReviewAnalyze.dgvRows(printCounter), e, e.Graphics, e.MarginBounds.Width, e.MarginBounds.Height, docToPrint, 0, 0, False, False, "")
                         curvesPrinted = True
                         If testForMoreWFPages() = True Then 'test if there are more include pages for this record
@@ -414,7 +414,7 @@ Public Class PrintRecords
                         ' analysisScale is set to 0 before every acceleration or displacement
                         ' page, in both the print path and the export path.
                         analysisScale = 0
-                        processType = 4 'acceleration
+                        processType = ProcessTypes.Acceleration 'acceleration
                         doPrint(ReviewAnalyze.dgvRows(printCounter), e, e.Graphics, e.MarginBounds.Width, e.MarginBounds.Height, docToPrint, 0, 0, False, False, "")
                         accelerationPrinted = True
                         If testForMoreWFPages() = True Then 'test if there are more include pages for this record
@@ -425,7 +425,7 @@ Public Class PrintRecords
                         ' Displacement is last in the page order, so no test for further pages
                         ' follows it.
                         analysisScale = 0
-                        processType = 3 'displacement
+                        processType = ProcessTypes.Displacement 'displacement
                         doPrint(ReviewAnalyze.dgvRows(printCounter), e, e.Graphics, e.MarginBounds.Width, e.MarginBounds.Height, docToPrint, 0, 0, False, False, "")
                         displacementPrinted = True
                     End If
@@ -433,7 +433,7 @@ Public Class PrintRecords
                     ' Histogram records print either the curves page or the standard page, never
                     ' both. The curves checkbox chooses which.
                     If cbHIIncludeCurves.Checked And Not hiCurvesPrinted Then
-                        hiProcessType = 2
+                        hiProcessType = ProcessTypes.Curve
                         doPrint(ReviewAnalyze.dgvRows(printCounter), e, e.Graphics, e.MarginBounds.Width, e.MarginBounds.Height, docToPrint, 0, 0, False, False, "")
                         hiCurvesPrinted = True
                         If testForMoreHIPages() = True Then 'test if there are more include pages for this record
@@ -443,7 +443,7 @@ Public Class PrintRecords
                     ElseIf Not cbHIIncludeCurves.Checked And Not hiStandardPrinted Then
                         ' hiProcessType, not processType, selects the histogram page type for
                         ' doPrint.
-                        hiProcessType = 0
+                        hiProcessType = ProcessTypes.Standard
                         doPrint(ReviewAnalyze.dgvRows(printCounter), e, e.Graphics, e.MarginBounds.Width, e.MarginBounds.Height, docToPrint, 0, 0, False, False, "")
                         hiStandardPrinted = True
                         If testForMoreHIPages() = True Then 'test if there are more include pages for this record
@@ -691,7 +691,7 @@ Public Class PrintRecords
                                                     If cbWFIncludeStandard.Checked Then
                                                         testStatus = testImageExists(fldDlg.SelectedPath, dgvr, "Standard", extType, imageName)
                                                         If testStatus = "Yes" Then
-                                                            processType = 0
+                                                            processType = ProcessTypes.Standard
                                                             ' setupPDF draws the page for the current
                                                             ' processType into the bitmap and adds it to doc as
                                                             ' a new page.
@@ -706,7 +706,7 @@ Public Class PrintRecords
                                                         Dim testStatus1 As String
                                                         testStatus1 = testImageExists(fldDlg.SelectedPath, dgvr, "FFT", extType, imageName)
                                                         If testStatus1 = "Yes" Then
-                                                            processType = 1
+                                                            processType = ProcessTypes.FFT
                                                             setupPDF(g, doc, dgvr, imageHeight, imageWidth, myImage)
                                                             doc.Save(imageName)
                                                             doc.Close()
@@ -717,7 +717,7 @@ Public Class PrintRecords
                                                         Dim testStatus1 As String
                                                         testStatus1 = testImageExists(fldDlg.SelectedPath, dgvr, "Curves", extType, imageName)
                                                         If testStatus1 = "Yes" Then
-                                                            processType = 2
+                                                            processType = ProcessTypes.Curve
                                                             setupPDF(g, doc, dgvr, imageHeight, imageWidth, myImage)
                                                             doc.Save(imageName)
                                                             doc.Close()
@@ -730,7 +730,7 @@ Public Class PrintRecords
                                                         testStatus1 = testImageExists(fldDlg.SelectedPath, dgvr, "Acceleration", extType, imageName)
                                                         If testStatus1 = "Yes" Then
                                                             analysisScale = 0
-                                                            processType = 4
+                                                            processType = ProcessTypes.Acceleration
                                                             setupPDF(g, doc, dgvr, imageHeight, imageWidth, myImage)
                                                             doc.Save(imageName)
                                                             doc.Close()
@@ -742,7 +742,7 @@ Public Class PrintRecords
                                                         testStatus1 = testImageExists(fldDlg.SelectedPath, dgvr, "Displacement", extType, imageName)
                                                         If testStatus1 = "Yes" Then
                                                             analysisScale = 0
-                                                            processType = 3
+                                                            processType = ProcessTypes.Displacement
                                                             setupPDF(g, doc, dgvr, imageHeight, imageWidth, myImage)
                                                             doc.Save(imageName)
                                                             doc.Close()
@@ -757,7 +757,7 @@ Public Class PrintRecords
                                                         Dim testStatus3 As String
                                                         testStatus3 = testImageExists(fldDlg.SelectedPath, dgvr, "Curves", extType, imageName)
                                                         If testStatus3 = "Yes" Then
-                                                            hiProcessType = 2
+                                                            hiProcessType = ProcessTypes.Curve
                                                             setupPDF(g, doc, dgvr, imageHeight, imageWidth, myImage)
                                                             doc.Save(imageName)
                                                             doc.Close()
@@ -767,7 +767,7 @@ Public Class PrintRecords
                                                         Dim testStatus3 As String
                                                         testStatus3 = testImageExists(fldDlg.SelectedPath, dgvr, "Standard", extType, imageName)
                                                         If testStatus3 = "Yes" Then
-                                                            hiProcessType = 0
+                                                            hiProcessType = ProcessTypes.Standard
                                                             setupPDF(g, doc, dgvr, imageHeight, imageWidth, myImage)
                                                             doc.Save(imageName)
                                                             doc.Close()
@@ -785,7 +785,7 @@ Public Class PrintRecords
                                                         testStatus = testImageExists(fldDlg.SelectedPath, dgvr, "Standard", extType, imageName)
                                                         If testStatus = "Yes" Then
                                                             g.Clear(Color.White)
-                                                            processType = 0
+                                                            processType = ProcessTypes.Standard
                                                             doPrint(dgvr, Nothing, g, imageWidth, imageHeight, Nothing, 0, 0, False, False, "")
                                                             ' The file is written without asking again, because
                                                             ' testImageExists has already handled an existing
@@ -802,7 +802,7 @@ Public Class PrintRecords
                                                         testStatus1 = testImageExists(fldDlg.SelectedPath, dgvr, "FFT", extType, imageName)
                                                         If testStatus1 = "Yes" Then
                                                             g.Clear(Color.White)
-                                                            processType = 1
+                                                            processType = ProcessTypes.FFT
                                                             doPrint(dgvr, Nothing, g, imageWidth, imageHeight, Nothing, 0, 0, False, False, "")
                                                             myImage.Save(imageName, fileType)
                                                         ElseIf testStatus1 = "Cancel" Then
@@ -814,7 +814,7 @@ Public Class PrintRecords
                                                         testStatus1 = testImageExists(fldDlg.SelectedPath, dgvr, "Curves", extType, imageName)
                                                         If testStatus1 = "Yes" Then
                                                             g.Clear(Color.White)
-                                                            processType = 2
+                                                            processType = ProcessTypes.Curve
                                                             doPrint(dgvr, Nothing, g, imageWidth, imageHeight, Nothing, 0, 0, False, False, "")
                                                             myImage.Save(imageName, fileType)
                                                         ElseIf testStatus1 = "Cancel" Then
@@ -827,7 +827,7 @@ Public Class PrintRecords
                                                         If testStatus1 = "Yes" Then
                                                             analysisScale = 0
                                                             g.Clear(Color.White)
-                                                            processType = 4
+                                                            processType = ProcessTypes.Acceleration
                                                             doPrint(dgvr, Nothing, g, imageWidth, imageHeight, Nothing, 0, 0, False, False, "")
                                                             myImage.Save(imageName, fileType)
                                                         ElseIf testStatus1 = "Cancel" Then
@@ -840,7 +840,7 @@ Public Class PrintRecords
                                                         If testStatus1 = "Yes" Then
                                                             analysisScale = 0
                                                             g.Clear(Color.White)
-                                                            processType = 3
+                                                            processType = ProcessTypes.Displacement
                                                             doPrint(dgvr, Nothing, g, imageWidth, imageHeight, Nothing, 0, 0, False, False, "")
                                                             myImage.Save(imageName, fileType)
                                                         ElseIf testStatus1 = "Cancel" Then
@@ -853,7 +853,7 @@ Public Class PrintRecords
                                                         testStatus3 = testImageExists(fldDlg.SelectedPath, dgvr, "Curves", extType, imageName)
                                                         If testStatus3 = "Yes" Then
                                                             g.Clear(Color.White)
-                                                            hiProcessType = 2
+                                                            hiProcessType = ProcessTypes.Curve
                                                             doPrint(dgvr, Nothing, g, imageWidth, imageHeight, Nothing, 0, 0, False, False, "")
                                                             myImage.Save(imageName, fileType)
                                                         ElseIf testStatus3 = "Cancel" Then
@@ -864,7 +864,7 @@ Public Class PrintRecords
                                                         testStatus3 = testImageExists(fldDlg.SelectedPath, dgvr, "Standard", extType, imageName)
                                                         If testStatus3 = "Yes" Then
                                                             g.Clear(Color.White)
-                                                            hiProcessType = 0
+                                                            hiProcessType = ProcessTypes.Standard
                                                             doPrint(dgvr, Nothing, g, imageWidth, imageHeight, Nothing, 0, 0, False, False, "")
                                                             myImage.Save(imageName, fileType)
                                                         ElseIf testStatus3 = "Cancel" Then

@@ -202,10 +202,10 @@ Public Class SummaryReport
             If (analysisName = "Displacement" And needDisplacement) Or (analysisName = "Acceleration" And needAcceleration) Then
                 initializeAnalysis()
                 If analysisName = "Displacement" Then
-                    processType = 3
+                    processType = ProcessTypes.Displacement
                     CommonAnalyses.Displacement(Nothing)
                 Else
-                    processType = 4
+                    processType = ProcessTypes.Acceleration
                     CommonAnalyses.Acceleration(Nothing)
                 End If
                 ' Channels 1 to 3 are radial, vertical and transverse.

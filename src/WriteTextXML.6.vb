@@ -11,11 +11,11 @@ Partial Public Class WriteTextXML
     Public Shared Sub writeAnalysisXMLData(ByRef xmlWR As XmlWriter, ByVal xmlpath As String)
         Try
 
-            If sharedVariables.processType = 1 Then
+            If sharedVariables.processType = ProcessTypes.FFT Then
                 xmlWR.WriteStartElement("FFT")
-            ElseIf sharedVariables.processType = 2 Then
+            ElseIf sharedVariables.processType = ProcessTypes.Curve Then
                 xmlWR.WriteStartElement("Curves")
-            ElseIf sharedVariables.processType = 7 Then
+            ElseIf sharedVariables.processType = ProcessTypes.ResponseSpectra Then
                 xmlWR.WriteStartElement("ResponseSpectra")
 
             End If
@@ -24,7 +24,7 @@ Partial Public Class WriteTextXML
             ' label such as "Radial #1", so the XML order follows the user's slot order.
             ' processType 1 reads fftDT and every other type reads analysisDT.
             If ReviewAnalyze.useAdvanced = False Then
-                If sharedVariables.processType = 1 Then
+                If sharedVariables.processType = ProcessTypes.FFT Then
                     ' A label that appears in two slots is matched by both calls and written
                     ' twice. An empty or unknown label writes nothing.
                     writeAnalysisXMLDataOrder(xmlWR, My.Settings.Channel1, sharedVariables.fftDT)
@@ -138,30 +138,30 @@ Partial Public Class WriteTextXML
                 ElseIf channel = "Radial #1" And My.Settings.SaveAsRadial1 Then
                     ' Geophone channels take their band from processType: SFFT for 1, Curves for 2
                     ' and PVRS for 7. Any other type writes nothing for the channel.
-                    If sharedVariables.processType = 1 Then
+                    If sharedVariables.processType = ProcessTypes.FFT Then
                         writeXMLAnalysisValues(xmlWR, dt(1), "Radial1", My.Settings.AnalysisSFFTStart, My.Settings.AnalysisSFFTEnd)
-                    ElseIf sharedVariables.processType = 2 Then
+                    ElseIf sharedVariables.processType = ProcessTypes.Curve Then
                         writeXMLAnalysisValues(xmlWR, dt(1), "Radial1", My.Settings.AnalysisCurvesStart, My.Settings.AnalysisCurvesEnd)
-                    ElseIf sharedVariables.processType = 7 Then
+                    ElseIf sharedVariables.processType = ProcessTypes.ResponseSpectra Then
                         writeXMLAnalysisValues(xmlWR, dt(1), "Radial1", My.Settings.AnalysisPVRSStart, My.Settings.AnalysisPVRSEnd)
                     End If
 
 
                 ElseIf channel = "Vertical #1" And My.Settings.SaveAsVertical1 Then
-                    If sharedVariables.processType = 1 Then
+                    If sharedVariables.processType = ProcessTypes.FFT Then
                         writeXMLAnalysisValues(xmlWR, dt(2), "Vertical1", My.Settings.AnalysisSFFTStart, My.Settings.AnalysisSFFTEnd)
-                    ElseIf sharedVariables.processType = 2 Then
+                    ElseIf sharedVariables.processType = ProcessTypes.Curve Then
                         writeXMLAnalysisValues(xmlWR, dt(2), "Vertical1", My.Settings.AnalysisCurvesStart, My.Settings.AnalysisCurvesEnd)
-                    ElseIf sharedVariables.processType = 7 Then
+                    ElseIf sharedVariables.processType = ProcessTypes.ResponseSpectra Then
                         writeXMLAnalysisValues(xmlWR, dt(2), "Vertical1", My.Settings.AnalysisPVRSStart, My.Settings.AnalysisPVRSEnd)
                     End If
 
                 ElseIf channel = "Transverse #1" And My.Settings.SaveAsTransverse1 Then
-                    If sharedVariables.processType = 1 Then
+                    If sharedVariables.processType = ProcessTypes.FFT Then
                         writeXMLAnalysisValues(xmlWR, dt(3), "Transverse1", My.Settings.AnalysisSFFTStart, My.Settings.AnalysisSFFTEnd)
-                    ElseIf sharedVariables.processType = 2 Then
+                    ElseIf sharedVariables.processType = ProcessTypes.Curve Then
                         writeXMLAnalysisValues(xmlWR, dt(3), "Transverse1", My.Settings.AnalysisCurvesStart, My.Settings.AnalysisCurvesEnd)
-                    ElseIf sharedVariables.processType = 7 Then
+                    ElseIf sharedVariables.processType = ProcessTypes.ResponseSpectra Then
                         writeXMLAnalysisValues(xmlWR, dt(3), "Transverse1", My.Settings.AnalysisPVRSStart, My.Settings.AnalysisPVRSEnd)
                     End If
 
@@ -169,29 +169,29 @@ Partial Public Class WriteTextXML
                     writeXMLAnalysisValues(xmlWR, dt(4), "Acoustic2", My.Settings.AnalysisAFFTStart, My.Settings.AnalysisAFFTEnd)
 
                 ElseIf channel = "Radial #2" And My.Settings.SaveAsRadial2 And sharedVariables.summary.ContainsKey("MaxR2") Then
-                    If sharedVariables.processType = 1 Then
+                    If sharedVariables.processType = ProcessTypes.FFT Then
                         writeXMLAnalysisValues(xmlWR, dt(5), "Radial2", My.Settings.AnalysisSFFTStart, My.Settings.AnalysisSFFTEnd)
-                    ElseIf sharedVariables.processType = 2 Then
+                    ElseIf sharedVariables.processType = ProcessTypes.Curve Then
                         writeXMLAnalysisValues(xmlWR, dt(5), "Radial2", My.Settings.AnalysisCurvesStart, My.Settings.AnalysisCurvesEnd)
-                    ElseIf sharedVariables.processType = 7 Then
+                    ElseIf sharedVariables.processType = ProcessTypes.ResponseSpectra Then
                         writeXMLAnalysisValues(xmlWR, dt(5), "Radial2", My.Settings.AnalysisPVRSStart, My.Settings.AnalysisPVRSEnd)
                     End If
 
                 ElseIf channel = "Vertical #2" And My.Settings.SaveAsVertical2 And sharedVariables.summary.ContainsKey("MaxV2") Then
-                    If sharedVariables.processType = 1 Then
+                    If sharedVariables.processType = ProcessTypes.FFT Then
                         writeXMLAnalysisValues(xmlWR, dt(6), "Vertical2", My.Settings.AnalysisSFFTStart, My.Settings.AnalysisSFFTEnd)
-                    ElseIf sharedVariables.processType = 2 Then
+                    ElseIf sharedVariables.processType = ProcessTypes.Curve Then
                         writeXMLAnalysisValues(xmlWR, dt(6), "Vertical2", My.Settings.AnalysisCurvesStart, My.Settings.AnalysisCurvesEnd)
-                    ElseIf sharedVariables.processType = 7 Then
+                    ElseIf sharedVariables.processType = ProcessTypes.ResponseSpectra Then
                         writeXMLAnalysisValues(xmlWR, dt(6), "Vertical2", My.Settings.AnalysisPVRSStart, My.Settings.AnalysisPVRSEnd)
                     End If
 
                 ElseIf channel = "Transverse #2" And My.Settings.SaveAsTransverse2 And sharedVariables.summary.ContainsKey("MaxT2") Then
-                    If sharedVariables.processType = 1 Then
+                    If sharedVariables.processType = ProcessTypes.FFT Then
                         writeXMLAnalysisValues(xmlWR, dt(7), "Transverse2", My.Settings.AnalysisSFFTStart, My.Settings.AnalysisSFFTEnd)
-                    ElseIf sharedVariables.processType = 2 Then
+                    ElseIf sharedVariables.processType = ProcessTypes.Curve Then
                         writeXMLAnalysisValues(xmlWR, dt(7), "Transverse2", My.Settings.AnalysisCurvesStart, My.Settings.AnalysisCurvesEnd)
-                    ElseIf sharedVariables.processType = 7 Then
+                    ElseIf sharedVariables.processType = ProcessTypes.ResponseSpectra Then
                         writeXMLAnalysisValues(xmlWR, dt(7), "Transverse2", My.Settings.AnalysisPVRSStart, My.Settings.AnalysisPVRSEnd)
                     End If
                 End If

@@ -14,13 +14,13 @@ Partial Public Class WriteTextXML
                     ' only 3 and 4 in advanced mode. Any other value writes no title, so the
                     ' column header follows the blank line directly.
                     If Not ReviewAnalyze.useAdvanced Then
-                        If processType = 3 Then
+                        If processType = ProcessTypes.Displacement Then
                             If My.Settings.SeismicUnits = "in/s" Then
                                 .WriteLine("Displacement Data (in)")
                             Else
                                 .WriteLine("Displacement Data (mm)")
                             End If
-                        ElseIf processType = 4 Then
+                        ElseIf processType = ProcessTypes.Acceleration Then
                             ' Acceleration stays in g's unless UseG is off. In that case the unit
                             ' follows the in/s or mm/s choice in SeismicUnits.
                             Dim units As String = "g's"
@@ -34,15 +34,15 @@ Partial Public Class WriteTextXML
                                 End If
                             End If
                             .WriteLine("Acceleration Data (" & units & ")")
-                        ElseIf processType = 8 Then
+                        ElseIf processType = ProcessTypes.ResponseWaveform Then
                             .WriteLine("Response Waveform Data (" & My.Settings.SeismicUnits & ")")
-                        ElseIf processType = 9 Then
+                        ElseIf processType = ProcessTypes.Ponderation Then
                             .WriteLine("Ponderation Data (" & My.Settings.SeismicUnits & ")")
                         End If
                     Else
-                        If processType = 3 Then
+                        If processType = ProcessTypes.Displacement Then
                             .WriteLine("Integration Data")
-                        ElseIf processType = 4 Then
+                        ElseIf processType = ProcessTypes.Acceleration Then
                             .WriteLine("Differentiation Data")
                         End If
                     End If
@@ -202,13 +202,13 @@ Partial Public Class WriteTextXML
             ' In normal mode the element name comes from processType, and the channels follow the
             ' user's Channel1 to Channel10 order.
             If Not ReviewAnalyze.useAdvanced Then
-                If processType = 3 Then
+                If processType = ProcessTypes.Displacement Then
                     xmlWR.WriteStartElement("Displacement") 'disp data is rotated peak vector sum
-                ElseIf processType = 4 Then
+                ElseIf processType = ProcessTypes.Acceleration Then
                     xmlWR.WriteStartElement("Acceleration") 'accel data is rotated triaxial
-                ElseIf processType = 8 Then
+                ElseIf processType = ProcessTypes.ResponseWaveform Then
                     xmlWR.WriteStartElement("ResponseWaveform")
-                ElseIf processType = 9 Then
+                ElseIf processType = ProcessTypes.Ponderation Then
                     xmlWR.WriteStartElement("Ponderation")
                 End If
                 writeAnalysisWaveformXMLDataOrder(xmlWR, My.Settings.Channel1)
@@ -226,9 +226,9 @@ Partial Public Class WriteTextXML
                 ' full run of per-sample elements before the next channel starts. Samples are not
                 ' interleaved row by row as in the text file.
                 If CDbl(summary("Channels")) > 1 Then
-                    If processType = 3 Then
+                    If processType = ProcessTypes.Displacement Then
                         xmlWR.WriteStartElement("Integration")
-                    ElseIf processType = 4 Then
+                    ElseIf processType = ProcessTypes.Acceleration Then
                         xmlWR.WriteStartElement("Differentiation")
                     End If
 

@@ -98,17 +98,17 @@ Partial Public Class WriteTextXML
                 With sw
                     .WriteLine()
                     ' A processType other than 1, 2 or 7 writes no heading.
-                    If processType = 1 Then
+                    If processType = ProcessTypes.FFT Then
                         .WriteLine("FFT Data")
-                    ElseIf processType = 2 Then
+                    ElseIf processType = ProcessTypes.Curve Then
                         .WriteLine("Curves Data")
-                    ElseIf processType = 7 Then
+                    ElseIf processType = ProcessTypes.ResponseSpectra Then
                         .WriteLine("Response Spectra Data")
                     End If
                     ' The non-advanced path ignores dt and reads fftDT or analysisDT instead.
                     ' Channels come out in the order the Channel1 to Channel10 settings list them.
                     If Not ReviewAnalyze.useAdvanced Then
-                        If processType = 1 Then
+                        If processType = ProcessTypes.FFT Then
                             writeAnalysisDataOrder(sw, My.Settings.Channel1, delimiter, fftDT)
                             writeAnalysisDataOrder(sw, My.Settings.Channel2, delimiter, fftDT)
                             writeAnalysisDataOrder(sw, My.Settings.Channel3, delimiter, fftDT)
@@ -213,29 +213,29 @@ Partial Public Class WriteTextXML
                     wr.WriteLine()
                     ' For seismic channels the band depends on processType. Any value other than
                     ' 1, 2 or 7 still writes the blank line but no values.
-                    If processType = 1 Then
+                    If processType = ProcessTypes.FFT Then
                         writeAnalysisValues(wr, delimiter, dt(1), "Radial #1", My.Settings.AnalysisSFFTStart, My.Settings.AnalysisSFFTEnd)
-                    ElseIf processType = 2 Then
+                    ElseIf processType = ProcessTypes.Curve Then
                         writeAnalysisValues(wr, delimiter, dt(1), "Radial #1", My.Settings.AnalysisCurvesStart, My.Settings.AnalysisCurvesEnd)
-                    ElseIf processType = 7 Then
+                    ElseIf processType = ProcessTypes.ResponseSpectra Then
                         writeAnalysisValues(wr, delimiter, dt(1), "Radial #1", My.Settings.AnalysisPVRSStart, My.Settings.AnalysisPVRSEnd)
                     End If
                 ElseIf channel = "Vertical #1" And My.Settings.SaveAsVertical1 Then
                     wr.WriteLine()
-                    If processType = 1 Then
+                    If processType = ProcessTypes.FFT Then
                         writeAnalysisValues(wr, delimiter, dt(2), "Vertical #1", My.Settings.AnalysisSFFTStart, My.Settings.AnalysisSFFTEnd)
-                    ElseIf processType = 2 Then
+                    ElseIf processType = ProcessTypes.Curve Then
                         writeAnalysisValues(wr, delimiter, dt(2), "Vertical #1", My.Settings.AnalysisCurvesStart, My.Settings.AnalysisCurvesEnd)
-                    ElseIf processType = 7 Then
+                    ElseIf processType = ProcessTypes.ResponseSpectra Then
                         writeAnalysisValues(wr, delimiter, dt(2), "Vertical #1", My.Settings.AnalysisPVRSStart, My.Settings.AnalysisPVRSEnd)
                     End If
                 ElseIf channel = "Transverse #1" And My.Settings.SaveAsTransverse1 Then
                     wr.WriteLine()
-                    If processType = 1 Then
+                    If processType = ProcessTypes.FFT Then
                         writeAnalysisValues(wr, delimiter, dt(3), "Transverse #1", My.Settings.AnalysisSFFTStart, My.Settings.AnalysisSFFTEnd)
-                    ElseIf processType = 2 Then
+                    ElseIf processType = ProcessTypes.Curve Then
                         writeAnalysisValues(wr, delimiter, dt(3), "Transverse #1", My.Settings.AnalysisCurvesStart, My.Settings.AnalysisCurvesEnd)
-                    ElseIf processType = 7 Then
+                    ElseIf processType = ProcessTypes.ResponseSpectra Then
                         writeAnalysisValues(wr, delimiter, dt(3), "Transverse #1", My.Settings.AnalysisPVRSStart, My.Settings.AnalysisPVRSEnd)
                     End If
                 ElseIf channel = "Acoustic #2" And My.Settings.SaveASAcoustic2 And Convert.ToBoolean(summary("AirOff")) = False And summary.ContainsKey("MaxA2") Then
@@ -243,29 +243,29 @@ Partial Public Class WriteTextXML
                     writeAnalysisValues(wr, delimiter, dt(4), "Acoustic #2", My.Settings.AnalysisAFFTStart, My.Settings.AnalysisAFFTEnd)
                 ElseIf channel = "Radial #2" And My.Settings.SaveAsRadial2 And summary.ContainsKey("MaxR2") Then
                     wr.WriteLine()
-                    If processType = 1 Then
+                    If processType = ProcessTypes.FFT Then
                         writeAnalysisValues(wr, delimiter, dt(5), "Radial #2", My.Settings.AnalysisSFFTStart, My.Settings.AnalysisSFFTEnd)
-                    ElseIf processType = 2 Then
+                    ElseIf processType = ProcessTypes.Curve Then
                         writeAnalysisValues(wr, delimiter, dt(5), "Radial #2", My.Settings.AnalysisCurvesStart, My.Settings.AnalysisCurvesEnd)
-                    ElseIf processType = 7 Then
+                    ElseIf processType = ProcessTypes.ResponseSpectra Then
                         writeAnalysisValues(wr, delimiter, dt(5), "Radial #2", My.Settings.AnalysisPVRSStart, My.Settings.AnalysisPVRSEnd)
                     End If
                 ElseIf channel = "Vertical #2" And My.Settings.SaveAsVertical2 And summary.ContainsKey("MaxV2") Then
                     wr.WriteLine()
-                    If processType = 1 Then
+                    If processType = ProcessTypes.FFT Then
                         writeAnalysisValues(wr, delimiter, dt(6), "Vertical #2", My.Settings.AnalysisSFFTStart, My.Settings.AnalysisSFFTEnd)
-                    ElseIf processType = 2 Then
+                    ElseIf processType = ProcessTypes.Curve Then
                         writeAnalysisValues(wr, delimiter, dt(6), "Vertical #2", My.Settings.AnalysisCurvesStart, My.Settings.AnalysisCurvesEnd)
-                    ElseIf processType = 7 Then
+                    ElseIf processType = ProcessTypes.ResponseSpectra Then
                         writeAnalysisValues(wr, delimiter, dt(6), "Vertical #2", My.Settings.AnalysisPVRSStart, My.Settings.AnalysisPVRSEnd)
                     End If
                 ElseIf channel = "Transverse #2" And My.Settings.SaveAsTransverse2 And summary.ContainsKey("MaxT2") Then
                     wr.WriteLine()
-                    If processType = 1 Then
+                    If processType = ProcessTypes.FFT Then
                         writeAnalysisValues(wr, delimiter, dt(7), "Transverse #2", My.Settings.AnalysisSFFTStart, My.Settings.AnalysisSFFTEnd)
-                    ElseIf processType = 2 Then
+                    ElseIf processType = ProcessTypes.Curve Then
                         writeAnalysisValues(wr, delimiter, dt(7), "Transverse #2", My.Settings.AnalysisCurvesStart, My.Settings.AnalysisCurvesEnd)
-                    ElseIf processType = 7 Then
+                    ElseIf processType = ProcessTypes.ResponseSpectra Then
                         writeAnalysisValues(wr, delimiter, dt(7), "Transverse #2", My.Settings.AnalysisPVRSStart, My.Settings.AnalysisPVRSEnd)
                     End If
                 End If
