@@ -84,7 +84,7 @@ Public Class CommunicationSuccessful
         ' than three characters and contains no Timeout text. If every attempt fails, the label
         ' keeps its earlier text.
         Do
-            buffer = sendCommand("TV#" & Chr(13))
+            buffer = sendCommand("TV#" & vbCr)
             If buffer.Length > 3 And Not buffer.Contains("Timeout") Then
                 lblFirmware.Text = buffer
                 Exit Do
@@ -99,9 +99,9 @@ Public Class CommunicationSuccessful
             ' Pro instruments use BV and all other III types use TBV. Both share the same
             ' three-attempt acceptance rule.
             If instrumentType.Contains("Pro") Then
-                buffer = sendCommand("BV" & Chr(13))
+                buffer = sendCommand("BV" & vbCr)
             Else
-                buffer = sendCommand("TBV" & Chr(13))
+                buffer = sendCommand("TBV" & vbCr)
             End If
             If buffer.Length > 3 And Not buffer.Contains("Timeout") Then
                 lblVoltage.Text = buffer.Replace(" ", "")
@@ -113,7 +113,7 @@ Public Class CommunicationSuccessful
         'Get the number of files and new events
         cntr = 0
         Do
-            buffer = sendCommand("FN" & Chr(13))
+            buffer = sendCommand("FN" & vbCr)
             ' Only a reply containing # is accepted. The # and line breaks are removed before
             ' display.
             If buffer.Contains("#") Then
@@ -440,7 +440,7 @@ Public Class CommunicationSuccessful
                 Dim result As DialogResult = MessageBox.Show("The software could Not retrieve the last calibration date. If you continue this date will not be stored with the records. Continue?", "Last Calibration Date", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                 If result = Windows.Forms.DialogResult.No Then
                     'Take the Mini-Seis out of maintenance mode and return
-                    sendCommand("GO" & Chr(13))
+                    sendCommand("GO" & vbCr)
                     'Cancel datat download
                     cancel = True
                     Exit Sub

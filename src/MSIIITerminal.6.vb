@@ -32,7 +32,7 @@ Partial Public Class MSIIITerminal
             End If
             'checks to make sure that the value entered is acceptable for storing as an integer
             If test >= 32784 And test <= 65536 Then
-                Dim ack As String = sendCommand("TA " & test & Chr(13))
+                Dim ack As String = sendCommand("TA " & test & vbCr)
                 If ack.Contains("Closed") Then
                     ' streamClosed is checked in bwLoad_RunWorkerCompleted, which closes the form
                     ' once the controls are reset.
@@ -54,7 +54,7 @@ Partial Public Class MSIIITerminal
             ' 35 times 65535 / 70, which is 32767.5, and assigning that to an Integer rounds it to
             ' 32768.
             test = (((row.Cells(2).Value - 50) * 65535) / 70)
-            Dim ack As String = sendCommand("TA " & test & Chr(13))
+            Dim ack As String = sendCommand("TA " & test & vbCr)
             If ack.Contains("Closed") Then
                 streamClosed = True
                 Return False
@@ -65,7 +65,7 @@ Partial Public Class MSIIITerminal
     End Function
 
     Private Function setDuration(ByVal row As DataGridViewRow) As Boolean
-        Dim response As String = sendCommand("DU " & row.Cells(2).Value & Chr(13))
+        Dim response As String = sendCommand("DU " & row.Cells(2).Value & vbCr)
         If response.Contains("Closed") Then
             streamClosed = True
             Return False
@@ -79,8 +79,8 @@ Partial Public Class MSIIITerminal
     Private Function setSamplerate(ByVal row As DataGridViewRow) As Boolean
         Dim response As String = ""
         If instrumentType.Contains("Pro") Then
-            response = sendCommand("RT " & row.Cells(2).Value & Chr(13)) 'for Pros, value is in samples/second
-        Else : response = sendCommand("RT " & row.Cells(2).Value / 1024 & Chr(13)) ' for III's, value needs to be saved in kilosamples/second and examined in samples/second
+            response = sendCommand("RT " & row.Cells(2).Value & vbCr) 'for Pros, value is in samples/second
+        Else : response = sendCommand("RT " & row.Cells(2).Value / 1024 & vbCr) ' for III's, value needs to be saved in kilosamples/second and examined in samples/second
         End If
         If response.Contains("Closed") Then
             streamClosed = True
@@ -93,7 +93,7 @@ Partial Public Class MSIIITerminal
     End Function
 
     Private Function setPeriod(ByVal row As DataGridViewRow) As Boolean
-        Dim response As String = sendCommand("SP " & row.Cells(2).Value & Chr(13))
+        Dim response As String = sendCommand("SP " & row.Cells(2).Value & vbCr)
         If response.Contains("Closed") Then
             streamClosed = True
             Return False
@@ -105,7 +105,7 @@ Partial Public Class MSIIITerminal
     End Function
 
     Private Function setInterval(ByVal row As DataGridViewRow) As Boolean
-        Dim response As String = sendCommand("HI " & row.Cells(2).Value & Chr(13))
+        Dim response As String = sendCommand("HI " & row.Cells(2).Value & vbCr)
         If response.Contains("Closed") Then
             streamClosed = True
             Return False
@@ -119,10 +119,10 @@ Partial Public Class MSIIITerminal
     Private Function setMode(ByVal row As DataGridViewRow) As Boolean
         Dim response As String
         If row.Cells(2).Value.ToString = "Waveform" Then
-            response = sendCommand("SM WF" & Chr(13))
+            response = sendCommand("SM WF" & vbCr)
         ElseIf row.Cells(2).Value.ToString = "Histogram" Then
-            response = sendCommand("SM HI" & Chr(13))
-        Else : response = sendCommand("SM HW" & Chr(13))
+            response = sendCommand("SM HI" & vbCr)
+        Else : response = sendCommand("SM HW" & vbCr)
         End If
 
         If response.Contains("Closed") Then
@@ -148,9 +148,9 @@ Partial Public Class MSIIITerminal
     Private Sub tsmiActivateMode_Click(sender As Object, e As EventArgs) Handles tsmiActivateWF.Click, tsmiActivateHI.Click, tsmiActivateHW.Click
         If testIdle() = "BUSY" Then Exit Sub
         Dim command As String = ""
-        If sender Is tsmiActivateWF Then command = "SM WF" & Chr(13)
-        If sender Is tsmiActivateHI Then command = "SM HI" & Chr(13)
-        If sender Is tsmiActivateHW Then command = "SM HW" & Chr(13)
+        If sender Is tsmiActivateWF Then command = "SM WF" & vbCr
+        If sender Is tsmiActivateHI Then command = "SM HI" & vbCr
+        If sender Is tsmiActivateHW Then command = "SM HW" & vbCr
 
         Dim response As String = sendCommand(command)
 
@@ -197,7 +197,7 @@ Partial Public Class MSIIITerminal
             Exit Sub
         End If
         If testIdle() = "BUSY" Then Exit Sub
-        sendCommand("RM" & Chr(13))
+        sendCommand("RM" & vbCr)
 
         MainForm.stream.Close()
 
@@ -230,7 +230,7 @@ Partial Public Class MSIIITerminal
                         ' the user pressed OK.
                         ApplyFirmware.Dispose()
 
-                        Dim response As String = sendCommand("V#" & Chr(13))
+                        Dim response As String = sendCommand("V#" & vbCr)
                         ' This check is an exact match, unlike the Contains("Closed") test used
                         ' elsewhere.
                         If response = "Closed" Then
@@ -241,8 +241,8 @@ Partial Public Class MSIIITerminal
 
                         'removes non-numeric information from the response
                         response = response.Replace("V#", "")
-                        response = response.Replace(Chr(13), "")
-                        response = response.Replace(Chr(10), "")
+                        response = response.Replace(vbCr, "")
+                        response = response.Replace(vbLf, "")
 
                         'extracts firmware version
                         firmware = Trim(response)
@@ -283,7 +283,7 @@ Partial Public Class MSIIITerminal
         If MessageBox.Show("In order for the report to be sent, the communication will need to close. Continue?", "Generate Report", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then
             Exit Sub
         End If
-        sendCommand("GR" & Chr(13))
+        sendCommand("GR" & vbCr)
         MainForm.stream.Close()
         Me.Close()
     End Sub
@@ -293,7 +293,7 @@ Partial Public Class MSIIITerminal
         If MessageBox.Show("Clear the system log. Continue?", "Clear System Log", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then
             Exit Sub
         End If
-        Dim response As String = sendCommand("CL" & Chr(13))
+        Dim response As String = sendCommand("CL" & vbCr)
         MessageBox.Show("The command to clear the system log was sent. The result can be verified by downloading the log.", "Clear System Log", MessageBoxButtons.OK, MessageBoxIcon.Information)
         reenableMode()
     End Sub
@@ -307,7 +307,7 @@ Partial Public Class MSIIITerminal
             size = 12
         End If
 
-        Dim response As String = sendCommand("RE " & size & Chr(13))
+        Dim response As String = sendCommand("RE " & size & vbCr)
         If response.Contains("Closed") Then
             Me.Close()
         Else
@@ -345,7 +345,7 @@ Partial Public Class MSIIITerminal
 
     Private Sub tsmiReporting_Click(sender As Object, e As EventArgs) Handles tsmiReporting.Click
         If testIdle() = "BUSY" Then Exit Sub
-        Dim response As String = sendCommand("ER" & Chr(13))
+        Dim response As String = sendCommand("ER" & vbCr)
         If response.Contains("Closed") Then
             Me.Close()
             Exit Sub
@@ -371,7 +371,7 @@ Partial Public Class MSIIITerminal
             Exit Sub
         End If
 
-        response = sendCommand("HB" & Chr(13))
+        response = sendCommand("HB" & vbCr)
         If response.Contains("Closed") Then
             Me.Close()
             Exit Sub
@@ -452,7 +452,7 @@ Partial Public Class MSIIITerminal
 
     Private Sub tsmiDeactivateMode_Click(sender As Object, e As EventArgs) Handles tsmiDeactivateMode.Click
         ' No idle test is made here. Success is judged only by "IDLE" appearing in the reply.
-        Dim response As String = sendCommand("SM ID" & Chr(13))
+        Dim response As String = sendCommand("SM ID" & vbCr)
         If response.Contains("Closed") Then
             Me.Close()
         ElseIf Not response.Contains("IDLE") Then

@@ -1071,7 +1071,7 @@ Public Class Mini_Seis
                 currentChar = Mid(recordText, spot, 1)
                 ' A CR ends the copy only within the last two characters of the text; elsewhere it
                 ' is copied.
-                If (currentChar <> Chr(13) & Chr(10)) And (currentChar <> Chr(13) Or (currentChar = Chr(13) And spot < recordText.Length - 1)) Then
+                If (currentChar <> vbCrLf) And (currentChar <> Chr(13) Or (currentChar = Chr(13) And spot < recordText.Length - 1)) Then
                 Else : Exit Do
                 End If
                 ' The copy also stops at the last "#Note" or "<ND" position found above. With
@@ -1091,22 +1091,22 @@ Public Class Mini_Seis
     ''' </summary>
     Public Shared Function getComments(recordText As String) As String
         getComments = ""
-        Dim commentPos As Integer = InStrRev(recordText, "OK" & Chr(13), -1)
+        Dim commentPos As Integer = InStrRev(recordText, "OK" & vbCr, -1)
         If commentPos > 240 Then
             Dim values As String
 
-            values = Trim(Mid(recordText, InStrRev(recordText, "OK" & Chr(13), -1) - 240, 40))
-            If values.Length > 0 Then getComments = Trim(Mid(recordText, InStrRev(recordText, "OK" & Chr(13), -1) - 240, 40)) & vbCr
-            values = Trim(Mid(recordText, InStrRev(recordText, "OK" & Chr(13), -1) - 200, 40))
-            If values.Length > 0 Then getComments &= vbCr & Trim(Mid(recordText, InStrRev(recordText, "OK" & Chr(13), -1) - 200, 40))
-            values = Trim(Mid(recordText, InStrRev(recordText, "OK" & Chr(13), -1) - 160, 40))
-            If values.Length > 0 Then getComments &= vbCr & Trim(Mid(recordText, InStrRev(recordText, "OK" & Chr(13), -1) - 160, 40))
-            values = Trim(Mid(recordText, InStrRev(recordText, "OK" & Chr(13), -1) - 120, 40))
-            If values.Length > 0 Then getComments &= vbCr & Trim(Mid(recordText, InStrRev(recordText, "OK" & Chr(13), -1) - 120, 40))
-            values = Trim(Mid(recordText, InStrRev(recordText, "OK" & Chr(13), -1) - 80, 40))
-            If values.Length > 0 Then getComments &= vbCr & Trim(Mid(recordText, InStrRev(recordText, "OK" & Chr(13), -1) - 80, 40))
-            values = Trim(Mid(recordText, InStrRev(recordText, "OK" & Chr(13), -1) - 40, 40))
-            If values.Length > 0 Then getComments &= vbCr & Trim(Mid(recordText, InStrRev(recordText, "OK" & Chr(13), -1) - 40, 40))
+            values = Trim(Mid(recordText, InStrRev(recordText, "OK" & vbCr, -1) - 240, 40))
+            If values.Length > 0 Then getComments = Trim(Mid(recordText, InStrRev(recordText, "OK" & vbCr, -1) - 240, 40)) & vbCr
+            values = Trim(Mid(recordText, InStrRev(recordText, "OK" & vbCr, -1) - 200, 40))
+            If values.Length > 0 Then getComments &= vbCr & Trim(Mid(recordText, InStrRev(recordText, "OK" & vbCr, -1) - 200, 40))
+            values = Trim(Mid(recordText, InStrRev(recordText, "OK" & vbCr, -1) - 160, 40))
+            If values.Length > 0 Then getComments &= vbCr & Trim(Mid(recordText, InStrRev(recordText, "OK" & vbCr, -1) - 160, 40))
+            values = Trim(Mid(recordText, InStrRev(recordText, "OK" & vbCr, -1) - 120, 40))
+            If values.Length > 0 Then getComments &= vbCr & Trim(Mid(recordText, InStrRev(recordText, "OK" & vbCr, -1) - 120, 40))
+            values = Trim(Mid(recordText, InStrRev(recordText, "OK" & vbCr, -1) - 80, 40))
+            If values.Length > 0 Then getComments &= vbCr & Trim(Mid(recordText, InStrRev(recordText, "OK" & vbCr, -1) - 80, 40))
+            values = Trim(Mid(recordText, InStrRev(recordText, "OK" & vbCr, -1) - 40, 40))
+            If values.Length > 0 Then getComments &= vbCr & Trim(Mid(recordText, InStrRev(recordText, "OK" & vbCr, -1) - 40, 40))
         End If
 
         If getComments.Length > 0 Then

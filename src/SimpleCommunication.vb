@@ -184,7 +184,7 @@ Public Class SimpleCommunication
         calDate = getMSCalDate(MSbwDownload)
         If calDate Is Nothing Then
             If MessageBox.Show("The software could Not retrieve the last calibration date. If you continue this date will not be stored with the records. Continue?", "Last Calibration Date", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
-                sendCommand("GO" & Chr(13))
+                sendCommand("GO" & vbCr)
                 cancel = True
                 Exit Sub
             End If
@@ -218,7 +218,7 @@ Public Class SimpleCommunication
                         Dim s As String = System.Text.Encoding.GetEncoding(28591).GetString(response)
                         ' The heading is appended after the event data, between "<UH" + CR and
                         ' "UH>" + CR.
-                        s = s & "<UH" & Chr(13) & heading & "UH>" & Chr(13)
+                        s = s & "<UH" & vbCr & heading & "UH>" & vbCr
                         response = System.Text.Encoding.GetEncoding(28591).GetBytes(s)
                     End If
 
@@ -310,7 +310,7 @@ Public Class SimpleCommunication
         tspb.Value = 0
         enableDisable(True)
         ' GO is sent after every MiniMate run, finished or cancelled.
-        sendCommand("GO" & Chr(13))
+        sendCommand("GO" & vbCr)
     End Sub
 
     Private Sub tsbCancel_Click(sender As Object, e As EventArgs) Handles tsbCancel.Click
@@ -393,7 +393,7 @@ Public Class SimpleCommunication
                                     Exit Do
                                 ElseIf action = Windows.Forms.DialogResult.Yes Then
                                     'Turn off compression
-                                    response = doGetCommand(MSIIIbwDownload, "COMP 0" & Chr(13))
+                                    response = doGetCommand(MSIIIbwDownload, "COMP 0" & vbCr)
                                     ' The flag changes only when the reply confirms it, and
                                     ' compression is re-enabled after the next passing record.
                                     If response.Contains("Disabled") Then compression = False
@@ -403,7 +403,7 @@ Public Class SimpleCommunication
                                 'Check to see if compression is turned off and turn it back on
                                 If Not compression Then
                                     'TEST the return data
-                                    response = doGetCommand(MSIIIbwDownload, "COMP 1" & Chr(13))
+                                    response = doGetCommand(MSIIIbwDownload, "COMP 1" & vbCr)
                                     If response.Contains("Enabled") Then compression = True
                                 End If
 
