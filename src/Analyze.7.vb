@@ -20,7 +20,7 @@ Partial Public Class Analyze
         Dim single2test As Single
         ' Waveform, Simulation and Cal records use window times in seconds. Every other type uses
         ' calendar dates checked against hstDateTime.
-        Select Case CStr(summary("Type"))
+        Select Case summary("Type")
             Case "Waveform", "Simulation", "Cal" 'Time based
                 'Test the starting time window.
                 If tbWindowStart.TextLength = 0 Or Not Single.TryParse(tbWindowStart.Text, single2test) Then
@@ -126,11 +126,11 @@ Partial Public Class Analyze
 
             'Set the acoustic scales if in dB units.
             If My.Settings.AcousticUnits = "dB" And Not ReviewAnalyze.useAdvanced Then
-                If CStr(summary("AirUnits")) = "Mb" Or CStr(summary("AirUnits")) = "dB" Then
+                If summary("AirUnits") = "Mb" Or summary("AirUnits") = "dB" Then
                     linearAcousticScale = CSng(0.0000002 * 10 ^ (CDbl(ntbAcousticScale.Text) / 20))
-                ElseIf CStr(summary("AirUnits")) = "Pa" Then
+                ElseIf summary("AirUnits") = "Pa" Then
                     linearAcousticScale = CSng(0.00002 * 10 ^ (CDbl(ntbAcousticScale.Text) / 20))
-                ElseIf CStr(summary("AirUnits")) = "psi" Then
+                ElseIf summary("AirUnits") = "psi" Then
                     linearAcousticScale = CSng(0.0000000029 * 10 ^ (CDbl(ntbAcousticScale.Text) / 20))
                 End If
             ElseIf Not Convert.ToBoolean(summary("AirOff")) And Not ReviewAnalyze.useAdvanced Then
@@ -239,7 +239,7 @@ Partial Public Class Analyze
         windowLeft = 1
         ' Cal records are reset to their calibration length, and every other type to the full
         ' sample count.
-        If CStr(summary("Type")) = "Cal" Then
+        If summary("Type") = "Cal" Then
             windowRight = CInt(summary("CalSamples"))
         Else
             windowRight = CInt(summary("Samples"))
@@ -434,7 +434,7 @@ Partial Public Class Analyze
     Private Sub btnChangeParameters_Click(sender As Object, e As EventArgs) Handles btnChangeParameters.Click
 
         ' A standard analysis of a waveform outside advanced mode has no parameters to edit.
-        If processType = ProcessTypes.Standard And CStr(summary("Type")) = "Waveform" And Not ReviewAnalyze.useAdvanced Then
+        If processType = ProcessTypes.Standard And summary("Type") = "Waveform" And Not ReviewAnalyze.useAdvanced Then
             MessageBox.Show("There are no analysis parameters to change for a standard analysis.", "Standard Analysis", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
             If Not ReviewAnalyze.useAdvanced Then

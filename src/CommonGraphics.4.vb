@@ -27,58 +27,58 @@ Partial Public Class CommonGraphics
                     ' With dB units the dB peak (MaxdB) is shown in place of MaxA, so the units
                     ' setting changes which summary field is read.
                     If My.Settings.AcousticUnits = "dB" Then
-                        peakText = "Acoustic #1: " + CStr(summary("MaxdB")) + " dB @ " + CStr(summary("AHz")) + " Hz " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
+                        peakText = "Acoustic #1: " + summary("MaxdB") + " dB @ " + summary("AHz") + " Hz " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
                     Else
-                        peakText = "Acoustic #1: " + CStr(summary("MaxA")) + " " + My.Settings.AcousticUnits + " @ " + CStr(summary("AHz")) + " Hz " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
+                        peakText = "Acoustic #1: " + summary("MaxA") + " " + My.Settings.AcousticUnits + " @ " + summary("AHz") + " Hz " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
                     End If
                 Else
                     ' A-weighted acoustic shows only the dBA peak, with no frequency or time.
-                    peakText = "Acoustic #1: " + CStr(summary("MaxdB")) + " dBA"
+                    peakText = "Acoustic #1: " + summary("MaxdB") + " dBA"
                 End If
                 drawWFPeakString(g, My.Settings.WFColorAcoustic, peakText, yPoint, graphFont, sf, xPoint)
             ElseIf channelName = "Radial #1" And My.Settings.WFShowRadial Then
                 timeOffset = (CDbl(summary("RPointer")) - CDbl(summary("PreTrigger"))) / CDbl(summary("Samplerate"))
-                peakText = "Radial #1: " + CStr(summary("MaxR")) + " " + My.Settings.SeismicUnits + " @ " + CStr(summary("RHz")) + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
+                peakText = "Radial #1: " + summary("MaxR") + " " + My.Settings.SeismicUnits + " @ " + summary("RHz") + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
                 drawWFPeakString(g, My.Settings.WFColorRadial, peakText, yPoint, graphFont, sf, xPoint)
             ElseIf channelName = "Vertical #1" And My.Settings.WFShowVertical Then
                 timeOffset = (CDbl(summary("VPointer")) - CDbl(summary("PreTrigger"))) / CDbl(summary("Samplerate"))
-                peakText = "Vertical #1: " + CStr(summary("MaxV")) + " " + My.Settings.SeismicUnits + " @ " + CStr(summary("VHz")) + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
+                peakText = "Vertical #1: " + summary("MaxV") + " " + My.Settings.SeismicUnits + " @ " + summary("VHz") + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
                 drawWFPeakString(g, My.Settings.WFColorVertical, peakText, yPoint, graphFont, sf, xPoint)
             ElseIf channelName = "Transverse #1" And My.Settings.WFShowTransverse Then
                 timeOffset = (CDbl(summary("TPointer")) - CDbl(summary("PreTrigger"))) / CDbl(summary("Samplerate"))
-                peakText = "Transverse #1: " + CStr(summary("MaxT")) + " " + My.Settings.SeismicUnits + " @ " + CStr(summary("THz")) + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
+                peakText = "Transverse #1: " + summary("MaxT") + " " + My.Settings.SeismicUnits + " @ " + summary("THz") + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
                 drawWFPeakString(g, My.Settings.WFColorTransverse, peakText, yPoint, graphFont, sf, xPoint)
             ElseIf channelName = "Acoustic #2" And My.Settings.WFShowAcoustic2 And Not CBool(summary("AirOff")) And summary.ContainsKey("MaxA2") Then
                 timeOffset = (CDbl(summary("APointer2")) - CDbl(summary("PreTrigger"))) / CDbl(summary("Samplerate"))
                 If My.Settings.AcousticUnits = "dB" Then
-                    peakText = "Acoustic #2: " + CStr(summary("MaxdB2")) + " dB @ " + CStr(summary("AHz2")) + " Hz " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
+                    peakText = "Acoustic #2: " + summary("MaxdB2") + " dB @ " + summary("AHz2") + " Hz " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
                 Else
-                    peakText = "Acoustic #2: " + CStr(summary("MaxA2")) + " " + My.Settings.AcousticUnits + " @ " + CStr(summary("AHz2")) + " Hz " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
+                    peakText = "Acoustic #2: " + summary("MaxA2") + " " + My.Settings.AcousticUnits + " @ " + summary("AHz2") + " Hz " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
                 End If
 
                 drawWFPeakString(g, My.Settings.WFColorAcoustic2, peakText, yPoint, graphFont, sf, xPoint)
             ElseIf channelName = "Radial #2" And My.Settings.WFShowRadial2 And summary.ContainsKey("MaxR2") Then
                 timeOffset = (CDbl(summary("RPointer2")) - CDbl(summary("PreTrigger"))) / CDbl(summary("Samplerate"))
-                peakText = "Radial #2: " + CStr(summary("MaxR2")) + " " + My.Settings.SeismicUnits + " @ " + CStr(summary("RHz2")) + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
+                peakText = "Radial #2: " + summary("MaxR2") + " " + My.Settings.SeismicUnits + " @ " + summary("RHz2") + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
                 drawWFPeakString(g, My.Settings.WFColorRadial2, peakText, yPoint, graphFont, sf, xPoint)
             ElseIf channelName = "Vertical #2" And My.Settings.WFShowVertical2 And summary.ContainsKey("MaxV2") Then
                 timeOffset = (CDbl(summary("VPointer2")) - CDbl(summary("PreTrigger"))) / CDbl(summary("Samplerate"))
-                peakText = "Vertical #2: " + CStr(summary("MaxV2")) + " " + My.Settings.SeismicUnits + " @ " + CStr(summary("VHz2")) + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
+                peakText = "Vertical #2: " + summary("MaxV2") + " " + My.Settings.SeismicUnits + " @ " + summary("VHz2") + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
                 drawWFPeakString(g, My.Settings.WFColorVertical2, peakText, yPoint, graphFont, sf, xPoint)
             ElseIf channelName = "Transverse #2" And My.Settings.WFShowTransverse2 And summary.ContainsKey("MaxT2") Then
                 timeOffset = (CDbl(summary("TPointer2")) - CDbl(summary("PreTrigger"))) / CDbl(summary("Samplerate"))
-                peakText = "Transverse #2: " + CStr(summary("MaxT2")) + " " + My.Settings.SeismicUnits + " @ " + CStr(summary("THz2")) + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
+                peakText = "Transverse #2: " + summary("MaxT2") + " " + My.Settings.SeismicUnits + " @ " + summary("THz2") + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
                 drawWFPeakString(g, My.Settings.WFColorTransverse2, peakText, yPoint, graphFont, sf, xPoint)
             ElseIf channelName = "1-3 VS" And My.Settings.WFShowVS Then
                 ' Called with the current window bounds before VSPointer and MaxVS are read. The
                 ' VS #2 branch reads its fields without this call.
                 getVSData(windowLeft, windowRight)
                 timeOffset = (CDbl(summary("VSPointer")) - CDbl(summary("PreTrigger"))) / CDbl(summary("Samplerate"))
-                peakText = "VS #1: " + CStr(summary("MaxVS")) + " " + My.Settings.SeismicUnits & " " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
+                peakText = "VS #1: " + summary("MaxVS") + " " + My.Settings.SeismicUnits & " " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
                 drawWFPeakString(g, My.Settings.WFColorVS, peakText, yPoint, graphFont, sf, xPoint)
             ElseIf channelName = "5-7 VS" And My.Settings.WFShowVS2 And summary.ContainsKey("MaxVS2") And CDbl(summary("Channels")) > 4 Then
                 timeOffset = (CDbl(summary("VSPointer2")) - CDbl(summary("PreTrigger"))) / CDbl(summary("Samplerate"))
-                peakText = "VS #2: " + CStr(summary("MaxVS2")) + " " + My.Settings.SeismicUnits & " " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
+                peakText = "VS #2: " + summary("MaxVS2") + " " + My.Settings.SeismicUnits & " " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
                 drawWFPeakString(g, My.Settings.WFColorVS2, peakText, yPoint, graphFont, sf, xPoint)
             End If
         Else
@@ -86,35 +86,35 @@ Partial Public Class CommonGraphics
             ' field they read.
             If channelName = "Channel 4" Then
                 timeOffset = (CDbl(summary("APointer")) - CDbl(summary("PreTrigger"))) / CDbl(summary("Samplerate"))
-                peakText = channel4Label + ": " + CStr(summary("MaxA")) + " " + channel4Units + " @ " + CStr(summary("AHz")) + " Hz " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
+                peakText = channel4Label + ": " + summary("MaxA") + " " + channel4Units + " @ " + summary("AHz") + " Hz " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
                 drawWFPeakString(g, channel4Color, peakText, yPoint, graphFont, sf, xPoint)
             ElseIf channelName = "Channel 2" Then
                 timeOffset = (CDbl(summary("RPointer")) - CDbl(summary("PreTrigger"))) / CDbl(summary("Samplerate"))
-                peakText = channel2Label + ": " + CStr(summary("MaxR")) + " " + channel2Units + " @ " + CStr(summary("RHz")) + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
+                peakText = channel2Label + ": " + summary("MaxR") + " " + channel2Units + " @ " + summary("RHz") + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
                 drawWFPeakString(g, channel2Color, peakText, yPoint, graphFont, sf, xPoint)
             ElseIf channelName = "Channel 1" Then
                 timeOffset = (CDbl(summary("VPointer")) - CDbl(summary("PreTrigger"))) / CDbl(summary("Samplerate"))
-                peakText = channel1Label + ": " + CStr(summary("MaxV")) + " " + channel1Units + " @ " + CStr(summary("VHz")) + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
+                peakText = channel1Label + ": " + summary("MaxV") + " " + channel1Units + " @ " + summary("VHz") + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
                 drawWFPeakString(g, channel1Color, peakText, yPoint, graphFont, sf, xPoint)
             ElseIf channelName = "Channel 3" Then
                 timeOffset = (CDbl(summary("TPointer")) - CDbl(summary("PreTrigger"))) / CDbl(summary("Samplerate"))
-                peakText = channel3Label + ": " + CStr(summary("MaxT")) + " " + channel3Units + " @ " + CStr(summary("THz")) + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
+                peakText = channel3Label + ": " + summary("MaxT") + " " + channel3Units + " @ " + summary("THz") + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
                 drawWFPeakString(g, channel3Color, peakText, yPoint, graphFont, sf, xPoint)
             ElseIf channelName = "Channel 8" Then
                 timeOffset = (CDbl(summary("APointer2")) - CDbl(summary("PreTrigger"))) / CDbl(summary("Samplerate"))
-                peakText = channel8Label + ": " + CStr(summary("MaxA2")) + " " + channel8Units + " @ " + CStr(summary("AHz2")) + " Hz " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
+                peakText = channel8Label + ": " + summary("MaxA2") + " " + channel8Units + " @ " + summary("AHz2") + " Hz " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
                 drawWFPeakString(g, channel8Color, peakText, yPoint, graphFont, sf, xPoint)
             ElseIf channelName = "Channel 6" Then
                 timeOffset = (CDbl(summary("RPointer2")) - CDbl(summary("PreTrigger"))) / CDbl(summary("Samplerate"))
-                peakText = channel6Label + ": " + CStr(summary("MaxR2")) + " " + channel6Units + " @ " + CStr(summary("RHz2")) + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
+                peakText = channel6Label + ": " + summary("MaxR2") + " " + channel6Units + " @ " + summary("RHz2") + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
                 drawWFPeakString(g, channel6Color, peakText, yPoint, graphFont, sf, xPoint)
             ElseIf channelName = "Channel 5" Then
                 timeOffset = (CDbl(summary("VPointer2")) - CDbl(summary("PreTrigger"))) / CDbl(summary("Samplerate"))
-                peakText = channel5Label + ": " + CStr(summary("MaxV2")) + " " + channel5Units + " @ " + CStr(summary("VHz2")) + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
+                peakText = channel5Label + ": " + summary("MaxV2") + " " + channel5Units + " @ " + summary("VHz2") + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
                 drawWFPeakString(g, channel5Color, peakText, yPoint, graphFont, sf, xPoint)
             ElseIf channelName = "Channel 7" Then
                 timeOffset = (CDbl(summary("TPointer2")) - CDbl(summary("PreTrigger"))) / CDbl(summary("Samplerate"))
-                peakText = channel7Label + ": " + CStr(summary("MaxT2")) + " " + channel7Units + " @ " + CStr(summary("THz2")) + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
+                peakText = channel7Label + ": " + summary("MaxT2") + " " + channel7Units + " @ " + summary("THz2") + " Hz  " & "(" + timeOffset.ToString(My.Settings.TimePrecision) + " s)"
                 drawWFPeakString(g, channel7Color, peakText, yPoint, graphFont, sf, xPoint)
             End If
         End If

@@ -410,7 +410,7 @@ Public Class ListCurvesData
         docToPrint.PrintController = New System.Drawing.Printing.StandardPrintController()
         Using printPreview As New PrintPreviewDialog
             printPreview.Document = docToPrint
-            DirectCast(printPreview, Form).WindowState = FormWindowState.Maximized
+            printPreview.WindowState = FormWindowState.Maximized
             printPreview.ShowDialog()
         End Using
         docToPrint.PrintController = controller

@@ -156,7 +156,7 @@ Public Class MSTerminal
                 Exit Sub
             End If
 
-            If doResponse.Contains(CStr(256)) And doResponse.Contains("336") Then
+            If doResponse.Contains("256") And doResponse.Contains("336") Then
 
                 doResponse = Communication.doGetCommand(Nothing, "XY" & vbCr)
                 ' XY must answer with a prompt containing "SELECT". Tab plus CR then confirms it.

@@ -421,11 +421,11 @@ Public Class ParseMSIIISummary
             If Not summary.ContainsKey("RecordHeadings") Then summary.Add("RecordHeadings", Nothing)
             If Not summary.ContainsKey("RecordComments") Then summary.Add("RecordComments", Nothing)
             ' Add throws if these keys exist, so this runs once per summary.
-            summary.Add("APointer", CStr(0))
-            summary.Add("RPointer", CStr(0))
-            summary.Add("VPointer", CStr(0))
-            summary.Add("TPointer", CStr(0))
-            summary.Add("VSPointer", CStr(0))
+            summary.Add("APointer", "0")
+            summary.Add("RPointer", "0")
+            summary.Add("VPointer", "0")
+            summary.Add("TPointer", "0")
+            summary.Add("VSPointer", "0")
             summary.Add("Notes", "")
 
         Catch ex As Exception

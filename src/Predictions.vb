@@ -104,12 +104,12 @@ Public Class Predictions
 
         'Perform calculation with standard deviation upper limit
         'SD Upper Limit
-        ppv = sd(1) * CSng(scaleDistance) ^ RegressionFunctions.slope
+        ppv = sd(1) * scaleDistance ^ RegressionFunctions.slope
         lblVelocitySD.Text = ppv.ToString("G")
 
         'Calculate the confidence intervals
         'CI Upper Limit
-        ppv = RegressionFunctions.upperCI * CSng(scaleDistance) ^ RegressionFunctions.slope
+        ppv = RegressionFunctions.upperCI * scaleDistance ^ RegressionFunctions.slope
         ' The stored upper confidence value takes the place of the intercept, so the fitted slope
         ' is kept.
         lblVelocityCI.Text = ppv.ToString("G")

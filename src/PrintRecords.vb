@@ -687,7 +687,7 @@ Public Class PrintRecords
                                                 Dim testStatus As String
                                                 ' The export path branches on the summary Type,
                                                 ' while printing branches on the file extension.
-                                                If CStr(summary("Type")) = "Waveform" Then
+                                                If summary("Type") = "Waveform" Then
                                                     If cbWFIncludeStandard.Checked Then
                                                         testStatus = testImageExists(fldDlg.SelectedPath, dgvr, "Standard", extType, imageName)
                                                         If testStatus = "Yes" Then
@@ -749,7 +749,7 @@ Public Class PrintRecords
                                                             doc = New PdfDocument()
                                                         End If
                                                     End If
-                                                ElseIf CStr(summary("Type")) = "Histogram" Then
+                                                ElseIf summary("Type") = "Histogram" Then
                                                     ' As with printing, histograms export the curves
                                                     ' page when it is checked and the standard page
                                                     ' otherwise.
@@ -779,7 +779,7 @@ Public Class PrintRecords
                                                 ' Same page order as docToPrint_PrintPage, but each
                                                 ' page goes to its own file instead of continuing
                                                 ' one print job.
-                                                If CStr(summary("Type")) = "Waveform" Then
+                                                If summary("Type") = "Waveform" Then
                                                     If cbWFIncludeStandard.Checked Then
                                                         Dim testStatus As String
                                                         testStatus = testImageExists(fldDlg.SelectedPath, dgvr, "Standard", extType, imageName)
@@ -847,7 +847,7 @@ Public Class PrintRecords
                                                             Exit Sub
                                                         End If
                                                     End If
-                                                ElseIf CStr(summary("Type")) = "Histogram" Then
+                                                ElseIf summary("Type") = "Histogram" Then
                                                     If cbHIIncludeCurves.Checked Then
                                                         Dim testStatus3 As String
                                                         testStatus3 = testImageExists(fldDlg.SelectedPath, dgvr, "Curves", extType, imageName)

@@ -161,8 +161,8 @@ Partial Public Class ReviewAnalyze
                                 ' The advanced layout passes 16 values, with no PPV columns: four
                                 ' first-unit and four second-unit channel cells, each as text with
                                 ' its unit.
-                                newRow.CreateCells(dgvRecords, 0, My.Computer.FileSystem.GetName(file), summary("Type"), summary("EventNumber"), CDate(summary("RecordDate")), CStr(gMaxV) & " " & gMaxVUnit, CStr(gMaxR) & " " & gMaxRUnit,
-                                         CStr(gMaxT) & " " & gMaxTUnit, CStr(gMaxA) & " " & gMaxAUnit, CStr(gMaxV2) & " " & gMaxV2Unit, CStr(gMaxR2) & " " & gMaxR2Unit, CStr(gMaxT2) & " " & gMaxT2Unit, CStr(gMaxA2) & " " & gMaxA2Unit, summary("Status"), myImage, file)
+                                newRow.CreateCells(dgvRecords, 0, My.Computer.FileSystem.GetName(file), summary("Type"), summary("EventNumber"), CDate(summary("RecordDate")), gMaxV & " " & gMaxVUnit, gMaxR & " " & gMaxRUnit,
+                                         gMaxT & " " & gMaxTUnit, gMaxA & " " & gMaxAUnit, gMaxV2 & " " & gMaxV2Unit, gMaxR2 & " " & gMaxR2Unit, gMaxT2 & " " & gMaxT2Unit, gMaxA2 & " " & gMaxA2Unit, summary("Status"), myImage, file)
 
                                 bwLoad.ReportProgress(-1, newRow)
                                 recordsDisplayed += 1
