@@ -131,7 +131,6 @@ Partial Public Class CommonGraphics
             Dim infoFont = My.Settings.FontGraph
             Dim labelFont = New Font(My.Settings.FontGraph.FontFamily, My.Settings.FontGraph.Size, FontStyle.Bold)
             Dim brush = New SolidBrush(My.Settings.FontGraphColor)
-            Dim startX = leftMargin
             ' The first text line starts a quarter line below maxYLocation, so it clears the
             ' report info drawn above.
             Dim startY = CInt(maxYLocation + 1.25 * g.MeasureString("I", infoFont).Height) 'get gap under info text

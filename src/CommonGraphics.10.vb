@@ -114,7 +114,6 @@ Partial Public Class CommonGraphics
                 maxY = ((height + maxYLocation) / 2) - 2 * g.MeasureString("I", graphFont).Height
             End If
 
-            Dim xPoint As Integer = leftMargin
             Dim yPoint As Integer = maxYLocation
             g.DrawString("Histogram", graphFontBold, brush, leftMargin + ((width - leftMargin) / 2), yPoint, sf)
             yPoint = yPoint + g.MeasureString("I", graphFont).Height * 1.25

@@ -5,11 +5,7 @@ Partial Public Class CommonGraphics
         Dim maxBarHeight As Single
         Dim labelHeight As Single
         Dim channels As Single
-        Dim barWidth As Single
-        Dim barLeft As Integer
-        Dim ch As Integer
         Dim timeWidth As Integer
-        Dim mainBrush As SolidBrush
         Dim tempTime As Integer
         Dim timeMarks As Integer
         Dim temp As Integer

@@ -24,7 +24,6 @@ Partial Public Class CommonGraphics
             Dim windowFFTDrawFont As Font = My.Settings.FontGraph
             Dim windowFFTDrawFontBold As New Font(My.Settings.FontGraph.FontFamily, My.Settings.FontGraph.Size, FontStyle.Bold)
             Dim windowFFTBrush As New SolidBrush(My.Settings.FontGraphColor)
-            Dim startSaW As Integer = leftMargin
 
             Dim labelStartH As Integer = maxYLocation + 1.25 * g.MeasureString("I", windowFFTDrawFont).Height
             ' Sections are 1-based, and each gets an equal share of the space between the margins.

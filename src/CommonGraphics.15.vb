@@ -54,7 +54,6 @@ Partial Public Class CommonGraphics
             ' bottom margin, less one text line for the time marks. With maxYLocation 100 and
             ' height 900, that is 500 minus the line height.
             timeLineLocation = maxYLocation + (height - maxYLocation) / 2 - g.MeasureString("I", fontP).Height
-            Dim xLeft As Integer = leftMargin
             Dim yTop As Integer = maxYLocation
 
             Dim drawString As String = " Second Waveform - Event: " & sharedVariables.compareSummary.Item("EventNumber") & ", Date: " & CDate(sharedVariables.compareSummary.Item("RecordDate")).ToString("G")
@@ -242,7 +241,6 @@ Partial Public Class CommonGraphics
             ' The overlay uses all the height down to the bottom margin, less one text line for
             ' the time marks.
             timeLineLocation = height - g.MeasureString("I", fontP).Height
-            Dim xLeft As Integer = leftMargin
             Dim yTop As Integer = maxYLocation
             Dim drawString As String = "Waveform Overlay"
             g.DrawString(drawString, graphFontTitle, fontBrush, (leftMargin + width) / 2, yTop, fc)

@@ -237,7 +237,6 @@ Partial Public Class CommonGraphics
             sf.LineAlignment = StringAlignment.Center
             Dim logCurvesStart As Single = Math.Log10(curvesStart)
             Dim logCurvesEnd As Single = Math.Log10(curvesEnd)
-            Dim row As DataRow() = dsCurves.Tables("Titles").Select("Criteria='" & selectedCurve & "'")
             Dim symbolFont As New Font("MS Sans Serif", 11, FontStyle.Regular)
             Dim symbolBrush As New SolidBrush(channelColor)
             For Each r As DataRow In dt.Rows

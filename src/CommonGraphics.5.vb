@@ -46,7 +46,6 @@ Partial Public Class CommonGraphics
                 maxYZero = (height + maxYLocation) / 2 - g.MeasureString("I", normalFont).Height
             End If
 
-            Dim xLocation As Integer = leftMargin
             Dim yLocation As Integer = CInt(maxYLocation)
             Dim correctionText As String = ""
             'Draw the title.

@@ -289,12 +289,9 @@ Partial Public Class CommonGraphics
             sf.Alignment = StringAlignment.Center
 
 
-            Dim notesFont As New Font("Microsoft Sans Serif", 8)
             Dim graphFont As Font = My.Settings.FontGraph
-            Dim R_Font As New Font(My.Settings.FontGraph.FontFamily, My.Settings.FontGraph.Size, FontStyle.Bold)
 
             Dim fontBrush As New SolidBrush(My.Settings.FontGraphColor)
-            Dim graphWidth As Integer = leftMargin
             'The beginning of the operating range curves is one and a quarter line heights below the heading line
             Dim graphHeight As Integer = maxYLocation + 1.25 * g.MeasureString("I", graphFont).Height
 
@@ -363,8 +360,6 @@ Partial Public Class CommonGraphics
                               selectedCurve, curvesStart, curvesEnd, "T #2")
             End If
             fontBrush.Dispose()
-            R_Font.Dispose()
-            notesFont.Dispose()
         End Using
     End Sub
     ' draw the RVT curves all in the same graph box
@@ -381,12 +376,10 @@ Partial Public Class CommonGraphics
             sf.Alignment = StringAlignment.Center
 
 
-            Dim notesFont As New Font("Microsoft Sans Serif", 8)
             Dim graphFont As Font = My.Settings.FontGraph
             Dim R_Font As New Font(My.Settings.FontGraph.FontFamily, My.Settings.FontGraph.Size, FontStyle.Bold)
 
             Dim fontBrush As New SolidBrush(My.Settings.FontGraphColor)
-            Dim graphWidth As Integer = leftMargin
             'The beginning of the operating range curves is one and a quarter line heights below the heading line
             Dim graphHeight As Integer = maxYLocation + 1.25 * g.MeasureString("I", graphFont).Height
 
@@ -439,7 +432,6 @@ Partial Public Class CommonGraphics
 
             fontBrush.Dispose()
             R_Font.Dispose()
-            notesFont.Dispose()
         End Using
     End Sub
 End Class

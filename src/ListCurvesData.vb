@@ -508,7 +508,6 @@ Public Class ListCurvesData
                     Else
                         .WriteLine(rowHeader & "Date: " & Format(CDate(summary("RecordDate")), System.Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortDatePattern & " HH:mm:ss"))
                     End If
-                    Dim dgv As DataGridView = Nothing
                     If dgv1.Visible Then writeData(wr, dgv1, delimiter, Label1.Text)
                     If dgv2.Visible Then writeData(wr, dgv2, delimiter, Label2.Text)
                     If dgv3.Visible Then writeData(wr, dgv3, delimiter, Label3.Text)

@@ -395,7 +395,6 @@ Public Class ListHstData
             setImageData(pageWidth, pageHeight, img, docToPrint)
             Using gr As Graphics = Graphics.FromImage(img)
                 Dim doc As New PdfSharp.Pdf.PdfDocument
-                Dim continueX As Boolean = True
                 Dim continueY As Boolean = False
                 pageNumber = 0
                 rowIndex = 0

@@ -81,7 +81,6 @@ Public Class LocalContact
     Private Function testEntries() As Boolean
         Dim latency As Integer = 0
         Dim retries As Integer = 0
-        Dim baudRate As Integer = 0
         If Not Integer.TryParse(ntbLatency.Text, latency) Then
             MessageBox.Show("The latency must be suppied.", "Latency", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Return False

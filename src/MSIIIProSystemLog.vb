@@ -270,7 +270,6 @@ Public Class MSIIIProSystemLog
             Using gr As Graphics = Graphics.FromImage(scaledImage)
 
                 Dim document As PdfSharp.Pdf.PdfDocument = New PdfSharp.Pdf.PdfDocument
-                Dim firstTime As Boolean = True
                 Dim done As Boolean = False
                 ' Restarts pagination so the PDF begins at the first log line.
                 pageNumber = 0

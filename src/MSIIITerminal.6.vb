@@ -293,7 +293,7 @@ Partial Public Class MSIIITerminal
         If MessageBox.Show("Clear the system log. Continue?", "Clear System Log", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then
             Exit Sub
         End If
-        Dim response As String = sendCommand("CL" & vbCr)
+        sendCommand("CL" & vbCr)
         MessageBox.Show("The command to clear the system log was sent. The result can be verified by downloading the log.", "Clear System Log", MessageBoxButtons.OK, MessageBoxIcon.Information)
         reenableMode()
     End Sub

@@ -57,8 +57,7 @@ Partial Public Class MSIIITerminal
             If s.Contains("GR") Or s.Contains("RM") Then
                 Return Nothing
             Else
-                Dim localAnswer As String = readStream(s)
-                Return localAnswer
+                Return readStream(s)
             End If
 
         Catch ex As Exception

@@ -139,7 +139,7 @@ Public Class MSTerminal
     End Sub
 
     Private Sub tsmiGetTimeLog_Click(sender As Object, e As EventArgs) Handles tsmiGetTimeLog.Click
-        Dim doResponse As String = Communication.doGetCommand(Nothing, "F")
+        Communication.doGetCommand(Nothing, "F")
     End Sub
 
     Private Sub tsmiEraseMemory_Click(sender As Object, e As EventArgs) Handles tsmiClearMemory.Click
@@ -194,7 +194,7 @@ Public Class MSTerminal
 
     Private Sub tsmiReconnect_Click(sender As Object, e As EventArgs) Handles tsmiReconnect.Click
 
-        Dim doResponse As String = Communication.doGetCommand(Nothing, Chr(1))
+        Communication.doGetCommand(Nothing, Chr(1))
 
     End Sub
 
@@ -202,25 +202,25 @@ Public Class MSTerminal
 
         ' The star commands are sent without entering programming mode or sending GO. Their
         ' replies are not checked.
-        Dim doResponse As String = Communication.doGetCommand(Nothing, "*4")
+        Communication.doGetCommand(Nothing, "*4")
 
     End Sub
 
     Private Sub tsmiReportingOff_Click(sender As Object, e As EventArgs) Handles tsmiReportingOff.Click
 
-        Dim doResponse As String = Communication.doGetCommand(Nothing, "*0")
+        Communication.doGetCommand(Nothing, "*0")
 
     End Sub
 
     Private Sub tsmiIncrementCounter_Click(sender As Object, e As EventArgs) Handles tsmiIncrementCounter.Click
 
-        Dim doResponse As String = Communication.doGetCommand(Nothing, "*2")
+        Communication.doGetCommand(Nothing, "*2")
 
     End Sub
 
     Private Sub tsmiResetCounter_Click(sender As Object, e As EventArgs) Handles tsmiResetCounter.Click
 
-        Dim doResponse As String = Communication.doGetCommand(Nothing, "*3")
+        Communication.doGetCommand(Nothing, "*3")
 
     End Sub
 
@@ -298,7 +298,7 @@ Public Class MSTerminal
                 MessageBox.Show("Please verify that the seismograph calibration date was updated.", "Calibration Date", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
             ' GO is sent even when "^" got no reply.
-            Dim doResponse1 As String = Communication.doGetCommand(Nothing, "GO" & vbCr)
+            Communication.doGetCommand(Nothing, "GO" & vbCr)
 
             Me.captureData = cap
         Else

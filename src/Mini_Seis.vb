@@ -269,14 +269,12 @@ Public Class Mini_Seis
             Dim lngA As Long
             Dim rSave(4) As Integer
             Dim iData As Integer
-            Dim intChar As Integer
             Dim Data1 As Integer
             Dim strByte As String
             Dim bSize(4) As Integer
             Dim dSize As Integer
             Dim sampleNumber As Integer
             Dim bitZero As Integer
-            Dim strSize As Integer
             Dim Bit As Integer
             Dim dataCount As Integer
 

@@ -49,7 +49,6 @@ Public Class RegressionParameters
 
         dgvGroups.Columns.Add(chkCol)
         dgvGroups.Columns.Add(groupCol)
-        Dim row As New DataGridViewRow
 
         ' "All" is always row 0, which both click handlers rely on.
         If RegressionFunctions.selectedGroups.Contains("All") Then
@@ -94,7 +93,6 @@ Public Class RegressionParameters
 
         dgvBlasts.Columns.Add(chkCol)
         dgvBlasts.Columns.Add(blastCol)
-        Dim row As New DataGridViewRow
 
         If RegressionFunctions.selectedBlasts.Contains("All") Then
             dgvBlasts.Rows.Add(1, "All")

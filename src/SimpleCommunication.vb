@@ -175,8 +175,6 @@ Public Class SimpleCommunication
         MSbwDownload.ReportProgress(My.Settings.Retries, "Progress")
         cancel = False
 
-        Dim retries As Integer = 0
-
         ' Returning early still raises RunWorkerCompleted, which sends GO and re-enables the
         ' controls.
         If Not getCarat(MSbwDownload) Then Exit Sub
