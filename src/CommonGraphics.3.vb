@@ -23,13 +23,13 @@ Partial Public Class CommonGraphics
 
             Dim f8 As New Font("Microsoft Sans Serif", 8)
             Dim myFont As Font = My.Settings.FontGraph
-            Dim f16 As New Font(My.Settings.FontGraph.FontFamily, My.Settings.FontGraph.Size, FontStyle.Bold)
+            Dim boldGraphFont As New Font(My.Settings.FontGraph.FontFamily, My.Settings.FontGraph.Size, FontStyle.Bold)
             Dim sb As New SolidBrush(My.Settings.FontGraphColor)
 
             xPoint = leftMargin + (width - leftMargin) / 4
             Dim yPoint As Integer
             yPoint = maxYLocation
-            g.DrawString("Peaks and Frequencies", f16, sb, xPoint, yPoint, v)
+            g.DrawString("Peaks and Frequencies", boldGraphFont, sb, xPoint, yPoint, v)
             ' Line spacing throughout is 1.25 times the height of "I" in the font just used.
             yPoint = yPoint + 1.25 * g.MeasureString("I", myFont).Height
 
@@ -38,13 +38,13 @@ Partial Public Class CommonGraphics
 
             If Not ReviewAnalyze.useAdvanced Then
                 If My.Settings.WFShowRadial Or My.Settings.WFShowVertical Or My.Settings.WFShowTransverse Then
-                    g.DrawString("PPV Maximum (Geo #1): " & summary("PPV") & " " & My.Settings.SeismicUnits, f16, sb, xPoint, yPoint, v)
-                    yPoint = yPoint + 1.25 * g.MeasureString("I", f16).Height
+                    g.DrawString("PPV Maximum (Geo #1): " & summary("PPV") & " " & My.Settings.SeismicUnits, boldGraphFont, sb, xPoint, yPoint, v)
+                    yPoint = yPoint + 1.25 * g.MeasureString("I", boldGraphFont).Height
                     ' More than 4 channels means a second geophone is present.
                     If summary("Channels") > 4 Then
                         If My.Settings.WFShowRadial2 Or My.Settings.WFShowVertical2 Or My.Settings.WFShowTransverse2 Then
-                            g.DrawString("PPV Maximum (Geo #2): " & summary("PPV2") & " " & My.Settings.SeismicUnits, f16, sb, xPoint, yPoint, v)
-                            yPoint = yPoint + 1.25 * g.MeasureString("I", f16).Height
+                            g.DrawString("PPV Maximum (Geo #2): " & summary("PPV2") & " " & My.Settings.SeismicUnits, boldGraphFont, sb, xPoint, yPoint, v)
+                            yPoint = yPoint + 1.25 * g.MeasureString("I", boldGraphFont).Height
                         End If
                     End If
                 End If
@@ -175,7 +175,7 @@ Partial Public Class CommonGraphics
 
             xPoint = leftMargin + 3 * (width - leftMargin) / 4
             v.Alignment = StringAlignment.Center
-            g.DrawString("Graph Information", f16, sb, xPoint, yPoint, v)
+            g.DrawString("Graph Information", boldGraphFont, sb, xPoint, yPoint, v)
             yPoint = yPoint + 1.25 * g.MeasureString("I", myFont).Height
 
             v.Alignment = StringAlignment.Near
@@ -273,7 +273,7 @@ Partial Public Class CommonGraphics
             g.DrawLine(Pens.Black, CSng(leftMargin + (width - leftMargin) / 2), maxYLocation, CSng(leftMargin + (width - leftMargin) / 2), tl)
             g.DrawLine(Pens.Black, leftMargin, tl, width, tl)
             f8.Dispose()
-            f16.Dispose()
+            boldGraphFont.Dispose()
             sb.Dispose()
             Return tl
         End Using

@@ -65,34 +65,34 @@ Partial Public Class MSIIITerminal
         'send TA and get current trigger value, note that this command does not work correctly if the unit is printing data
         For i As Integer = 0 To 3
             Dim airTrigger As String = sendCommand("TA" & vbCr)
-            Dim dummy As Integer
-            If Integer.TryParse(airTrigger, dummy) Then
-                If dummy > 0 Then
+            Dim triggerCount As Integer
+            If Integer.TryParse(airTrigger, triggerCount) Then
+                If triggerCount > 0 Then
                     If acousticUnits = "dB" Or acousticUnits = "Mb" Then
                         ' The trigger is a count against a 32768 full scale. For example, 16384
                         ' counts with a 1 mb gain gives 0.5 mb. This relies on getAirUnitsRange
                         ' having set the gains first.
-                        acousticdBTrigger = 20 * (Math.Log10((dummy * acousticMbGain / 32768) / 0.0000002))
+                        acousticdBTrigger = 20 * (Math.Log10((triggerCount * acousticMbGain / 32768) / 0.0000002))
                         acousticMbTrigger = airTrigger * acousticMbGain / 32768
                         acousticPaTrigger = airTrigger * acousticMbGain / 32768 * 100
                         acousticpsiTrigger = airTrigger * acousticMbGain / 32768 * 0.0145
                     ElseIf acousticUnits = "Pa" Then
-                        acousticdBTrigger = 20 * (Math.Log10((dummy * acousticPaGain / 32768) / 0.00002))
+                        acousticdBTrigger = 20 * (Math.Log10((triggerCount * acousticPaGain / 32768) / 0.00002))
                         acousticMbTrigger = airTrigger * acousticPaGain / 32768 / 100
                         acousticPaTrigger = airTrigger * acousticPaGain / 32768
                         acousticpsiTrigger = airTrigger * acousticPaGain / 32768 / 100 * 0.0145
                     ElseIf acousticUnits = "psi" Then
                         ' The reference is 20 µPa in psi (0.0000002 mb * 0.0145), so the psi gain
                         ' can be used directly without first converting it to millibar.
-                        acousticdBTrigger = 20 * (Math.Log10((dummy * acousticpsiGain / 32768) / (0.0000002 * 0.0145)))
+                        acousticdBTrigger = 20 * (Math.Log10((triggerCount * acousticpsiGain / 32768) / (0.0000002 * 0.0145)))
                         acousticMbTrigger = airTrigger * acousticpsiGain / 32768 / 0.0145
                         acousticPaTrigger = airTrigger * acousticpsiGain / 32768 / 0.0145 * 100
                         acousticpsiTrigger = airTrigger * acousticpsiGain / 32768
                     End If
                     ' The raw trigger count is passed as the progress value. The handler tells
                     ' values apart by the userState tag, not by percentage.
-                    bwLoad.ReportProgress(dummy, "AirTrigger")
-                    Return dummy
+                    bwLoad.ReportProgress(triggerCount, "AirTrigger")
+                    Return triggerCount
                 Else
                     Thread.Sleep(100)
                 End If
