@@ -112,8 +112,6 @@ Partial Public Class CommonGraphics
     ''' drawCurveData draws. Second-set channels appear only when summary holds their Max key.
     ''' </summary>
     Private Shared Sub drawCurvesTogetherSymbols(channelName As String, ByRef s As String)
-        Dim labelFont As New Font(My.Settings.FontGraph.FontFamily, My.Settings.FontGraph.Size, FontStyle.Bold)
-
         If channelName = "Radial #1" And My.Settings.WFShowRadial = True Then
             s = s + channel2Label + " - +     "
         ElseIf channelName = "Vertical #1" And My.Settings.WFShowVertical = True Then
@@ -127,7 +125,6 @@ Partial Public Class CommonGraphics
         ElseIf channelName = "Transverse #2" And My.Settings.WFShowTransverse2 = True And summary.ContainsKey("MaxT2") Then
             s = s + channel7Label + " - $     "
         End If
-        labelFont.Dispose()
     End Sub
 
     ''' <summary>

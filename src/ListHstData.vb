@@ -360,7 +360,7 @@ Public Class ListHstData
         docToPrint.PrintController = New System.Drawing.Printing.StandardPrintController()
         Using dialogPreview As New PrintPreviewDialog
             dialogPreview.Document = docToPrint
-            CType(dialogPreview, Form).WindowState = FormWindowState.Maximized
+            dialogPreview.WindowState = FormWindowState.Maximized
             dialogPreview.ShowDialog()
         End Using
         docToPrint.PrintController = controller

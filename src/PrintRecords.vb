@@ -241,7 +241,7 @@ Public Class PrintRecords
             Using printPreview As New PrintPreviewDialog()
                 printPreview.Document = docToPrint
                 ' PrintPreviewDialog inherits from Form, and the cast reaches its WindowState.
-                CType(printPreview, Form).WindowState = FormWindowState.Maximized
+                printPreview.WindowState = FormWindowState.Maximized
                 printPreview.ShowDialog()
             End Using
             docToPrint.PrintController = controller
