@@ -26,11 +26,7 @@ Public Class ReviewCalDates
                 ' The stripped reply is DDMMYYYY. For example, "15032021" gives day 15, month 3,
                 ' year 2021, shown as a short date in the current culture. A reply that is not all
                 ' digits is shown as invalid.
-                Try
-                    lblSeis1CalDate.Text = (DateSerial(CInt(s.Substring(4)), CInt(s.Substring(2, 2)), CInt(s.Substring(0, 2))).ToString("d"))
-                Catch ex As Exception
-                    lblSeis1CalDate.Text = "Invalid Data"
-                End Try
+                showCalDate(lblSeis1CalDate, s)
             ElseIf s = "Timeout" Then
                 lblSeis1CalDate.Text = "Data Timeout"
             ElseIf s = "Closed" Then
@@ -47,11 +43,7 @@ Public Class ReviewCalDates
                 s = s.Replace(vbCr, "")
                 s = s.Replace(vbLf, "")
                 s = s.Replace(vbCrLf, "")
-                Try
-                    lblAir1CalDate.Text = (DateSerial(CInt(s.Substring(4)), CInt(s.Substring(2, 2)), CInt(s.Substring(0, 2))).ToString("d"))
-                Catch ex As Exception
-                    lblAir1CalDate.Text = "Invalid Data"
-                End Try
+                showCalDate(lblAir1CalDate, s)
             ElseIf s = "Timeout" Then
                 lblAir1CalDate.Text = "Data Timeout"
             ElseIf s = "Closed" Then
@@ -70,11 +62,7 @@ Public Class ReviewCalDates
                 ' DDMMYYYY slicing applies.
                 s = s.Replace("Sensor 1: ", "")
                 s = s.Replace(" ", "")
-                Try
-                    lblSeis1CalDate.Text = (DateSerial(CInt(s.Substring(4)), CInt(s.Substring(2, 2)), CInt(s.Substring(0, 2))).ToString("d"))
-                Catch ex As Exception
-                    lblSeis1CalDate.Text = "Invalid Data"
-                End Try
+                showCalDate(lblSeis1CalDate, s)
             ElseIf s = "Timeout" Then
                 lblSeis1CalDate.Text = "Data Timeout"
             ElseIf s = "Closed" Then
@@ -92,11 +80,7 @@ Public Class ReviewCalDates
                 s = s.Replace(vbCrLf, "")
                 s = s.Replace("Sensor 1: ", "")
                 s = s.Replace(" ", "")
-                Try
-                    lblAir1CalDate.Text = (DateSerial(CInt(s.Substring(4)), CInt(s.Substring(2, 2)), CInt(s.Substring(0, 2))).ToString("d"))
-                Catch ex As Exception
-                    lblAir1CalDate.Text = "Invalid Data"
-                End Try
+                showCalDate(lblAir1CalDate, s)
             ElseIf s = "Timeout" Then
                 lblAir1CalDate.Text = "Data Timeout"
             ElseIf s = "Closed" Then
@@ -114,11 +98,7 @@ Public Class ReviewCalDates
                 s = s.Replace(vbCrLf, "")
                 s = s.Replace("Sensor 2: ", "")
                 s = s.Replace(" ", "")
-                Try
-                    lblSeis2CalDate.Text = (DateSerial(CInt(s.Substring(4)), CInt(s.Substring(2, 2)), CInt(s.Substring(0, 2))).ToString("d"))
-                Catch ex As Exception
-                    lblSeis2CalDate.Text = "Invalid Data"
-                End Try
+                showCalDate(lblSeis2CalDate, s)
             ElseIf s = "Timeout" Then
                 lblSeis2CalDate.Text = "Data Timeout"
             ElseIf s = "Closed" Then
@@ -136,11 +116,7 @@ Public Class ReviewCalDates
                 s = s.Replace(vbCrLf, "")
                 s = s.Replace("Sensor 2: ", "")
                 s = s.Replace(" ", "")
-                Try
-                    lblAir2CalDate.Text = (DateSerial(CInt(s.Substring(4)), CInt(s.Substring(2, 2)), CInt(s.Substring(0, 2))).ToString("d"))
-                Catch ex As Exception
-                    lblAir2CalDate.Text = "Invalid Data"
-                End Try
+                showCalDate(lblAir2CalDate, s)
             ElseIf s = "Timeout" Then
                 lblAir2CalDate.Text = "Data Timeout"
             ElseIf s = "Closed" Then
@@ -149,6 +125,17 @@ Public Class ReviewCalDates
             End If
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' Shows a stripped DDMMYYYY reply as a short date on the label, or "Invalid Data" when it is not one.
+    ''' </summary>
+    Private Sub showCalDate(label As Label, s As String)
+        Try
+            label.Text = (DateSerial(CInt(s.Substring(4)), CInt(s.Substring(2, 2)), CInt(s.Substring(0, 2))).ToString("d"))
+        Catch ex As Exception
+            label.Text = "Invalid Data"
+        End Try
     End Sub
 
     ''' <summary>
