@@ -55,7 +55,7 @@ Partial Public Class CommonGraphics
                 drawHIPeaks(My.Settings.Channel9, g, columnLocation, x, rightStringFormat)
                 drawHIPeaks(My.Settings.Channel10, g, columnLocation, x, rightStringFormat)
                 ' The calibration line is drawn in plain black, not in the graph font color.
-                blackBrush.Dispose() : blackBrush = New SolidBrush(Color.Black)
+                blackBrush.Color = Color.Black
                 If (My.Settings.UseLastCalDate) Then
                     ' When the summary has no calibration entry, "Not Available" is shown instead.
                     If summary("CalibrationDateSeis") IsNot Nothing Then
@@ -70,46 +70,46 @@ Partial Public Class CommonGraphics
                 ' to 4 use V, R, T, A with indexes 2, 1, 3, 0, and channels 5 to 8 use V2, R2, T2,
                 ' A2 with indexes 6, 5, 7, 4.
                 If channel1Name.Length > 0 And My.Settings.ShowChannel1 Then
-                    blackBrush.Dispose() : blackBrush = New SolidBrush(channel1Color)
+                    blackBrush.Color = channel1Color
                     g.DrawString(channel1Label & ": " & summary("MaxV") & " " & channel1Units & " @ " & summary("VHz") & " Hz  (" & peakHstDateTime(2) & ")", graphFont, blackBrush, columnLocation, x, rightStringFormat)
                     x = x + 1.25 * g.MeasureString("I", graphFont).Height
                 End If
                 If channel2Name.Length > 0 And My.Settings.ShowChannel2 Then
-                    blackBrush.Dispose() : blackBrush = New SolidBrush(channel2Color)
+                    blackBrush.Color = channel2Color
                     g.DrawString(channel2Label & ": " & summary("MaxR") & " " & channel2Units & " @ " & summary("RHz") & " Hz  (" & peakHstDateTime(1) & ")", graphFont, blackBrush, columnLocation, x, rightStringFormat)
                     x = x + 1.25 * g.MeasureString("I", graphFont).Height
                 End If
                 If channel3Name.Length > 0 And My.Settings.ShowChannel3 Then
-                    blackBrush.Dispose() : blackBrush = New SolidBrush(channel3Color)
+                    blackBrush.Color = channel3Color
                     g.DrawString(channel3Label & ": " & summary("MaxT") & " " & channel3Units & " @ " & summary("THz") & " Hz  (" & peakHstDateTime(3) & ")", graphFont, blackBrush, columnLocation, x, rightStringFormat)
                     x = x + 1.25 * g.MeasureString("I", graphFont).Height
                 End If
                 ' The fourth channel of each group is hidden whenever the summary's AirOff flag is
                 ' true.
                 If channel4Name.Length > 0 And My.Settings.ShowChannel4 And Not Convert.ToBoolean(summary("AirOff")) Then
-                    blackBrush.Dispose() : blackBrush = New SolidBrush(channel4Color)
+                    blackBrush.Color = channel4Color
                     g.DrawString(channel4Label & ": " & summary("MaxA") & " " & channel4Units & " @ " & summary("AHz") & " Hz  (" & peakHstDateTime(0) & ")", graphFont, blackBrush, columnLocation, x, rightStringFormat)
                     x = x + 1.25 * g.MeasureString("I", graphFont).Height
                 End If
                 ' Channels 5 to 8 appear only when the summary reports more than four channels.
                 If summary("Channels") > 4 Then
                     If channel5Name.Length > 0 And My.Settings.ShowChannel5 Then
-                        blackBrush.Dispose() : blackBrush = New SolidBrush(channel5Color)
+                        blackBrush.Color = channel5Color
                         g.DrawString(channel5Label & ": " & summary("MaxV2") & " " & channel5Units & " @ " & summary("VHz2") & " Hz  (" & peakHstDateTime(6) & ")", graphFont, blackBrush, columnLocation, x, rightStringFormat)
                         x = x + 1.25 * g.MeasureString("I", graphFont).Height
                     End If
                     If channel6Name.Length > 0 And My.Settings.ShowChannel6 Then
-                        blackBrush.Dispose() : blackBrush = New SolidBrush(channel6Color)
+                        blackBrush.Color = channel6Color
                         g.DrawString(channel6Label & ": " & summary("MaxR2") & " " & channel6Units & " @ " & summary("RHz2") & " Hz  (" & peakHstDateTime(5) & ")", graphFont, blackBrush, columnLocation, x, rightStringFormat)
                         x = x + 1.25 * g.MeasureString("I", graphFont).Height
                     End If
                     If channel7Name.Length > 0 And My.Settings.ShowChannel7 Then
-                        blackBrush.Dispose() : blackBrush = New SolidBrush(channel7Color)
+                        blackBrush.Color = channel7Color
                         g.DrawString(channel7Label & ": " & summary("MaxT2") & " " & channel7Units & " @ " & summary("THz2") & " Hz  (" & peakHstDateTime(7) & ")", graphFont, blackBrush, columnLocation, x, rightStringFormat)
                         x = x + 1.25 * g.MeasureString("I", graphFont).Height
                     End If
                     If channel8Name.Length > 0 And My.Settings.ShowChannel8 And Not Convert.ToBoolean(summary("AirOff")) Then
-                        blackBrush.Dispose() : blackBrush = New SolidBrush(channel8Color)
+                        blackBrush.Color = channel8Color
                         g.DrawString(channel8Label & ": " & summary("MaxA2") & " " & channel8Units & " @ " & summary("AHz2") & " Hz  (" & peakHstDateTime(4) & ")", graphFont, blackBrush, columnLocation, x, rightStringFormat)
                         x = x + 1.25 * g.MeasureString("I", graphFont).Height
                     End If
@@ -128,11 +128,11 @@ Partial Public Class CommonGraphics
 
             'Graph Information under right heading
             rightStringFormat.Alignment = StringAlignment.Center
-            blackBrush.Dispose() : blackBrush = New SolidBrush(My.Settings.FontGraphColor)
+            blackBrush.Color = My.Settings.FontGraphColor
             g.DrawString("Graph Information", boldFont, blackBrush, columnLocation, x, rightStringFormat)
             x = x + 1.25 * g.MeasureString("I", graphFont).Height
             rightStringFormat.Alignment = StringAlignment.Near
-            blackBrush.Dispose() : blackBrush = New SolidBrush(Color.Black)
+            blackBrush.Color = Color.Black
 
             ' Rows are left-aligned from the middle divider.
             columnLocation = leftMargin + (width - leftMargin) / 2
