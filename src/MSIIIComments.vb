@@ -56,11 +56,13 @@ Public Class MSIIIComments
     Private Sub btnStore_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnStore.Click
         Dim result As String = ""
         Dim result2 As String = ""
+        ' The unit takes the comment as one line.
+        Dim comment As String = tbComment.Text.Replace(vbCrLf, " ").Replace(vbCr, " ").Replace(vbLf, " ")
         If sharedVariables.instrumentType.Contains("Pro") Then
-            result = Communication.doGetCommand(Nothing, "CO " & tbComment.Text.Replace(vbCrLf, " ").Replace(vbCr, " ").Replace(vbLf, " ") & vbCr)
+            result = Communication.doGetCommand(Nothing, "CO " & comment & vbCr)
             result2 = Communication.doGetCommand(Nothing, "CS 1" & vbCr)
         Else
-            result = sendCommand("CO 1 " & tbComment.Text.Replace(vbCrLf, " ").Replace(vbCr, " ").Replace(vbLf, " ") & vbCr)
+            result = sendCommand("CO 1 " & comment & vbCr)
             result2 = sendCommand("CS 1 1" & vbCr)
         End If
 
