@@ -421,9 +421,8 @@ Public Class MSIIIFunctions
 
                     mySummaryIndex += 35
 
-                ' Only version 4 reads float gains here. Other versions above 3 add no gain
-                ' entries and leave the index unchanged.
-                Case 4
+                ' Versions above 3 read float gains.
+                Case Is > 3
                     Dim mySeismicGain, myAcousticGain As Single
                     mySeismicGain = BitConverter.ToSingle(byteArray, mySummaryIndex + 32)
                     sharedVariables.summary.Add("AcousticGain", mySeismicGain)
@@ -1069,7 +1068,7 @@ Public Class MSIIIFunctions
                                         ' is MinAcoustic + raw × 70 / full scale, e.g. 50 + 32768
                                         ' × 70 / 65535 ≈ 85.0.
                                         Dim myFullScale As Int32 = 65535
-                                        If myResolution = 12 Then
+                                        If summary("MSIIIResolution") = 12 Then
                                             myFullScale = 4095
                                         End If
                                         myWave(0, q) = sharedVariables.summary("MinAcoustic") + (byteArray(myWaveIndex) + 256 * byteArray(myWaveIndex + 1)) * 70 / myFullScale
@@ -1485,9 +1484,9 @@ Public Class MSIIIFunctions
                 myScale -= 1
             Next
 
-            ' This is n-bit two's complement. For n = 4, the raw value 13 exceeds 8 and becomes 13
-            ' - 16 = -3.
-            If myValue > 2 ^ bitsNeeded(Channel) / 2 Then
+            ' This is n-bit two's complement. For n = 4, the raw values 8 to 15 are negative: 13
+            ' becomes 13 - 16 = -3.
+            If myValue >= 2 ^ bitsNeeded(Channel) / 2 Then
                 myValue -= 2 ^ bitsNeeded(Channel)
             End If
 
@@ -1724,7 +1723,7 @@ Public Class MSIIIFunctions
                             sharedVariables.histogram(0, q) = ((byteArray(myHstIndex) + 256 * byteArray(myHstIndex + 1)) * myAcousticGain)
                         Else
                             Dim myFullScale As Int32 = 65535
-                            If myResolution = 12 Then
+                            If summary("MSIIIResolution") = 12 Then
                                 myFullScale = 4095
                             End If
                             sharedVariables.histogram(0, q) = sharedVariables.summary("MinAcoustic") + (byteArray(myHstIndex) + 256 * byteArray(myHstIndex + 1)) * 70 / myFullScale
@@ -1948,7 +1947,7 @@ Public Class MSIIIFunctions
                 sharedVariables.histogram(channel, counter) = ((byteArray(dataIndex) + 256 * byteArray(dataIndex + 1)) * resolution)
             Else
                 Dim myFullScale As Int32 = 65535
-                If resolution = 12 Then
+                If sharedVariables.summary("MSIIIResolution") = 12 Then
                     myFullScale = 4095
                 End If
                 sharedVariables.histogram(channel, counter) = sharedVariables.summary("MinAcoustic") + (byteArray(dataIndex) + 256 * byteArray(dataIndex + 1)) * 70 / myFullScale

@@ -324,7 +324,7 @@ Public Class RecordMaker
         Dim second As Boolean = pro And s.SecondUnit
         If Not pro And (s.SerialNumber < 0 Or s.SerialNumber > 99999) Then Throw New ArgumentException("A Mini-Seis III serial number has five digits")
         If Not pro And (s.RecordDate.Year < 2000 Or s.RecordDate.Year > 2029) Then Throw New ArgumentException("A Mini-Seis III record date lies in 2000-2029")
-        If s.Kind = RecordKind.Hst And (ver > 4 Or s.IntervalSeconds < 1 Or s.IntervalSeconds > 255) Then Throw New ArgumentException("A Mini-Seis III histogram has version 1-4 and an interval of 1-255 s")
+        If s.Kind = RecordKind.Hst And (s.IntervalSeconds < 1 Or s.IntervalSeconds > 255) Then Throw New ArgumentException("A Mini-Seis III histogram has an interval of 1-255 s")
         If s.Kind = RecordKind.ProHst And ver >= 3 Then Throw New ArgumentException("The program reads Pro histogram data of versions below 3 only")
 
         Dim rate As Integer = s.SampleRate
@@ -582,12 +582,12 @@ Public Class RecordMaker
         Return If(width >= 16, 0, width)
     End Function
 
-    ' The fewest bits that hold the 64 deltas of block b: n bits hold -(2^(n-1) - 1) to 2^(n-1).
+    ' The fewest bits that hold the 64 deltas of block b: n bits hold -2^(n-1) to 2^(n-1) - 1.
     Private Shared Function DeltaWidth(a() As Integer, b As Integer) As Integer
         Dim n As Integer = 1
         For i As Integer = 1 To 64
             Dim d As Integer = a(b + i) - a(b + i - 1)
-            While d > (1 << (n - 1)) Or d < -((1 << (n - 1)) - 1)
+            While d > (1 << (n - 1)) - 1 Or d < -(1 << (n - 1))
                 n += 1
                 If n > 16 Then Throw New ArgumentException("The signal is too steep for compressed data: a step between samples is above 32767 counts")
             End While
