@@ -876,9 +876,6 @@ Public Class Mini_Seis
             summary.Add("SeisMult", SeisMult)
 
             'Seismic Data
-            If My.Settings.SeismicUnits = "mm/s" Then
-                summary("SeismicGain") = CSng(summary("SeismicGain")) * 25.4
-            End If
 
             If My.Settings.SeismicUnits = "in/s" Then
 
