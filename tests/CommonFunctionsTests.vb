@@ -74,6 +74,79 @@ Public Class CommonFunctionsTests
         Assert.Equal(0.8, Math.Abs(data(1, pointer)), 2)
     End Sub
 
+    ''' <summary>
+    ''' A histogram whose summary version is above 4 keeps the version 4 layout: its gains are read
+    ''' and the fields after them line up.
+    ''' </summary>
+    <Fact>
+    Public Sub AHistogramOfALaterSummaryVersionIsRead()
+        Dim file As String = RecordMaker.WriteFile(New RecordSpec With {.Kind = RecordKind.Hst, .Version = 5, .RadialPeak = 0.8}, folder)
+        Using closer As New ModalCloser
+            CommonFunctions.getSummary(file, IO.File.ReadAllBytes(file))
+            Assert.Equal("", closer.AllText)
+        End Using
+        Assert.True(sharedVariables.summary.ContainsKey("SeismicGain"))
+        Assert.Equal(0.8, CDbl(sharedVariables.summary("PPV")), 2)
+    End Sub
+
+    ''' <summary>
+    ''' A-weighted air of a 12-bit record is read against the 12-bit full scale (4095), so its level
+    ''' above the minimum is 65535 / 4095 times the one the 16-bit full scale gives.
+    ''' </summary>
+    <Theory>
+    <InlineData(RecordKind.Evt)>
+    <InlineData(RecordKind.Hst)>
+    <InlineData(RecordKind.ProHst)>
+    Public Sub AWeightedAirOfA12BitRecordTakesThe12BitFullScale(kind As RecordKind)
+        Dim file As String = RecordMaker.WriteFile(New RecordSpec With {.Kind = kind, .AirPeak = 1}, folder)
+        Dim bytes() As Byte = IO.File.ReadAllBytes(file)
+        Dim peaks As New List(Of Single)
+        For Each bits As Integer In {16, 12}
+            Assert.True(CommonFunctions.getSummary(file, bytes))
+            Dim summary = sharedVariables.summary
+            summary("AWeighted") = True
+            summary("MinAcoustic") = 0
+            summary("MSIIIResolution") = bits
+            Dim data(,) As Single
+            If kind = RecordKind.Evt Then
+                data = MSIIIFunctions.MSIIIWaveform(bytes, summary)
+            Else
+                Assert.True(MSIIIFunctions.MSIIIHistogram(bytes))
+                data = sharedVariables.histogram
+            End If
+            peaks.Add(Enumerable.Range(0, data.GetUpperBound(1) + 1).Max(Function(i) data(0, i)))
+        Next
+        Assert.Equal(65535 / 4095, peaks(1) / peaks(0), 3)
+    End Sub
+
+    ''' <summary>
+    ''' Compressed deltas are n-bit two's complement: at 4 bits the raw value 8 is -8 and 7 is +7.
+    ''' </summary>
+    <Fact>
+    Public Sub CompressedDeltasAreTwosComplement()
+        ' 64 deltas of 4 bits fill 16 little-endian words; the first word's top nibbles are 8 and 7.
+        Dim words(31) As Byte
+        words(1) = &H87
+        Dim wave(3, 64) As Single
+        Dim summary As New Dictionary(Of String, String) From {{"Samples", "64"}, {"AirOff", "True"}}
+        GetType(MSIIIFunctions).GetMethod("decompressChannel", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).
+            Invoke(Nothing, {words, CByte(1), 0, New Integer(3) {}, New Byte() {0, 4, 0, 0}, wave, 1.0F, 1.0F, summary})
+        Assert.Equal(-8.0F, wave(1, 1))
+        Assert.Equal(-1.0F, wave(1, 2))
+    End Sub
+
+    ''' <summary>A bargraph's seismic gain is turned into mm/s once when the units are mm/s.</summary>
+    <Fact>
+    Public Sub BargraphGainFollowsTheSeismicUnits()
+        Dim file As String = RecordMaker.WriteFile(New RecordSpec With {.Kind = RecordKind.Bar}, folder)
+        Dim bytes() As Byte = IO.File.ReadAllBytes(file)
+        Assert.True(CommonFunctions.getSummary(file, bytes))
+        Dim inches As Single = CSng(sharedVariables.summary("SeismicGain"))
+        AppMy.Settings.SeismicUnits = "mm/s"
+        Assert.True(CommonFunctions.getSummary(file, bytes))
+        Assert.Equal(inches * 25.4, CSng(sharedVariables.summary("SeismicGain")), 3)
+    End Sub
+
     <Fact>
     Public Sub DecibelsFollowTheAirUnitsOfTheRecord()
         Dim units As New Dictionary(Of String, String) From {{"AirUnits", "Mb"}}
