@@ -97,7 +97,15 @@ Public Class FindRecords
         enableControls(False)
         tbResults.Clear()
         Cursor = Cursors.WaitCursor
-        getFiles() ' Get all the file names we are searching for.
+        Try
+            getFiles() ' Get all the file names we are searching for.
+        Catch ex As Exception
+            ' An unreadable subfolder or a folder that is not there ends the search here.
+            MessageBox.Show(ex.Message, "Find Records", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Cursor = Cursors.Default
+            enableControls(True)
+            Exit Sub
+        End Try
 
         ' Search folders.
         Dim maxFiles As Int32 = -1
@@ -118,7 +126,14 @@ Public Class FindRecords
             Dim allFiles As New List(Of String)
 
             ' Get all files.
-            allFiles = My.Computer.FileSystem.GetFiles(subFolder, FileIO.SearchOption.SearchTopLevelOnly, files.ToArray).ToList
+            Try
+                allFiles = My.Computer.FileSystem.GetFiles(subFolder, FileIO.SearchOption.SearchTopLevelOnly, files.ToArray).ToList
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, "Find Records", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Cursor = Cursors.Default
+                enableControls(True)
+                Exit Sub
+            End Try
             tbResults.AppendText(" - " & allFiles.Count & " files found. ")
             My.Application.DoEvents()
             Dim numFiles = 0
@@ -127,8 +142,7 @@ Public Class FindRecords
             For Each file As String In allFiles
                 Dim data() As Byte
                 ' The path is lowercased before filtering and before being added to the list, so
-                ' the file name filter compares against lowercase text and the list holds
-                ' lowercase paths.
+                ' the file name filter lowercases its text too and the list holds lowercase paths.
                 file = LCase(file)
                 If cancelFind Then
                     tbResults.AppendText("Process canceled by user." & vbNewLine)
@@ -298,7 +312,7 @@ Public Class FindRecords
     ''' <param name="file">Full name of the file to be tested.</param>
     Private Function testFileName(ByVal file As String) As Boolean
         ' The text matches anywhere in the full path, so a folder name containing it also passes.
-        If file.Contains(tbFileName.Text) Then
+        If file.Contains(LCase(tbFileName.Text)) Then
             Return True
         End If
         Return False

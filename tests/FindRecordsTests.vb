@@ -56,7 +56,7 @@ Public Class FindRecordsTests
             form.cbOmitSelfTest.Checked = criterion <> "self-tests"
             Select Case criterion
                 Case "sn" : form.tbSN.Text = "3333, 2222"
-                Case "name" : form.tbFileName.Text = "south"
+                Case "name" : form.tbFileName.Text = "South"
                 Case "heading" : form.tbHeading.Text = "South"
                 Case "comments" : form.tbComments.Text = "Blast 12"
                 Case "date"
@@ -81,6 +81,28 @@ Public Class FindRecordsTests
 
             Assert.Equal("", closer.AllText)
             Assert.Equal(expected, String.Join(" ", ReviewAnalyze.fileList.Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f)))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A search folder that is not there ends the search with a message, searched with or without
+    ''' its subfolders, and the form can be used and closed again.
+    ''' </summary>
+    <Theory>
+    <InlineData(True)>
+    <InlineData(False)>
+    Public Sub AFolderThatIsNotThereEndsTheSearch(subdirectories As Boolean)
+        Using closer As New ModalCloser, form As New FindRecords
+            form.Show()
+            form.tbFolder.Text = Path.Combine(folder, "gone")
+            form.cbIncludeSubdirectories.Checked = subdirectories
+            form.ntbMaxRecords.Text = "1000"
+            form.cbWaveform.Checked = True
+            form.btnStart.PerformClick()
+            Assert.NotEqual("", closer.AllText)
+            Assert.True(form.btnStart.Enabled)
+            form.Close()
+            Assert.False(form.Visible)
         End Using
     End Sub
 
