@@ -307,10 +307,9 @@ Public Class ListCurvesData
                         index2 = i
                     End If
                 Next
-                ' Equal indexes mean one criteria point matched the frequency exactly. Because 0
-                ' doubles as "not found", this branch is taken only for matches past the first
-                ' criteria row.
-                If index1 = index2 And index1 > 0 Then
+                ' Equal indexes with no distance below mean one criteria point matched the frequency
+                ' exactly, the first criteria row included.
+                If index1 = index2 And amp1 = 0 Then
                     'The waveform frequency was exactly equal to a table frequency, so assign the same amp value
                     'Add data
                     'Att criteria data
@@ -447,6 +446,11 @@ Public Class ListCurvesData
         ' Disposing the default form instance means the next use gets a fresh one, loaded from the
         ' values set above.
         PageSetup.Dispose()
+    End Sub
+
+    Private Sub docToPrint_BeginPrint(sender As Object, e As PrintEventArgs) Handles docToPrint.BeginPrint
+        ' The preview window's print button runs the pages again, so each run starts at the first.
+        pageNumber = 0 : rowIndex = 0 : dgv = Nothing
     End Sub
 
     Private Sub docToPrint_PrintPage(sender As Object, e As PrintPageEventArgs) Handles docToPrint.PrintPage

@@ -120,6 +120,46 @@ Public Class CommonAnalysesTests
             Assert.True(CSng(cell.Value) > 100)
             Assert.Equal(Color.Maroon, cell.Style.ForeColor)
         End Using
+        ' Half-cycles at exactly the first criteria frequency (1 Hz) take that point's limit.
+        For Each row As DataRow In analysisDT(1).Rows
+            row("Hz") = 1
+        Next
+        Using form As New ListCurvesData
+            form.Show()
+            form.setupGrid(True, False, False, False, False, False, "OSM CFR 30")
+            Assert.Equal((2 * Math.PI * 0.0298).ToString("G3"), CStr(form.dgv1.Rows(0).Cells("Set1").Value))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The curves data list's document printed again after its preview, as the preview window's
+    ''' print button prints it (Mono's button does nothing), has every grid's page that the
+    ''' preview showed.
+    ''' </summary>
+    <Fact>
+    Public Sub CurvesDataListPrintedFromItsPreviewPrintsEveryGrid()
+        LoadRecord(Sine(2, 10), Sine(2, 10), Sine(2, 10))
+        summary("RecordHeadings") = "North Pit"
+        dsCurves = CreateDatasets.curvesDataset()
+        AppMy.Settings.WFCurvesSelectedItem = "OSM CFR 30"
+        For channel As Integer = 1 To 3
+            analysisDT(channel) = CommonAnalyses.curvesAnalysis(channel)
+        Next
+        Dim previewed As Integer
+        Dim start As Date = Now
+        Using closer As New ModalCloser, form As New ListCurvesData, driver As New ReviewDialogs(Function(f)
+                                                                                                    If TypeOf f IsNot PrintPreviewDialog Then Return False
+                                                                                                    previewed = ReviewDialogs.ClosePreview(f)
+                                                                                                    Return True
+                                                                                                End Function)
+            form.Show()
+            form.setupGrid(True, True, True, False, False, False, "OSM CFR 30")
+            form.tsbPreview.PerformClick()
+            CType(GetType(ListCurvesData).GetField("_docToPrint", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form), Printing.PrintDocument).Print()
+            Assert.Equal("", closer.AllText)
+        End Using
+        Assert.Equal(3, previewed)
+        Assert.Equal(3, PrintedPages(start))
     End Sub
 
     <Fact>
