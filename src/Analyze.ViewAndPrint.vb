@@ -289,6 +289,11 @@ Partial Public Class Analyze
         End If
 
     End Sub
+    Private Sub docToPrint_BeginPrint(sender As Object, e As PrintEventArgs) Handles docToPrint.BeginPrint
+        ' The preview window's print button runs the pages again, so each run starts at the first.
+        printCounter = 0
+    End Sub
+
     Private Sub docToPrint_PrintPage(sender As Object, e As PrintPageEventArgs) Handles docToPrint.PrintPage
 
         ' Single-record mode prints only the current record. HasMorePages is never set here, so

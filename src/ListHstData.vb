@@ -530,6 +530,13 @@ Public Class ListHstData
         SaveAs.Dispose()
     End Sub
 
+    Private Sub docToPrint_BeginPrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles docToPrint.BeginPrint
+        ' The preview window's print button runs the pages again, so each run starts at the first.
+        pageNumber = 0
+        rowIndex = 0
+        colIndex = 0
+    End Sub
+
     Private Sub docToPrint_PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles docToPrint.PrintPage
         Dim title = "Histogram Data List"
         If interval > 0 Then

@@ -179,6 +179,12 @@ Public Class MSIIIProSystemLog
     ''' Called once per page. Each call draws the header and as many lines as fit, then sets
     ''' HasMorePages if any lines remain.
     ''' </summary>
+    Private Sub docToPrint_BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles docToPrint.BeginPrint
+        ' The preview window's print button runs the pages again, so each run starts at the first.
+        pageNumber = 0
+        entryIndex = 0
+    End Sub
+
     Private Sub docToPrint_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles docToPrint.PrintPage
         Dim leftMargin As Single = My.Settings.LogMarginLeft
         Dim rightMargin As Single = My.Settings.LogMarginRight

@@ -363,6 +363,11 @@ Public Class PrintRecords
     ''' several pages of one record take several calls. The flags record which pages of the current
     ''' record are already done.
     ''' </summary>
+    Private Sub docToPrint_BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles docToPrint.BeginPrint
+        ' The preview window's print button runs the pages again, so each run starts at the first.
+        printCounter = 0
+    End Sub
+
     Private Sub docToPrint_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles docToPrint.PrintPage
         'print routine to print selected records
         Dim tempBytes() As Byte

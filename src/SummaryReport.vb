@@ -251,6 +251,13 @@ Public Class SummaryReport
         End Using
     End Sub
 
+    Private Sub docToPrint_BeginPrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles docToPrint.BeginPrint
+        ' The preview window's print button runs the pages again, so each run starts at the first.
+        pageNumber = 0
+        rowIndex = 0
+        colIndex = 0
+    End Sub
+
     Private Sub docToPrint_PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles docToPrint.PrintPage
         doPrintGrid(e, e.Graphics, e.MarginBounds.Width, e.MarginBounds.Height, My.Settings.SummaryMarginLeft, My.Settings.SummaryMarginTop,
                     My.Settings.SummaryMarginRight, My.Settings.SummaryMarginBottom, dgvRecords, fit, "Summary Report",
