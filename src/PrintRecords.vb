@@ -276,7 +276,7 @@ Public Class PrintRecords
                 Return False
             End If
         ElseIf TabControl1.SelectedIndex = 1 Then  'test histogram parameters
-            If cbHIIncludeCurves.Checked = True And lbHICurves.SelectedIndex < 0 Then
+            If cbHIIncludeCurves.Checked = True And lbHICurves.SelectedIndex < 0 And ReviewAnalyze.useAdvanced = False Then
                 MessageBox.Show("A histogram curves analysis cannot be included unless there is a curve selected.", "Include Curves", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Return False
             End If

@@ -468,6 +468,28 @@ Public Class ReviewAnalyzeTests
         Directory.Delete(images, True)
     End Sub
 
+    ''' <summary>
+    ''' In advanced review the histogram curves option cannot be changed, so a saved option with no
+    ''' saved curve does not stop Print Records.
+    ''' </summary>
+    <Fact>
+    Public Sub PrintRecordsInAdvancedReviewNeedsNoHistogramCurve()
+        AppMy.Settings.HIIncludeCurves = True
+        AppMy.Settings.HICurvesSelectedItem = ""
+        ReviewAnalyze.useAdvanced = True
+        Try
+            Using closer As New ModalCloser, form As New PrintRecords
+                form.Show()
+                form.TabControl1.SelectedIndex = 1
+                Assert.False(form.cbHIIncludeCurves.Enabled)
+                Assert.True(CBool(CallOwn(form, "testParameters")))
+                Assert.Equal("", closer.AllText)
+            End Using
+        Finally
+            ReviewAnalyze.useAdvanced = False
+        End Try
+    End Sub
+
     ''' <summary>Answers the SaveAs dialog with the file type and delimiter given.</summary>
     Private Shared Function answerSaveAs(f As Form, text As Boolean, comma As Boolean) As Boolean
         If TypeOf f IsNot SaveAs Then Return False
