@@ -162,9 +162,11 @@ Partial Public Class ReviewAnalyze
                 ' The whole file goes into recorddata, not just the parsed summary.
                 changedRow("recorddata") = myFileData
 
-                ' An empty status becomes "Okay"; any other status leaves the column DBNull.
+                ' An empty status becomes "Okay"; any other status is stored as it is.
                 If (summary("Status").Length = 0) Then
                     changedRow("status") = "Okay"
+                Else
+                    changedRow("status") = summary("Status")
                 End If
                 changedRow("calibrationdate") = summary("CalibrationDateSeis")
             Else

@@ -531,6 +531,7 @@ Public Class PreferencesTests
                 Assert.Equal("4321", reader("sn"))
                 Assert.Equal(7, reader("event"))
                 Assert.Equal("Waveform", reader("eventtype"))
+                Assert.Equal("Okay", reader("status"))
                 Assert.Equal(File.ReadAllBytes(evt), CType(reader("recorddata"), Byte()))
                 Assert.False(reader.Read())
             End Using
