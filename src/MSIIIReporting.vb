@@ -201,11 +201,13 @@ Public Class MSIIIReporting
         ' After 10 seconds without data Read throws, and the caller receives "Timeout".
         MainForm.stream.ReadTimeout = 10000
         Try
-            ' The pause gives the device time to start replying; a single Read returns only what
-            ' has arrived so far, which may be part of the reply.
-            Thread.Sleep(100)
-            numbytes = MainForm.stream.Read(toread, 0, toread.Length)
-            retstring = retstring & System.Text.Encoding.GetEncoding(28591).GetString(toread, 0, numbytes)
+            ' The pause gives the device time to start replying; a Read returns only what has
+            ' arrived so far, so reading goes on until the reply's carriage return.
+            Do
+                Thread.Sleep(100)
+                numbytes = MainForm.stream.Read(toread, 0, toread.Length)
+                retstring = retstring & System.Text.Encoding.GetEncoding(28591).GetString(toread, 0, numbytes)
+            Loop Until numbytes = 0 Or retstring.Contains(vbCr)
             ' Only CR LF pairs are removed; a lone CR or LF stays in the text.
             instring = retstring.Replace(vbNewLine, "")
         Catch ex As Exception

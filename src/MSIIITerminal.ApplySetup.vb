@@ -234,7 +234,10 @@ Partial Public Class MSIIITerminal
             ElseIf row.Cells(0).Value.ToString = "Interval Timer On Hour" And row.Cells(2).FormattedValue.ToString.Length > 0 Then
 
                 'Change the interval timer on hour.
-                If CInt(row.Cells(1).Value) <> CInt(row.Cells(2).Value) Then
+                If Not Integer.TryParse(row.Cells(2).Value, Nothing) Then
+                    MessageBox.Show("The new hour value must be numeric.", "Interval Timer On Hour", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    intervalTimerStartHour = CInt(row.Cells(1).Value)
+                ElseIf CInt(row.Cells(1).Value) <> CInt(row.Cells(2).Value) Then
 
                     setIntervalTimer = True
                     intervalTimerStartHour = CInt(row.Cells(2).Value)
@@ -272,7 +275,10 @@ Partial Public Class MSIIITerminal
             ElseIf row.Cells(0).Value.ToString = "Interval Timer Off Hour" And row.Cells(2).FormattedValue.ToString.Length > 0 Then
 
                 'Change the interval timer off hour.
-                If CInt(row.Cells(1).Value) <> CInt(row.Cells(2).Value) Then
+                If Not Integer.TryParse(row.Cells(2).Value, Nothing) Then
+                    MessageBox.Show("The new hour value must be numeric.", "Interval Timer Off Hour", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    intervalTimerEndHour = CInt(row.Cells(1).Value)
+                ElseIf CInt(row.Cells(1).Value) <> CInt(row.Cells(2).Value) Then
 
                     setIntervalTimer = True
                     intervalTimerEndHour = CInt(row.Cells(2).Value)
@@ -357,7 +363,10 @@ Partial Public Class MSIIITerminal
             ElseIf row.Cells(0).Value.ToString = "Timer On Hour" And row.Cells(2).FormattedValue.ToString.Length > 0 Then
 
                 'Change the timer on hour.
-                If CInt(row.Cells(1).Value) <> CInt(row.Cells(2).Value) Then
+                If Not Integer.TryParse(row.Cells(2).Value, Nothing) Then
+                    MessageBox.Show("The new hour value must be numeric.", "Timer On Hour", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    timerStartHour = CInt(row.Cells(1).Value)
+                ElseIf CInt(row.Cells(1).Value) <> CInt(row.Cells(2).Value) Then
 
                     setTimer = True
                     timerStartHour = CInt(row.Cells(2).Value)
@@ -440,7 +449,10 @@ Partial Public Class MSIIITerminal
             ElseIf row.Cells(0).Value.ToString = "Timer Off Hour" And row.Cells(2).FormattedValue.ToString.Length > 0 Then
 
                 'Change the timer off hour.
-                If CInt(row.Cells(1).Value) <> CInt(row.Cells(2).Value) Then
+                If Not Integer.TryParse(row.Cells(2).Value, Nothing) Then
+                    MessageBox.Show("The new hour value must be numeric.", "Timer Off Hour", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    timerEndHour = CInt(row.Cells(1).Value)
+                ElseIf CInt(row.Cells(1).Value) <> CInt(row.Cells(2).Value) Then
 
                     setTimer = True
                     timerEndHour = CInt(row.Cells(2).Value)

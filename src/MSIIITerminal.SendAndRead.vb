@@ -154,7 +154,7 @@ Partial Public Class MSIIITerminal
                             Return sentence
                         End If
                     End If
-                ElseIf (s.Contains("SSP 0") Or s.Contains("SSP 1") Or s.Contains("SSP 2") And sentence.Contains(vbCr) = True) Then
+                ElseIf ((s.Contains("SSP 0") Or s.Contains("SSP 1") Or s.Contains("SSP 2")) And sentence.Contains(vbCr) = True) Then
                     Dim components() As String = Trim(sentence).Split(New Char() {" "c})
                     If (components.Length > 2) Then
                         Return sentence
@@ -201,7 +201,7 @@ Partial Public Class MSIIITerminal
                     If sentence.Contains("Complete") Then
                         Return sentence
                     End If
-                ElseIf (s.Contains("TDL") Or s.Contains("TDS") And sentence.Contains(vbCr) = True) Then
+                ElseIf ((s.Contains("TDL") Or s.Contains("TDS")) And sentence.Contains(vbCr) = True) Then
                     If sentence.Contains("END") Then
                         Return sentence
                     End If
@@ -365,6 +365,10 @@ Partial Public Class MSIIITerminal
             MessageBox.Show("The memory erase failed.", "Memory Erase Failed", MessageBoxButtons.OK, MessageBoxIcon.Information)
         ElseIf e.UserState = "Log Failed" Then
             MessageBox.Show("The system log download failed.", "Download System Log Failed", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            myTimer.Stop()
+            pbLoad.Value = 0
+            lblStatus.Text = "Status: Waiting"
+            enableControls(True)
         Else
             myTimer.Stop()
             pbLoad.Value = 0

@@ -70,6 +70,12 @@ Public Class TerminalTests
                 Assert.Equal("09", Row(terminal, "Interval Timer On Hour").Cells(1).Value.ToString)
                 Assert.Equal("1", Row(terminal, "Histogram Interval (hrs)").Cells(1).Value.ToString)
             End If
+            ' A new hour that is not a number is refused with a message, and the unit keeps its hour.
+            Row(terminal, "Timer On Hour").Cells(2).Value = "7a"
+            terminal.btnApply.PerformClick()
+            PumpUntil(Function() terminal.btnLoadSetup.Enabled)
+            Assert.Contains("The new hour value must be numeric.", closer.AllText)
+            Assert.Equal("07", Row(terminal, "Timer On Hour").Cells(1).Value.ToString)
             Close(terminal)
         End Using
     End Sub
@@ -152,6 +158,23 @@ Public Class TerminalTests
             terminal.tsmiEraseSystemLog.PerformClick()
             Assert.Contains("The command to clear the system log was sent.", closer.AllText)
             Assert.DoesNotContain("Power on", Communication.sendCommand("TDL" & vbCr))
+            Close(terminal)
+        End Using
+    End Sub
+
+    ''' <summary>A system log download that brings no text ends with its message and gives the terminal back.</summary>
+    <Fact>
+    Public Sub ASystemLogDownloadWithoutTextGivesTheTerminalBack()
+        Using unit As New StandIn("Mini-Seis III", "1234", "1.0.0"), closer As New ModalCloser, driver As New FormDriver
+            Dim terminal As MSIIITerminal = Open(unit)
+            Dim line As Stream = MainForm.stream
+            ' The unit answers that it is idle, then nothing.
+            MainForm.stream = New ReplyStream("WF IDLE" & vbCrLf)
+            driver.Add(Function() driver.Shown(Of MSIIIProSystemLog)() IsNot Nothing, Sub() driver.Shown(Of MSIIIProSystemLog)().Close())
+            terminal.tsmiGetSystemLog.PerformClick()
+            PumpUntil(Function() terminal.btnLoadSetup.Enabled And terminal.lblStatus.Text = "Status: Waiting")
+            Assert.Contains("The system log download failed.", closer.AllText)
+            MainForm.stream = line
             Close(terminal)
         End Using
     End Sub
@@ -539,6 +562,25 @@ Public Class TerminalTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' A reply that arrives in pieces is read to its line end: the terminal's SSP and log checks
+    ''' and the reporting dialog's read wait for the carriage return.
+    ''' </summary>
+    <Fact>
+    Public Sub RepliesThatArriveInPiecesAreReadToTheLineEnd()
+        AppMy.Settings.Latency = 1
+        Using terminal As New MSIIITerminal
+            MainForm.stream = New ReplyStream("0 10.24 0 0" & vbCrLf, 5)
+            Assert.Equal("0 10.24 0 0" & vbCrLf, CStr(CallOwn(terminal, "sendCommand", "SSP 0" & vbCr)))
+            MainForm.stream = New ReplyStream("END" & vbCrLf, 3)
+            Assert.Equal("END" & vbCrLf, CStr(CallOwn(terminal, "sendCommand", "TDL" & vbCr)))
+        End Using
+        Using reporting As New MSIIIReporting
+            MainForm.stream = New ReplyStream("3 4" & vbCrLf, 2)
+            Assert.StartsWith("3 4", CStr(CallOwn(reporting, "sendCommand", "ER 3 4" & vbCr)))
+        End Using
+    End Sub
+
     ' The III takes its sample rate in units of 1024 samples per second, the Pro in samples per second.
     <Theory>
     <InlineData("Mini-Seis III", "RT 2" & vbCr)>
@@ -674,16 +716,19 @@ End Module
 Friend Class ReplyStream
     Inherits Stream
     Private ReadOnly answer() As Byte
+    Private ReadOnly piece As Integer
     Private taken As Integer
     Public Sent As String = ""
 
-    Public Sub New(reply As String)
+    ''' <summary>The reply, given out at most piece bytes a read.</summary>
+    Public Sub New(reply As String, Optional piece As Integer = Integer.MaxValue)
         answer = Text.Encoding.GetEncoding(28591).GetBytes(reply)
+        Me.piece = piece
     End Sub
 
     Public Overrides Function Read(buffer() As Byte, offset As Integer, count As Integer) As Integer
         If taken >= answer.Length Then Throw New IOException("The operation has timed out.")
-        Dim n As Integer = Math.Min(count, answer.Length - taken)
+        Dim n As Integer = Math.Min(Math.Min(count, piece), answer.Length - taken)
         Array.Copy(answer, taken, buffer, offset, n)
         taken += n
         Return n
