@@ -276,7 +276,7 @@ Public Class PrintRecords
                 Return False
             End If
         ElseIf TabControl1.SelectedIndex = 1 Then  'test histogram parameters
-            If cbHIIncludeCurves.Checked = True And lbHICurves.SelectedIndex < 0 Then
+            If cbHIIncludeCurves.Checked = True And lbHICurves.SelectedIndex < 0 And ReviewAnalyze.useAdvanced = False Then
                 MessageBox.Show("A histogram curves analysis cannot be included unless there is a curve selected.", "Include Curves", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Return False
             End If
@@ -363,6 +363,11 @@ Public Class PrintRecords
     ''' several pages of one record take several calls. The flags record which pages of the current
     ''' record are already done.
     ''' </summary>
+    Private Sub docToPrint_BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles docToPrint.BeginPrint
+        ' The preview window's print button runs the pages again, so each run starts at the first.
+        printCounter = 0
+    End Sub
+
     Private Sub docToPrint_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles docToPrint.PrintPage
         'print routine to print selected records
         Dim tempBytes() As Byte
