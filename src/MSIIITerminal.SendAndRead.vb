@@ -353,8 +353,9 @@ Partial Public Class MSIIITerminal
     End Sub
 
     Private Sub bw_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles bw.ProgressChanged
-        ' The timer sends "Progress". The known outcome labels show a message. Any other state is
-        ' the end of a log download: it stops the timer, resets the status, and stores the text.
+        ' The timer sends "Progress". The known outcome labels show a message. A failed log download,
+        ' and any other state, which is the end of a log download, stop the timer and reset the
+        ' status; the downloaded text is stored.
         If e.UserState = "Progress" Then
             If pbLoad.Value < pbLoad.Maximum Then
                 pbLoad.Value += 1
