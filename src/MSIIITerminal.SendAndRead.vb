@@ -353,9 +353,9 @@ Partial Public Class MSIIITerminal
     End Sub
 
     Private Sub bw_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles bw.ProgressChanged
-        ' The timer sends "Progress". The known outcome labels show a message. A failed log download,
-        ' and any other state, which is the end of a log download, stop the timer and reset the
-        ' status; the downloaded text is stored.
+        ' The timer sends "Progress". The erase outcomes show a message. Any other state is the end
+        ' of a log download, failed (with its message) or not: it stops the timer, resets the status,
+        ' and stores the downloaded text.
         If e.UserState = "Progress" Then
             If pbLoad.Value < pbLoad.Maximum Then
                 pbLoad.Value += 1
@@ -364,13 +364,10 @@ Partial Public Class MSIIITerminal
             MessageBox.Show("The memory is erased.", "Memory Erase Successful", MessageBoxButtons.OK, MessageBoxIcon.Information)
         ElseIf e.UserState = "Erase Failed" Then
             MessageBox.Show("The memory erase failed.", "Memory Erase Failed", MessageBoxButtons.OK, MessageBoxIcon.Information)
-        ElseIf e.UserState = "Log Failed" Then
-            MessageBox.Show("The system log download failed.", "Download System Log Failed", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            myTimer.Stop()
-            pbLoad.Value = 0
-            lblStatus.Text = "Status: Waiting"
-            enableControls(True)
         Else
+            If e.UserState = "Log Failed" Then
+                MessageBox.Show("The system log download failed.", "Download System Log Failed", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            End If
             myTimer.Stop()
             pbLoad.Value = 0
             lblStatus.Text = "Status: Waiting"
