@@ -290,7 +290,8 @@ Partial Public Class Analyze
 
     End Sub
     Private Sub docToPrint_BeginPrint(sender As Object, e As PrintEventArgs) Handles docToPrint.BeginPrint
-        ' The preview window's print button runs the pages again, so each run starts at the first.
+        ' Print All starts at the first row for every preview or print, the preview window's print
+        ' button included.
         printCounter = 0
     End Sub
 

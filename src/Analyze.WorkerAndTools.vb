@@ -286,7 +286,6 @@ Partial Public Class Analyze
 
     Private Sub tsmiPreviewAll_Click(sender As Object, e As EventArgs) Handles tsmiPreviewAll.Click
         printAll = True
-        printCounter = 0
         ' Keeps the current record position so it can be restored and reloaded once the preview
         ' closes.
         Dim counter As Integer = recordCounter
@@ -426,7 +425,6 @@ Partial Public Class Analyze
     ''' </summary>
     Private Sub tsmiPrintAll_Click(sender As Object, e As EventArgs) Handles tsmiPrintAll.Click
         printAll = True
-        printCounter = 0
         Dim counter As Integer = recordCounter
         Using diag As New PrintDialog
             diag.Document = docToPrint

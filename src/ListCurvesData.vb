@@ -399,9 +399,6 @@ Public Class ListCurvesData
 
 #Region "Print"
     Private Sub tsbPreview_Click(sender As Object, e As EventArgs) Handles tsbPreview.Click
-        ' Paging state lives in fields and carries across PrintPage calls, so it is reset before
-        ' each preview. dgv = Nothing makes doPrint start at the first visible grid.
-        pageNumber = 0 : rowIndex = 0 : dgv = Nothing
         ' Mono's preview leaves a print controller of its own on the document, which then fails to print, and
         ' after a print it would preview through the print's controller; the preview gets a standard one and
         ' the document's own is put back after it.
@@ -416,8 +413,6 @@ Public Class ListCurvesData
     End Sub
 
     Private Sub tsbPrint_Click(sender As Object, e As EventArgs) Handles tsbPrint.Click
-        ' Paging state is reset before each print, for the same reason as in preview.
-        pageNumber = 0 : rowIndex = 0 : dgv = Nothing
         Using pPrint As New PrintDialog
             pPrint.Document = docToPrint
             If pPrint.ShowDialog = DialogResult.OK Then docToPrint.Print()
@@ -449,7 +444,9 @@ Public Class ListCurvesData
     End Sub
 
     Private Sub docToPrint_BeginPrint(sender As Object, e As PrintEventArgs) Handles docToPrint.BeginPrint
-        ' The preview window's print button runs the pages again, so each run starts at the first.
+        ' Paging state lives in fields and carries across PrintPage calls, so every preview or print
+        ' (the preview window's print button included) starts at the first page. dgv = Nothing makes
+        ' doPrint start at the first visible grid.
         pageNumber = 0 : rowIndex = 0 : dgv = Nothing
     End Sub
 

@@ -348,11 +348,6 @@ Public Class ListHstData
     End Sub
 
     Private Sub tsbPreview_Click(sender As System.Object, e As System.EventArgs) Handles tsbPreview.Click
-        ' The page, row and column counters are handed to doPrintGrid for every page. They are
-        ' zeroed here so each job starts at the first page, row and column.
-        pageNumber = 0
-        rowIndex = 0
-        colIndex = 0
         ' Mono's preview leaves a print controller of its own on the document, which then fails to print, and
         ' after a print it would preview through the print's controller; the preview gets a standard one and
         ' the document's own is put back after it.
@@ -367,9 +362,6 @@ Public Class ListHstData
     End Sub
 
     Private Sub tsbPrint_Click(sender As System.Object, e As System.EventArgs) Handles tsbPrint.Click
-        pageNumber = 0
-        rowIndex = 0
-        colIndex = 0
         Using dialogPrint As New PrintDialog
             dialogPrint.Document = docToPrint
             If dialogPrint.ShowDialog = DialogResult.OK Then
@@ -531,7 +523,9 @@ Public Class ListHstData
     End Sub
 
     Private Sub docToPrint_BeginPrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles docToPrint.BeginPrint
-        ' The preview window's print button runs the pages again, so each run starts at the first.
+        ' The page, row and column counters are handed to doPrintGrid for every page. They are
+        ' zeroed here so each job (the preview window's print button included) starts at the first
+        ' page, row and column.
         pageNumber = 0
         rowIndex = 0
         colIndex = 0

@@ -134,11 +134,6 @@ Public Class MSIIIProSystemLog
     End Sub
 
     Private Sub tsbPreview_Click(sender As Object, e As EventArgs) Handles tsbPreview.Click
-        ' PrintPage continues from entryIndex, so the count must restart before every preview or
-        ' print.
-        pageNumber = 0
-        entryIndex = 0
-
         Dim dlg As New PrintPreviewDialog
         ' Mono's preview leaves a print controller of its own on the document, which then fails to print, and
         ' after a print it would preview through the print's controller; the preview gets a standard one and
@@ -162,8 +157,6 @@ Public Class MSIIIProSystemLog
     ''' </summary>
     Private entryIndex As Integer
     Private Sub tsbPrint_Click(sender As Object, e As EventArgs) Handles tsbPrint.Click
-        entryIndex = 0
-        pageNumber = 0
         Using Printer As New PrintDialog()
             Printer.Document = docToPrint
 
@@ -180,7 +173,8 @@ Public Class MSIIIProSystemLog
     ''' HasMorePages if any lines remain.
     ''' </summary>
     Private Sub docToPrint_BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles docToPrint.BeginPrint
-        ' The preview window's print button runs the pages again, so each run starts at the first.
+        ' PrintPage continues from entryIndex, so the count restarts before every preview or print,
+        ' the preview window's print button included.
         pageNumber = 0
         entryIndex = 0
     End Sub

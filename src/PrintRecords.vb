@@ -230,9 +230,6 @@ Public Class PrintRecords
     ''' </summary>
     Private Sub tsbPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbPreview.Click, tsmiPreview.Click
         If testParameters() = True Then
-            ' PrintPage resumes from printCounter, so without this reset a second preview would
-            ' start after the last record.
-            printCounter = 0
             ' Mono's preview leaves a print controller of its own on the document, which then fails to print,
             ' and after a print it would preview through the print's controller; the preview gets a standard
             ' one and the document's own is put back after it.
@@ -364,7 +361,8 @@ Public Class PrintRecords
     ''' record are already done.
     ''' </summary>
     Private Sub docToPrint_BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles docToPrint.BeginPrint
-        ' The preview window's print button runs the pages again, so each run starts at the first.
+        ' PrintPage resumes from printCounter, so every preview or print (the preview window's print
+        ' button included) starts again at the first record.
         printCounter = 0
     End Sub
 
@@ -599,7 +597,6 @@ Public Class PrintRecords
     ''' </summary>
     Private Sub tsbPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbPrint.Click, tsmiPrint.Click
         If testParameters() = True Then
-            printCounter = 0
             Using printDlg As New PrintDialog
                 With printDlg
                     .Document = docToPrint

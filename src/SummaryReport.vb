@@ -223,9 +223,6 @@ Public Class SummaryReport
     End Function
 
     Private Sub tsbPreview_Click(sender As System.Object, e As System.EventArgs) Handles tsbPreview.Click
-        pageNumber = 0
-        rowIndex = 0
-        colIndex = 0
         ' Mono's preview leaves a print controller of its own on the document, which then fails to print, and
         ' after a print it would preview through the print's controller; the preview gets a standard one and
         ' the document's own is put back after it.
@@ -240,9 +237,6 @@ Public Class SummaryReport
     End Sub
 
     Private Sub tsbPrint_Click(sender As System.Object, e As System.EventArgs) Handles tsbPrint.Click
-        pageNumber = 0
-        rowIndex = 0
-        colIndex = 0
         Using dialogPrint As New PrintDialog
             dialogPrint.Document = docToPrint
             If dialogPrint.ShowDialog = DialogResult.OK Then
