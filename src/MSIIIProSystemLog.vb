@@ -168,10 +168,6 @@ Public Class MSIIIProSystemLog
     End Sub
 
     Private logLines() As String
-    ''' <summary>
-    ''' Called once per page. Each call draws the header and as many lines as fit, then sets
-    ''' HasMorePages if any lines remain.
-    ''' </summary>
     Private Sub docToPrint_BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles docToPrint.BeginPrint
         ' PrintPage continues from entryIndex, so the count restarts before every preview or print,
         ' the preview window's print button included.
@@ -179,6 +175,10 @@ Public Class MSIIIProSystemLog
         entryIndex = 0
     End Sub
 
+    ''' <summary>
+    ''' Called once per page. Each call draws the header and as many lines as fit, then sets
+    ''' HasMorePages if any lines remain.
+    ''' </summary>
     Private Sub docToPrint_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles docToPrint.PrintPage
         Dim leftMargin As Single = My.Settings.LogMarginLeft
         Dim rightMargin As Single = My.Settings.LogMarginRight

@@ -355,17 +355,17 @@ Public Class PrintRecords
         End Try
     End Sub
 
-    ''' <summary>
-    ''' Called once per printed page. Each call draws one page of the record at printCounter, and
-    ''' several pages of one record take several calls. The flags record which pages of the current
-    ''' record are already done.
-    ''' </summary>
     Private Sub docToPrint_BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles docToPrint.BeginPrint
         ' PrintPage resumes from printCounter, so every preview or print (the preview window's print
         ' button included) starts again at the first record.
         printCounter = 0
     End Sub
 
+    ''' <summary>
+    ''' Called once per printed page. Each call draws one page of the record at printCounter, and
+    ''' several pages of one record take several calls. The flags record which pages of the current
+    ''' record are already done.
+    ''' </summary>
     Private Sub docToPrint_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles docToPrint.PrintPage
         'print routine to print selected records
         Dim tempBytes() As Byte
